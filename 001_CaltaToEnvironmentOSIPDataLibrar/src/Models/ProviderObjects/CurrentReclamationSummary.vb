@@ -1,0 +1,13 @@
+Imports CaltaTo.Environment.OSIP.DataLibrary.Data.LandReclamation
+
+Namespace Models.ProviderObjects
+
+''' <summary>
+''' Holds summary records with one Unit for the whole set.
+''' </summary>
+Public Class CurrentReclamationSummary
+    Public Property Records As List(Of ReclamationSummary)
+
+    Public Property Unit As Models.LandReclamationUnits
+End Class
+End Namespace

@@ -1,0 +1,81 @@
+#Region "Imports"
+
+Imports CaltaTo.Environment.OSIP.DataLibrary.Data.Objects
+Imports CaltaTo.Environment.OSIP.DataLibrary.Data.OilSandsApi
+Imports CaltaTo.Environment.OSIP.DataLibrary.Data.OnlineApplications
+Imports System.Web
+Imports System.Web.Caching
+Imports System.Data.SqlClient
+
+#End Region
+
+Partial Public Class DataQueries
+
+    Public Function GetProjectsWaterUseIntensity(ByVal projectKeys As List(Of Integer)) As List(Of YearlyWaterUsedPerBarrelProduced)
+
+        ' An empty key list returns an empty list.
+        Dim result As New List(Of YearlyWaterUsedPerBarrelProduced)
+
+        For Each projectKey In projectKeys
+            Dim project = GetProjectWithSummaries(projectKey)
+
+            ' Years without a fresh-water intensity value are dropped rather than reported as
+            ' zero.
+            Dim yearlySummaryList = (From ys In project.YearlySummaries
+                                     Where ys.FreshWaterUseIntensity.HasValue
+                                     Select New YearlyWaterUsedPerBarrelProduced With {.Year = ys.Year,
+                                                                                       .WaterUsedPerBarrelProduced = ys.FreshWaterUseIntensity.Value}).ToList
+
+            ' Rows carry only year and value, so results are concatenated in key order and the
+            ' same year can repeat across projects.
+            result.AddRange(yearlySummaryList)
+
+        Next
+
+        Return result
+
+    End Function
+
+    Public Function GetWaterUseIntensityByProjectId(ByVal projectId As Integer) As List(Of YearlyWaterUsedPerBarrelProduced)
+        Dim _Service As New OilSands_Entities(_OilSandsProjectsService)
+        ' Casting to IEnumerable makes the Where run in memory, so every yearly summary from
+        ' the service is downloaded and then filtered by plant plan key.
+        Dim result = (From yps In CType(_Service.YearlySummariesByProject, IEnumerable(Of YearlySummaryByProject))
+                                        Where yps.PlantPlanKey = projectId
+                                        Select New YearlyWaterUsedPerBarrelProduced With {.Year = yps.Year,
+                                                                         .WaterUsedPerBarrelProduced = yps.FreshWaterUseIntensity.Value}).ToList
+
+        Return result
+    End Function
+
+    Public Function GetOSProjectsODataURL() As String
+        Dim strURL As String = _OilSandsProjectsService.ToString
+        Return strURL
+    End Function
+
+    Function GetProjectList() As List(Of ProjectInformation)
+
+        Dim ProjectList As New List(Of ProjectInformation)
+
+        If _ServerCache("GetProjectList") IsNot Nothing Then
+            ProjectList = _ServerCache("GetProjectList")
+        Else
+
+            If _ServerCache("GetProjectList") Is Nothing Then
+
+                ' The entry expires three hours after insertion, and with no sliding
+                ' expiration, reads never extend it.
+                _ServerCache.Add("GetProjectList", ProjectList, Nothing, Now.AddHours(3), Cache.NoSlidingExpiration, CacheItemPriority.Default, Nothing)
+
+            Else
+
+                _ServerCache("GetProjectList") = ProjectList
+            End If
+        End If
+
+
+        Return ProjectList
+
+    End Function
+
+End Class
