@@ -14,7 +14,7 @@ Public Class WaterQualityIndex
         End Set
     End Property
 
-    Public Property WaterQualityIndex() As String
+    Public Property WaterQualityIndexRatingCode() As String
         Get
             Return _waterQualityIndex
         End Get

@@ -15,7 +15,7 @@ Public Class WaterQuantityIndex
         End Set
     End Property
 
-    Public Property WaterQualityIndex() As String
+    Public Property WaterQuantityIndexRatingCode() As String
         Get
             Return _waterQualityIndex
         End Get

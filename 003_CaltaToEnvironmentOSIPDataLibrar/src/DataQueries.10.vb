@@ -53,7 +53,50 @@ Partial Public Class DataQueries
         Return securityFundContributions
     End Function
 
+    Public Function GetCurrentLandRecSummary() As List(Of LandReclamation.ReclamationSummary)
+        Dim customerEntities As New LandReclamation.LandReclamationEntities(_LandReclamationService)
+        ' The current summary is the latest report year's rows.
+        Dim summaries = customerEntities.ReclamationSummaries.ToList
+        If summaries.Count = 0 Then Return summaries
+        Dim lastYear As Integer = summaries.Max(Function(rs) rs.ReportYear)
+        Return summaries.Where(Function(rs) rs.ReportYear = lastYear).OrderBy(Function(rs) rs.ProjectName).ToList
+    End Function
+
+    Public Function GetPermanentReclamation() As List(Of PermanentReclamation)
+        Dim customerEntities As New LandReclamation.LandReclamationEntities(_LandReclamationService)
+        Return (From rs In customerEntities.ReclamationSummaries.Where(Function(rs) rs.HectaresConsideredPermantlyReclaimed >= 0).ToList
+                Select New PermanentReclamation With {
+                    .Project = rs.ProjectName,
+                    .Year = rs.ReportYear,
+                    .Age = CInt(If(rs.AgeOfReclamation, 0)),
+                    .PermanentReclamation = rs.HectaresConsideredPermantlyReclaimed}).ToList
+    End Function
+
+    Public Function GetEnforcementsByAccountableParty(party As String) As List(Of EnforcementAction)
+        Return GetOilSandsAreaEnforcements().Where(Function(e) e.AccountableParty = party).ToList
+    End Function
+
+    ''' <summary>
+    ''' Enforcement actions in the oil sands municipalities, newest first.
+    ''' </summary>
+    Public Function GetOilSandsAreaEnforcements() As List(Of EnforcementAction)
+        Dim context As New Enforcements.EnforcementsEntities(_EnforcementsService)
+        Dim codes = OilSandsEMSMunicipalityCodes.ToList
+        Dim filter = codes.GetOrString("MunicipalityCode") & " OR " & codes.GetOrString("SurroundingMunicipalityCode")
+        Dim query = context.Enforcements.Expand("Classification").Where(filter)
+        Return (From e As Enforcements.Enforcement In query.AsEnumerable
+                Order By e.StatusDate Descending
+                Select New EnforcementAction With {
+                    .Date = If(e.StatusDate, e.DecisionDate).GetValueOrDefault,
+                    .Disposition = e.Summary,
+                    .ActRegulation = e.Legislation,
+                    .ClassificationType = If(e.Classification Is Nothing, Nothing, e.Classification.Type),
+                    .Penalty = e.PenaltyAmount,
+                    .AccountableParty = e.AccountableParty}).ToList
+    End Function
+
     Public Function GetLandODataURL() As String
+
         Dim landODataURL As String = _LandReclamationService.ToString
 
         Return landODataURL

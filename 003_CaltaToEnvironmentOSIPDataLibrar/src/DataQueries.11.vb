@@ -44,7 +44,7 @@ Partial Public Class DataQueries
 
         Dim projSummaryByYearList = From s In osEntities.YearlySummariesByProject.AsEnumerable()
                                 Where (s.ProjectId = projectId)
-        Dim y As OilSandsApi.YearlySummaryByProject = (From s In projSummaryByYearList
+        Dim y As YearlySummaryByProject = (From s In projSummaryByYearList
                                              Order By s.Year Descending).First
 
         GetProjectMaxYear = y.Year
@@ -58,7 +58,7 @@ Partial Public Class DataQueries
         Try
             Dim projSummaryByYearList = From s In osEntities.YearlySummariesByProject.AsEnumerable()
                         Where (s.ProjectId = projectId)
-            Dim y As OilSandsApi.YearlySummaryByProject = (From s In projSummaryByYearList
+            Dim y As YearlySummaryByProject = (From s In projSummaryByYearList
                                                  Order By s.Year Descending).First
             CheckProjectMaxYear = y.Year
         Catch ex As Exception

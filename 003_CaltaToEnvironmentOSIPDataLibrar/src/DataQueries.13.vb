@@ -3,7 +3,7 @@ Imports CaltaTo.Environment.OSIP.DataLibrary.Data.OilSandsApi
 
 Partial Public Class DataQueries
 
-    Public Function GetProjectsWithWaterUseIntensity() As List(Of OilSandsApi.Project)
+    Public Function GetProjectsWithWaterUseIntensity() As List(Of ixdelia.osip.data.OilSandsApi.Project)
         Dim context = New OilSandsApi.OilSands_Entities(_OilSandsProjectsService)
 
         Dim projects = (From ys In
@@ -20,12 +20,12 @@ Partial Public Class DataQueries
     Public Function GetConsolidatedProjectsWithWaterUseIntensity() As List(Of Objects.ConsolidatedProject)
         Dim context = New OilSandsApi.OilSands_Entities(_OilSandsProjectsService)
 
-        Dim projects = From y As OilSandsApi.YearlySummaryByProject In
+        Dim projects = From y As YearlySummaryByProject In
                         context.YearlySummariesByProject.Expand("Project").Expand("Project/Operators")
                         Where If(y.FreshWaterUseIntensity, 0) > 0
 
 
-        Return projects.Select(Function(a) a.Project).Select(
+        Return projects.AsEnumerable.Select(Function(a) a.Project).Select(
             Function(p)
                 Return New Objects.ConsolidatedProject With {
                   .Id = p.ProjectId,
@@ -40,11 +40,11 @@ Partial Public Class DataQueries
     Public Function GetConsolidatedProjectsWithWaterUse() As List(Of Objects.ConsolidatedProject)
         Dim context = New OilSandsApi.OilSands_Entities(_OilSandsProjectsService)
 
-        Dim projects = From y As OilSandsApi.YearlySummaryByProject In
+        Dim projects = From y As YearlySummaryByProject In
                        context.YearlySummariesByProject.Expand("Project").Expand("Project/Operators")
                        Where (If(y.FreshWaterUse, 0) > 0 Or If(y.BrackishWaterUse, 0) > 0)
 
-        Return projects.Select(Function(a) a.Project).Select(Function(p) New Objects.ConsolidatedProject With {
+        Return projects.AsEnumerable.Select(Function(a) a.Project).Select(Function(p) New Objects.ConsolidatedProject With {
                                                                   .Id = p.ProjectId,
                                                                   .ProjectIdentifier = p.ProjectIdentifier,
                                                                   .Name = p.Name,
@@ -55,11 +55,11 @@ Partial Public Class DataQueries
     Public Function GetConsolidatedProjectsWithProduction() As List(Of Objects.ConsolidatedProject)
         Dim context = New OilSandsApi.OilSands_Entities(_OilSandsProjectsService)
 
-        Dim projects = From s As OilSandsApi.YearlySummaryByProject In
+        Dim projects = From s As YearlySummaryByProject In
                        context.YearlySummariesByProject.Expand("Project").Expand("Project/Operators")
                        Where s.Production > 0
 
-        Return projects.Select(Function(a) a.Project).Select(
+        Return projects.AsEnumerable.Select(Function(a) a.Project).Select(
             Function(p)
                 Return New Objects.ConsolidatedProject With {
                   .Id = p.ProjectId,

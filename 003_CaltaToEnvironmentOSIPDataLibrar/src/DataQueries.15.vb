@@ -41,7 +41,7 @@ Partial Public Class DataQueries
         ' Casting to IEnumerable makes the Where run in memory, so every yearly summary from
         ' the service is downloaded and then filtered by plant plan key.
         Dim result = (From yps In CType(_Service.YearlySummariesByProject, IEnumerable(Of YearlySummaryByProject))
-                                        Where yps.PlantPlanKey = projectId
+                                        Where yps.ProjectId = projectId
                                         Select New YearlyWaterUsedPerBarrelProduced With {.Year = yps.Year,
                                                                          .WaterUsedPerBarrelProduced = yps.FreshWaterUseIntensity.Value}).ToList
 

@@ -8,7 +8,7 @@ Partial Public Class DataQueries
         Dim projectName = GetProjectNameByProjectId(projectId)
         ' Casting to IEnumerable makes the Where below run in memory, so the whole
         ' YearlySummariesByProject set is fetched from the service before filtering.
-        Dim histories = From s In CType(oilSandsContext.YearlySummariesByProject, IEnumerable(Of YearlySummaryByProject)) Where s.ProjectKey = projectId
+        Dim histories = From s In CType(oilSandsContext.YearlySummariesByProject, IEnumerable(Of YearlySummaryByProject)) Where s.ProjectId = projectId
         Dim thisYear As Integer = Now.Year
 
         ' Only years before the current year on the server clock are returned.
@@ -33,7 +33,7 @@ Partial Public Class DataQueries
         Dim oilSandsContext = New OilSands_Entities(_OilSandsProjectsService)
         Dim historiesByProject = New List(Of OperatorWaterUse)
         Dim thisYear As Integer = Now.Year
-        Dim u As String = projectKeys.GetOrString("ProjectKey")
+        Dim u As String = projectKeys.GetOrString("ProjectId")
         ' The filter is a string predicate parsed by System.Linq.Dynamic and sent with the service
         ' query.
         Dim oo = From s In oilSandsContext.YearlySummariesByProject.Where(u)

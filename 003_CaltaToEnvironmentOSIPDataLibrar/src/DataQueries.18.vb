@@ -309,10 +309,10 @@ Partial Public Class DataQueries
         ' requested column.
         requestUriBuilder.Query = "$filter=substringof('" & If(stationNo, "").Replace("'", "''") & "',StationNo) eq true&$select=SampleDate," & variable
 
-        Dim entityResult As List(Of CaltaTo.Environment.OSIP.DataLibrary.Data.WaterQualityService.RiverSample) = context.Execute(Of CaltaTo.Environment.OSIP.DataLibrary.Data.WaterQualityService.RiverSample)(requestUriBuilder.Uri).ToList
+        Dim entityResult As List(Of RiverSample) = context.Execute(Of RiverSample)(requestUriBuilder.Uri).ToList
 
         Dim result As New List(Of CaltaTo.Environment.OSIP.DataLibrary.Data.Objects.WaterQualityValue)
-        For Each r As WaterQualityService.RiverSample In entityResult
+        For Each r As RiverSample In entityResult
 
             Dim wqv As New Objects.WaterQualityValue
             wqv.SampleDate = Convert.ToDateTime(r.SampleDate)

@@ -26,7 +26,7 @@ Partial Public Class DataQueries
             .Query = "$filter=StationNo eq '" & If(stationNo, "").Replace("'", "''") & "'&$select=SampleDate," & variable
         End With
         ' ToList reads the whole result before the loop, so any request failure surfaces here.
-        Dim samples As List(Of WaterQualityService.LakeSample) = context.Execute(Of WaterQualityService.LakeSample)(ub.Uri).ToList
+        Dim samples As List(Of LakeSample) = context.Execute(Of LakeSample)(ub.Uri).ToList
         Dim wqValues As New List(Of WaterQualityValue)
         For Each sample In samples
             Dim val = New WaterQualityValue With {

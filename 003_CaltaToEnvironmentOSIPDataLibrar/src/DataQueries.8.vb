@@ -89,4 +89,22 @@ Partial Public Class DataQueries
     Return GetClimateChangeName(query.First())
   End Function
 
+  Public Function GetClimateChangeNameByProject(projectId As Integer) As String
+    Return GetClimateChangeNameByProjectId(projectId)
+  End Function
+
+  ''' <summary>
+  ''' The project's name, followed by the phases that report to SGER or SGRR when only some of them do.
+  ''' </summary>
+  Public Function GetClimateChangeName(project As OilSandsApi.Project) As String
+    Dim reporting = project.Phases.Where(Function(ph) ph.SGERIDs.Count > 0 OrElse ph.SGRRIDs.Count > 0).Select(Function(ph) ph.Name).ToList
+    If reporting.Count = 0 OrElse reporting.Count = project.Phases.Count Then Return project.Name
+    Return project.Name & " (" & String.Join(", ", reporting) & ")"
+  End Function
+
+  Public Function GetClimateChangeODataURL() As String
+    Return _SpecifiedGasService.ToString
+  End Function
+
+
 End Class

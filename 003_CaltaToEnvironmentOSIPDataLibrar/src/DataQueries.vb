@@ -19,6 +19,22 @@ Partial Public Class DataQueries
     Private _SpecifiedGasService As Uri
     Public OilSandsEMSMunicipalityCodes() As String
 
+    Public Sub New()
+        Dim settings = Configuration.ConfigurationManager.AppSettings
+        _OilSandsProjectsService = New Uri(settings("oilSandsApiDataService"))
+        _LandReclamationService = New Uri(settings("landReclamationDataService"))
+        _WaterQuantityService = New Uri(settings("waterQuantityDataService"))
+        _EnforcementsService = New Uri(settings("enforcementsDataService"))
+        _AQArchiveService = New Uri(settings("airQualityArchiveDataService"))
+        _AQHIService = New Uri(settings("airQualityV2DataService"))
+        _SpecifiedGasService = New Uri(settings("SpecifiedGasService"))
+        _WaterQualityService = New Uri(settings("waterQualityDataService"))
+        _WaterAllocationsAndUseService = New Uri(settings("WaterAllocationService"))
+        _ServerCache = Web.HttpRuntime.Cache
+        OilSandsEMSMunicipalityCodes = {"EDMNT", "COLKL", "MDOPR", "MD135", "MUNWB", "MD131", "COSTR", "MD090", "MD087"}
+    End Sub
+
+
 #Region "AQ Archive - Data Catalogue Queries"
 
     ''' <summary>

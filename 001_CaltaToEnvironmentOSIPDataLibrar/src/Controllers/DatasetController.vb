@@ -552,7 +552,7 @@ Public Class DatasetController
             Else
                 If value.Contains(",") Then
                     Dim vals = value.Split(",")
-                    For Each val In vals
+                    For Each val As String In vals
                         parameters.Add(New Parameter(key.ToString, val))
                     Next
                 Else

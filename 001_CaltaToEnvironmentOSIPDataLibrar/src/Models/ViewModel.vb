@@ -28,8 +28,10 @@ Namespace Models
 
     End Property
 
+    Private _Data As Object
     Public Property Data As Object
       Set(value As Object)
+
         _Data = Value
       End Set
       Get

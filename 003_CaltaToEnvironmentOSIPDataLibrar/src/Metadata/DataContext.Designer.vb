@@ -189,7 +189,7 @@ Namespace Metadata
 					Me._CATEGORY_CODE1.Entity = value
 					If (Not (value) Is Nothing) Then
 						value.DATASET_CATEGORies.Add(Me)
-						Me._CATEGORY_CODE = value.tj
+						Me._CATEGORY_CODE = value.CATEGORY_CODE
 					Else
 						Me._CATEGORY_CODE = CType(Nothing,String)
 					End If
@@ -261,7 +261,7 @@ Namespace Metadata
 		End Property
 		
 		<Global.System.Data.Linq.Mapping.ColumnAttribute(Storage:="_CATEGORY_CODE", DbType:="NVarChar(5) NOT NULL", CanBeNull:=false, IsPrimaryKey:=true)>  _
-		Public Property tj() As String
+		Public Property CATEGORY_CODE() As String
 			Get
 				Return Me._CATEGORY_CODE
 			End Get

@@ -2,7 +2,6 @@ Imports System.ComponentModel
 Imports System.Data.Linq
 Imports System.Data.Linq.Mapping
 Imports PropertyChangedEventArgs = System.ComponentModel.PropertyChangedEventArgs
-Imports PropertyChangedEventHandler = System.ComponentModel.PropertyChangedEventHandler
 Namespace Metadata
 ''' <summary>
 ''' Link row between a dataset and a municipal area. Each foreign key is held both as a plain column

@@ -2,7 +2,6 @@ Imports System.Data.Linq
 Imports System.Data.Linq.Mapping
 Imports System.ComponentModel
 Imports PropertyChangedEventArgs = System.ComponentModel.PropertyChangedEventArgs
-Imports PropertyChangedEventHandler = System.ComponentModel.PropertyChangedEventHandler
 
 
 Namespace Metadata

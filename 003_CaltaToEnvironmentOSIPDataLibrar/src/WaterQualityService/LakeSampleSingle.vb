@@ -14,7 +14,7 @@ Namespace WaterQualityService
     ''' </summary>
     <Global.Microsoft.OData.Client.OriginalNameAttribute("LakeSampleSingle")>  _
     Public Class LakeSampleSingle
-        Inherits Global.Microsoft.OData.Client.DataServiceQuerySingle(Of Global.CaltaTo.Environment.OSIP.DataLibrary.Data.WaterQualityService.LakeSample)
+        Inherits Global.Microsoft.OData.Client.DataServiceQuerySingle(Of Global.ixdelia.osip.data.WaterQualityService.LakeSample)
         
         <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.OData.Client.Design.T4", "2.4.0")>  _
         Private _Station As Global.CaltaTo.Environment.OSIP.DataLibrary.Data.WaterQualityService.StationSingle
@@ -27,7 +27,7 @@ Namespace WaterQualityService
             MyBase.New(context, path, isComposable)
         End Sub
         
-        Public Sub New(ByVal query As Global.Microsoft.OData.Client.DataServiceQuerySingle(Of Global.CaltaTo.Environment.OSIP.DataLibrary.Data.WaterQualityService.LakeSample))
+        Public Sub New(ByVal query As Global.Microsoft.OData.Client.DataServiceQuerySingle(Of Global.ixdelia.osip.data.WaterQualityService.LakeSample))
             MyBase.New(query)
         End Sub
         

@@ -8,6 +8,6 @@ Namespace Models.ProviderObjects
 Public Class CurrentReclamationSummary
     Public Property Records As List(Of ReclamationSummary)
 
-    Public Property Unit As Models.LandReclamationUnits
+    Public Property Unit As LandReclamationUnits
 End Class
 End Namespace

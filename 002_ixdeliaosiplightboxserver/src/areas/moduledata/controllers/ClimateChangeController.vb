@@ -71,7 +71,7 @@ Namespace areas.moduledata.controllers
                         If Not listOfProjectsWithGHGData.ContainsKey(_project.ProjectId) Then
                             listOfProjectsWithGHGData.Add(_project.ProjectId, New ProjectType With {
                                 .ProjectId = _project.ProjectId,
-                                .FacilityType = facilityType,
+                                .ProjType = facilityType,
                                 .CompanyName = companyName,
                                 .IsActive = activeProject,
                                 .IsIU = integratedUpgrader,
@@ -158,7 +158,7 @@ Namespace areas.moduledata.controllers
                     If Not listOfProjectsWithGHGData.ContainsKey(_project.ProjectId) Then
                         listOfProjectsWithGHGData.Add(_project.ProjectId, New ProjectType With {
                             .ProjectId = _project.ProjectId,
-                            .FacilityType = facilityType,
+                            .ProjType = facilityType,
                             .CompanyName = companyName,
                             .IsActive = activeProject,
                             .IsIU = integratedUpgrader,

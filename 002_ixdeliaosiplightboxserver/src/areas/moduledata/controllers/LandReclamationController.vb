@@ -134,7 +134,7 @@ Namespace areas.moduledata.controllers
                                 If lndRecValue.SecurityWithheld.HasValue Then
                                     ' Converts to millions at two decimals, so 12,345,678 becomes
                                     ' 12.35.
-                                    lndRecValue.SecurityWithheld = Math.Round(lndRecValue.SecurityWithheld / 1000000, 2)
+                                    lndRecValue.SecurityWithheld = Math.Round(lndRecValue.SecurityWithheld.Value / 1000000, 2)
                                 End If
                             Catch ex As Exception
                                 ' A fund failure clears only the security amount. The land figures

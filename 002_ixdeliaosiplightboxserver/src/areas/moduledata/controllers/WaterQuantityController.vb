@@ -50,7 +50,7 @@ Namespace areas.moduledata.controllers
 
             Dim index As WaterQuantityIndex = Nothing
             Dim waterQuantityIndices As List(Of WaterQuantityIndex) = New List(Of WaterQuantityIndex)
-            Dim measurementType As ixdelia.osip.data.WaterQuantityData.MeasurementType = ixdelia.osip.data.WaterQuantityData.MeasurementType.Flow
+            Dim measurementType As ixdelia.osip.data.WaterQuantityData.MeasurementType = ixdelia.osip.data.WaterQuantityData.MeasurementType.RiverFlow
             Dim qdata As WaterQuantityData = New WaterQuantityData
             Dim station As ixdelia.osip.data.WaterQuantity.Station = qdata.GetStation(Id)
             index = New WaterQuantityIndex
