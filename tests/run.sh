@@ -2,6 +2,7 @@
 # Builds the test project and runs every test under Mono; ends with "N passed, N failed".
 set -uo pipefail
 here=$(cd "$(dirname "$0")" && pwd)
+[ -f "$here/../stubs/data/metadata.sqlite" ] || bash "$here/../stubs/SqlServerStandIn/build-db.sh"
 dotnet build "$here/Tests.vbproj" -nologo -v q >/tmp/tests-build.log 2>&1 || { tail -30 /tmp/tests-build.log; echo "0 passed, 1 failed"; exit 1; }
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 cd "$here/bin/Debug/net48"

@@ -12,8 +12,8 @@ Partial Public Class DataQueries
         ' Each station and date range gets its own cache entry, so differing ranges never share
         ' results.
         Dim key = "AQIDailyHistory_S" & stationId
-        If startDate.HasValue Then key = key & "_SD" & startDate.Value.ToString("yyyyMMddhh")
-        If endDate.HasValue Then key = key & "_ED" & endDate.Value.ToString("yyyyMMddhh")
+        If startDate.HasValue Then key = key & "_SD" & startDate.Value.ToString("yyyyMMddHHmmss")
+        If endDate.HasValue Then key = key & "_ED" & endDate.Value.ToString("yyyyMMddHHmmss")
         Dim result As List(Of AQIStationHistoryMeasurement)
 
         If _ServerCache.Item(key) IsNot Nothing Then

@@ -57,8 +57,7 @@ Public Class EnforcementsData
         builder.Path += "/Enforcements(" & enforcementKey & ")/Classification"
         builder.Query = ""
 
-        ' If no classification comes back, indexing the empty list throws
-        ' ArgumentOutOfRangeException.
-        Return GetContext().Execute(Of Enforcements.Classification)(builder.Uri).ToList()(0)
+        ' An enforcement without a classification comes back as an empty list, which gives Nothing.
+        Return GetContext().Execute(Of Enforcements.Classification)(builder.Uri).ToList().FirstOrDefault()
     End Function
 End Class

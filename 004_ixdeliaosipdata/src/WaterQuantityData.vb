@@ -56,7 +56,7 @@ Public Class WaterQuantityData
                                     "&from=datetime'" & Date.Today.AddMonths(-3).ToString("s") & _
                                     "'&to=datetime'" & Date.Today.ToString("s") & "'"
 
-        Dim orderByQuery As String = "&$orderby=ReadingDate"
+        Dim orderByQuery As String = "&$orderby=ReadingDate desc"
 
         Dim filter As String = filterQuery & orderByQuery
 

@@ -21,8 +21,14 @@ Namespace Metadata
         Private Shared mappingSource As System.Data.Linq.Mapping.MappingSource = New AttributeMappingSource()
         
         Public Sub New()
-            MyBase.New(Global.System.Configuration.ConfigurationManager.ConnectionStrings("CaltaTo.Environment.OSIP.DataLibrary.Data.My.MySettings.ENV_OSIPConnectionString").ConnectionString, mappingSource)
+            MyBase.New(NewConnection(Global.System.Configuration.ConfigurationManager.ConnectionStrings("CaltaTo.Environment.OSIP.DataLibrary.Data.My.MySettings.ENV_OSIPConnectionString")), mappingSource)
         End Sub
+        
+        ' The connection comes from the provider the connection string names (System.Data.SqlClient gives a SqlConnection).
+        Private Shared Function NewConnection(ByVal settings As Global.System.Configuration.ConnectionStringSettings) As System.Data.IDbConnection
+            NewConnection = Global.System.Data.Common.DbProviderFactories.GetFactory(settings.ProviderName).CreateConnection()
+            NewConnection.ConnectionString = settings.ConnectionString
+        End Function
         
         Public Sub New(ByVal connection As String)
             MyBase.New(connection, mappingSource)

@@ -621,12 +621,12 @@ Namespace WaterQualityService
                 "        <Property Name=""MaxValue"" Type=""Edm.Int32"" />" &
                 "        <Property Name=""WebColor"" Type=""Edm.String"" />" &
                 "        <Property Name=""Code"" Type=""Edm.String"" Nullable=""false"" />" &
-                "        <NavigationProperty Name=""WaterQualityBacterialRatings"" Type=""Collection(CaltaTo.ESR" &
-                "D.EDW.Services.WaterQualityAwic.WaterQualityRecord)"" />" &
-                "        <NavigationProperty Name=""WaterQualityNutrientsRatings"" Type=""Collection(CaltaTo.ESR" &
-                "D.EDW.Services.WaterQualityAwic.WaterQualityRecord)"" />" &
-                "        <NavigationProperty Name=""WaterQualityPesticidesRatings"" Type=""Collection(CaltaTo.ES" &
-                "RD.EDW.Services.WaterQualityAwic.WaterQualityRecord)"" />" &
+                "        <NavigationProperty Name=""WaterQualityBacterialRatings"" Type=""Collection(CaltaTo.RALNEZA" &
+                ".EDW.Services.WaterQualityAwic.WaterQualityRecord)"" />" &
+                "        <NavigationProperty Name=""WaterQualityNutrientsRatings"" Type=""Collection(CaltaTo.RALNEZA" &
+                ".EDW.Services.WaterQualityAwic.WaterQualityRecord)"" />" &
+                "        <NavigationProperty Name=""WaterQualityPesticidesRatings"" Type=""Collection(CaltaTo.RALNEZA" &
+                ".EDW.Services.WaterQualityAwic.WaterQualityRecord)"" />" &
                 "        <NavigationProperty Name=""WaterQualityMetalsRatings"" Type=""Collection(CaltaTo.RALNEZA.E" &
                 "DW.Services.WaterQualityAwic.WaterQualityRecord)"" />" &
                 "        <NavigationProperty Name=""WaterQualityRatings"" Type=""Collection(CaltaTo.RALNEZA.EDW.Se" &

@@ -422,7 +422,7 @@ Public Class ProjectsController
         Dim enforcements = enforcementData.GetEnforcements(companyName)
         Dim types As New List(Of String)
         For Each enforcement In enforcements
-            Dim classificationType As String = enforcementData.GetClassification(enforcement.Key).Type
+            Dim classificationType As String = enforcementData.GetClassification(enforcement.Key)?.Type
             If Not types.Contains(classificationType) Then
                 types.Add(classificationType)
             End If

@@ -101,10 +101,10 @@ Namespace areas.moduledata.controllers
             Dim selectNode As XmlNode = frameworkValues.SelectSingleNode("/FrameworkValues/Reaches/Reach[@Identifier=""" & reachNum & """]/Weeks/Week[@Number=""" & weekNum & """]")
             Dim reach As Reach = New Reach
             If selectNode IsNot Nothing Then
-                reach.maxWithdrawlRed = selectNode.Item("MaxWithdrawlRed").Value
-                reach.maxWithdrawlYellow = selectNode.Item("MaxWithdrawlYellow").Value
-                reach.redBoundary = selectNode.Item("RedBoundary").Value
-                reach.yellowBoundary = selectNode.Item("YellowBoundary").Value
+                reach.maxWithdrawlRed = selectNode.Item("MaxWithdrawlRed").InnerText
+                reach.maxWithdrawlYellow = selectNode.Item("MaxWithdrawlYellow").InnerText
+                reach.redBoundary = selectNode.Item("RedBoundary").InnerText
+                reach.yellowBoundary = selectNode.Item("YellowBoundary").InnerText
             Else
                 reach.maxWithdrawlRed = -1
                 reach.maxWithdrawlYellow = -1

@@ -1,0 +1,1 @@
+<%@ Application Codebehind="Global.asax.vb" Inherits="ixdelia.osip.lightboxserver.MvcApplication" Language="VB" %>

@@ -1,0 +1,5 @@
+<%@ Page Language="VB" MasterPageFile="~/Views/Shared/Lightbox.Master" Inherits="System.Web.Mvc.ViewPage" %>
+<asp:Content ID="Content1" ContentPlaceHolderID="TitleContent" runat="server">About</asp:Content>
+<asp:Content ID="Content2" ContentPlaceHolderID="MainContent" runat="server">
+    <%= Html.InjectHtml("~/Content/About.html") %>
+</asp:Content>

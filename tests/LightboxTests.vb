@@ -1,0 +1,171 @@
+Imports System.Collections.Specialized
+Imports System.Globalization
+Imports System.IO
+Imports System.Web
+Imports System.Web.Mvc
+Imports System.Web.Routing
+Imports ixdelia.osip.lightboxserver
+Imports ixdelia.osip.lightboxserver.lightboxcontrollers
+
+''' <summary>
+''' The 002 lightbox pages (climate change, land impacts, contact, projects, tailing ponds, water use),
+''' run through their controllers with the settings of tests/app.config: the stand-in server for the
+''' data (stubs/data/enforcements, oilsands, mapservice) and a mail pickup folder for the contact form.
+''' </summary>
+Public Class LightboxTests
+
+    Private Shared ReadOnly LastYear As Integer = DateTime.Now.Year - 1
+
+    <Fact>
+    Public Sub ComplianceHistoryGraphEmbedsChartC30OfTheProject()
+        Dim result = DirectCast(New ClimateChangeLBController().GetComplianceHistoryGraph("lb.css", "5"), ViewResult)
+        Assert.Equal("http://127.0.0.1:8001/DataSet/ChartByNumber?Number=C30&Width=705&Height=365&ProjectId=5", result.ViewData("graphURL"))
+    End Sub
+
+    <Fact>
+    Public Sub GHGGraphEmbedsChartC32OfTheProject()
+        Dim result = DirectCast(New ClimateChangeLBController().GetGHGGraph("lb.css", "true", "5"), ViewResult)
+        Assert.Equal("http://127.0.0.1:8001/DataSet/ChartByNumber?Number=C32&Width=705&Height=365&ProjectId=5", result.ViewData("graphURL"))
+    End Sub
+
+    <Fact>
+    Public Sub GHGIntensityGraphEmbedsChartC31OfTheProject()
+        Dim result = DirectCast(New ClimateChangeLBController().GetGHGIntensityGraph("lb.css", "false", "5"), ViewResult)
+        Assert.Equal("http://127.0.0.1:8001/DataSet/ChartByNumber?Number=C31&Width=705&Height=365&ProjectId=5", result.ViewData("graphURL"))
+    End Sub
+
+    <Fact>
+    Public Sub LandImpactChartsEmbedGridsGD8GD9AndChartsC17C18()
+        Dim result = DirectCast(New LandImpactsLBController().GetLandImpactCharts("lb.css"), ViewResult)
+        Assert.Equal("http://127.0.0.1:8001/Dataset/GridByNumber?Number=GD8&Unit=2&Width=705&Height=370", result.ViewData("projectTable"))
+        Assert.Equal("http://127.0.0.1:8001/Dataset/ChartByNumber?Number=C17&Unit=2&Width=705&Height=370", result.ViewData("projectGraph"))
+        Assert.Equal("http://127.0.0.1:8001/Dataset/GridByNumber?Number=GD9&Unit=2&Width=705&Height=370", result.ViewData("yearTable"))
+        Assert.Equal("http://127.0.0.1:8001/Dataset/ChartByNumber?Number=C18&Unit=2&Width=705&Height=370", result.ViewData("yearGraph"))
+    End Sub
+
+    <Fact>
+    Public Sub ContactFormSendsAValidMessageToThePickupFolder()
+        Dim before = MailFiles()
+        Dim result = PostContact("Ann Lee", "ann@example.org", "Hello there")
+
+        Assert.True(DirectCast(result.Model, EmailMessage).MessageSent)
+        Dim sent = MailFiles().Except(before).ToList()
+        Assert.Single(sent)
+        Dim text = File.ReadAllText(sent(0))
+        Assert.Contains("Ann Lee", text)
+        Assert.Contains("feedback@portal.example", text)
+        Assert.Contains("ann@example.org", text)
+    End Sub
+
+    <Fact>
+    Public Sub ContactFormRefusesABadAddressAndSendsNothing()
+        Dim before = MailFiles()
+        Dim result = PostContact("Ann Lee", "ann at example", "Hello there")
+
+        Assert.False(DirectCast(result.Model, EmailMessage).MessageSent)
+        Assert.Equal("Email Address Invalid", result.ViewData.ModelState("EmailAddress").Errors.Single().ErrorMessage)
+        Assert.Empty(MailFiles().Except(before))
+    End Sub
+
+    <Fact>
+    Public Sub EnforcementsOfACompanyAreNewestFirstWithTheirPenalties()
+        Dim items = DirectCast(DirectCast(New ProjectsLBController().GetEnforcements("Athabasca Ridge Mining Ltd.", "lb.css"), ViewResult).Model, EnforcementItems)
+
+        Assert.Equal("lb.css", items.CssPage)
+        Assert.Equal({New DateTime(2023, 8, 2), New DateTime(2021, 12, 31), New DateTime(2019, 12, 31)}, items.Enforcements.Select(Function(e) e.StatusDate))
+        Assert.Equal({0D, 45000D, 0D}, items.Enforcements.Select(Function(e) e.PenaltyAmount))
+        Assert.Equal("Water Act", items.Enforcements(0).Legislation)
+    End Sub
+
+    <Fact>
+    Public Sub TotalProductionIsLastYearsInMillionBarrelsAndCubicMetres()
+        Dim totals = New ixdelia.osip.lightboxserver.areas.moduledata.controllers.ProjectsController().GetTotalProductionAllProjects()
+        Dim result = DirectCast(New ProjectsLBController().GetTotalProduction("lb.css"), ViewResult)
+
+        Assert.Equal(LastYear, result.ViewData("mineYear"))
+        Assert.Equal(LastYear, result.ViewData("inSituYear"))
+        Assert.True(CDec(result.ViewData("mineProduction")) > 0)
+        Assert.Equal(Math.Round(totals.MineProduction / 1000000D, 2), result.ViewData("mineProduction"))
+        Assert.Equal(Math.Round(totals.InSituProduction / 6.2898D / 1000000D, 2), result.ViewData("inSituProductionM"))
+    End Sub
+
+    <Fact>
+    Public Sub TailingPondsTotalsSumTheLayersPondsAndSkipAMissingVolume()
+        Dim controller As New TailingPondsLBController()
+        controller.ControllerContext = New ControllerContext(New FakeHttpContext("http://127.0.0.1:8002/TailingPondsLB/GetTotalSize?layerId=3"), New RouteData(), controller)
+        Dim result = DirectCast(controller.GetTotalSize("lb.css", 3), ViewResult)
+
+        ' stubs/data/mapservice/layers.json, layer 3: eight ponds of 216,340,000.75 m² in all, seven
+        ' with 1,435,800,000.75 m³ of mature fine tailings, imaged in 2023.
+        Assert.Equal("216", result.ViewData("area"))
+        Assert.Equal("53,459", result.ViewData("areaAcres"))
+        Assert.Equal(1435800001.0, result.ViewData("volume"))
+        Assert.Equal("1,436", result.ViewData("volumeMillionMetres3"))
+        Assert.Equal(" (2023)", result.ViewData("dateString"))
+        Assert.Equal("http://127.0.0.1:8002/", result.ViewData("rootURL"))
+    End Sub
+
+    <Fact>
+    Public Sub WaterUseShowsLastYearsAveragesAndTotals()
+        Dim use = New ixdelia.osip.lightboxserver.areas.moduledata.controllers.ProjectsController().GetTotalWaterUse()
+        Dim result = DirectCast(New WaterLBController().GetWaterUse("lb.css"), ViewResult)
+
+        Assert.Equal(LastYear, result.ViewData("totalMineWaterYear"))
+        Assert.Equal(LastYear, result.ViewData("totalInSituWaterYear"))
+        Assert.Equal(LastYear, result.ViewData("totalUpgraderWaterYear"))
+        Assert.Equal(Math.Round(use.TotalInSituWaterUse / 1000000, 2), result.ViewData("totalInSituWater"))
+        Assert.Equal(LastYear, result.ViewData("AverageMineFreshWaterPerBarrelCrudeYear"))
+        Assert.True(CDbl(result.ViewData("AverageMineFreshWaterPerBarrelCrude")) > 0)
+    End Sub
+
+    ''' <summary>The pickup folder of tests/app.config (mail, beside Tests.dll).</summary>
+    Private Shared Function MailFiles() As List(Of String)
+        Dim folder = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "mail")
+        Directory.CreateDirectory(folder)
+        Return Directory.GetFiles(folder, "*.eml").ToList()
+    End Function
+
+    ''' <summary>Binds the posted form as MVC does (DataAnnotations into ModelState), then posts it.</summary>
+    Private Shared Function PostContact(name As String, address As String, message As String) As ViewResult
+        Dim controller As New PortalLBController()
+        controller.ControllerContext = New ControllerContext(New FakeHttpContext("http://127.0.0.1:8002/PortalLB/GetContactUsContent"), New RouteData(), controller)
+        Dim form As New NameValueCollection From {{"Name", name}, {"EmailAddress", address}, {"Message", message}}
+        Dim binding As New ModelBindingContext With {
+            .ModelMetadata = ModelMetadataProviders.Current.GetMetadataForType(Nothing, GetType(EmailMessage)),
+            .ModelName = "email", .FallbackToEmptyPrefix = True, .ModelState = controller.ModelState,
+            .ValueProvider = New NameValueCollectionValueProvider(form, CultureInfo.InvariantCulture)}
+        Dim email = DirectCast(New DefaultModelBinder().BindModel(controller.ControllerContext, binding), EmailMessage)
+        Return DirectCast(controller.GetContactUsContent(email, "lb.css"), ViewResult)
+    End Function
+
+    Private Class FakeHttpContext
+        Inherits HttpContextBase
+        Private ReadOnly _request As FakeRequest
+
+        Public Sub New(url As String)
+            _request = New FakeRequest(New Uri(url))
+        End Sub
+
+        Public Overrides ReadOnly Property Request As HttpRequestBase
+            Get
+                Return _request
+            End Get
+        End Property
+    End Class
+
+    Private Class FakeRequest
+        Inherits HttpRequestBase
+        Private ReadOnly _url As Uri
+
+        Public Sub New(url As Uri)
+            _url = url
+        End Sub
+
+        Public Overrides ReadOnly Property Url As Uri
+            Get
+                Return _url
+            End Get
+        End Property
+    End Class
+
+End Class
