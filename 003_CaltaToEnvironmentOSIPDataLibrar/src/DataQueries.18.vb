@@ -65,6 +65,7 @@ Partial Public Class DataQueries
         Dim responseString As Stream = request.GetResponse().GetResponseStream()
         Dim reader As XmlReader = XmlReader.Create(responseString)
         Dim root As XElement = XElement.Load(reader)
+        responseString.Close() ' frees the connection: unclosed, two of them block every later request to the host
 
         Dim count As Integer
         ' The count may come back as the text of the first child or as the root's own text, so
@@ -75,7 +76,7 @@ Partial Public Class DataQueries
             count = CInt(root.Value)
         End If
 
-        If (Not (_ServerCache(cacheKey) Is Nothing)) Then
+        If (_ServerCache(cacheKey) Is Nothing) Then
             _ServerCache.Add(cacheKey, count, Nothing, Now.AddMinutes(30), System.Web.Caching.Cache.NoSlidingExpiration, System.Web.Caching.CacheItemPriority.Normal, Nothing)
         Else
             _ServerCache(cacheKey) = count
@@ -154,7 +155,7 @@ Partial Public Class DataQueries
             Dim i As Integer
             For i = 0 To totalPage - 1
 
-                Dim options As String = filter & "&$skip=" & (i * recPerPage) & "&$top=" & (recPerPage)
+                Dim options As String = filter & "&$orderby=ReadingDate&$skip=" & (i * recPerPage) & "&$top=" & (recPerPage)
 
                 Dim requestUriBuilder As New UriBuilder(_WaterQuantityService)
                 requestUriBuilder.Path &= "/GetMeasurements"
@@ -169,7 +170,7 @@ Partial Public Class DataQueries
 
         End If
 
-        If (Not (_ServerCache(cacheKey) Is Nothing)) Then
+        If (_ServerCache(cacheKey) Is Nothing) Then
             _ServerCache.Add(cacheKey, entityResult, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration, System.Web.Caching.CacheItemPriority.Normal, Nothing)
         Else
             _ServerCache(cacheKey) = entityResult
@@ -255,7 +256,7 @@ Partial Public Class DataQueries
                                        Where w.StationNo = stationNo
                                        ).ToList()
 
-        If (Not (_ServerCache(cacheKey) Is Nothing)) Then
+        If (_ServerCache(cacheKey) Is Nothing) Then
             _ServerCache.Add(cacheKey, entityResult, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration, System.Web.Caching.CacheItemPriority.Normal, Nothing)
         Else
             _ServerCache(cacheKey) = entityResult
@@ -285,7 +286,7 @@ Partial Public Class DataQueries
                                     Order By r.MinValue
                                         ).ToList()
 
-        If (Not (_ServerCache("GetWaterQualityRatings") Is Nothing)) Then
+        If (_ServerCache("GetWaterQualityRatings") Is Nothing) Then
             _ServerCache.Add("GetWaterQualityRatings", entityResult, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration, System.Web.Caching.CacheItemPriority.Normal, Nothing)
         Else
             _ServerCache("GetWaterQualityRatings") = entityResult
@@ -304,10 +305,10 @@ Partial Public Class DataQueries
 
         Dim requestUriBuilder As New UriBuilder(_WaterQualityService)
         requestUriBuilder.Path &= "/RiverSamples"
-        ' substringof matches any station number that contains the given text, so a partial number
+        ' contains matches any station number that contains the given text, so a partial number
         ' can return samples from several stations. $select limits each row to SampleDate and the
         ' requested column.
-        requestUriBuilder.Query = "$filter=substringof('" & If(stationNo, "").Replace("'", "''") & "',StationNo) eq true&$select=SampleDate," & variable
+        requestUriBuilder.Query = "$filter=contains(StationNo,'" & If(stationNo, "").Replace("'", "''") & "')&$select=SampleDate," & variable
 
         Dim entityResult As List(Of RiverSample) = context.Execute(Of RiverSample)(requestUriBuilder.Uri).ToList
 
@@ -315,7 +316,7 @@ Partial Public Class DataQueries
         For Each r As RiverSample In entityResult
 
             Dim wqv As New Objects.WaterQualityValue
-            wqv.SampleDate = Convert.ToDateTime(r.SampleDate)
+            wqv.SampleDate = r.SampleDate.DateTime
             ' The value is read from the column named by variable, the same name that was passed
             ' to $select.
             wqv.Value = r.GetValue(Of Nullable(Of Decimal))(variable)

@@ -30,7 +30,7 @@ Partial Public Class DataQueries
         Dim wqValues As New List(Of WaterQualityValue)
         For Each sample In samples
             Dim val = New WaterQualityValue With {
-                .SampleDate = Convert.ToDateTime(sample.SampleDate),
+                .SampleDate = sample.SampleDate.DateTime,
                 .Value = sample.GetValue(Of Decimal?)(variable)
             }
             wqValues.Add(val)
@@ -87,7 +87,7 @@ Partial Public Class DataQueries
 
         variables.Add(New WaterQualityVariable("Aluminum Dissolved", "AluminumDissolvedMgL", "mg/L"))
         variables.Add(New WaterQualityVariable("Ammonia (NH3-N)", "AmmoniaTotal", "mg/L"))
-        variables.Add(New WaterQualityVariable("Arsenic Dissolved", "ArsenicDissolvedMgL", "mg/L"))
+        variables.Add(New WaterQualityVariable("Arsenic Dissolved", "ArsenicDissolved", "mg/L"))
         variables.Add(New WaterQualityVariable("Boron Dissolved", "BoronDissolvedMgL", "mg/L"))
         variables.Add(New WaterQualityVariable("Bicarbonate (HCO3)", "BicarbonateLab", "mg/L"))
         variables.Add(New WaterQualityVariable("Carbonate (CO3)", "Carbonate", "mg/L"))

@@ -25,7 +25,7 @@ Partial Public Class DataQueries
         ' rely on the order of years. ToList runs the query here, once, and an empty source gives
         ' an empty list.
         Dim summaries As List(Of YearlyReclamationSummary) = _
-            (From rs As ReclamationSummary In New LandReclamation.LandReclamationEntities(_LandReclamationService).ReclamationSummaries _
+            (From rs As ReclamationSummary In New LandReclamation.LandReclamationEntities(_LandReclamationService).ReclamationSummaries.AsEnumerable _
              Group rs By rs.ReportYear Into Yearly = Group _
              Select New YearlyReclamationSummary With { _
                 .ReportYear = ReportYear, _
@@ -52,7 +52,7 @@ Partial Public Class DataQueries
         ' Uses the same per-year grouping and summing as the footprint summary, but over the
         ' historical disturbed, reclaimed and certified areas.
         Dim summaries As List(Of YearlyHistoricalReclamationSummary) = _
-            (From rs As HistoricalReclamationSummary In New LandReclamation.LandReclamationEntities(_LandReclamationService).HistoricalReclamationSummaries _
+            (From rs As HistoricalReclamationSummary In New LandReclamation.LandReclamationEntities(_LandReclamationService).HistoricalReclamationSummaries.AsEnumerable _
              Group rs By rs.ReportYear Into Yearly = Group _
              Select New YearlyHistoricalReclamationSummary With { _
                 .ReportYear = ReportYear, _
