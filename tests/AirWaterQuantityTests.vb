@@ -105,27 +105,8 @@ Public Class AirWaterQuantityTests
 
     ''' <summary>The controller with a request context whose Server.MapPath resolves "~/" to 002's site folder.</summary>
     Private Shared Function WithSite(Of T As Controller)(controller As T) As T
-        controller.ControllerContext = New ControllerContext(New SiteContext(), New RouteData(), controller)
+        controller.ControllerContext = New ControllerContext(New FakeHttpContext(site:="002_ixdeliaosiplightboxserver/src"), New RouteData(), controller)
         Return controller
     End Function
-
-    Private Class SiteContext
-        Inherits HttpContextBase
-        Private ReadOnly _server As New SiteServer()
-
-        Public Overrides ReadOnly Property Server As HttpServerUtilityBase
-            Get
-                Return _server
-            End Get
-        End Property
-    End Class
-
-    Private Class SiteServer
-        Inherits HttpServerUtilityBase
-
-        Public Overrides Function MapPath(path As String) As String
-            Return IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../002_ixdeliaosiplightboxserver/src", path.TrimStart("~"c, "/"c))
-        End Function
-    End Class
 
 End Class

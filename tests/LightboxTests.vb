@@ -92,7 +92,7 @@ Public Class LightboxTests
     <Fact>
     Public Sub TailingPondsTotalsSumTheLayersPondsAndSkipAMissingVolume()
         Dim controller As New TailingPondsLBController()
-        controller.ControllerContext = New ControllerContext(New FakeHttpContext("http://127.0.0.1:8002/TailingPondsLB/GetTotalSize?layerId=3"), New RouteData(), controller)
+        controller.ControllerContext = New ControllerContext(New FakeHttpContext(url:="http://127.0.0.1:8002/TailingPondsLB/GetTotalSize?layerId=3"), New RouteData(), controller)
         Dim result = DirectCast(controller.GetTotalSize("lb.css", 3), ViewResult)
 
         ' stubs/data/mapservice/layers.json, layer 3: eight ponds of 216,340,000.75 m² in all, seven
@@ -128,7 +128,7 @@ Public Class LightboxTests
     ''' <summary>Binds the posted form as MVC does (DataAnnotations into ModelState), then posts it.</summary>
     Private Shared Function PostContact(name As String, address As String, message As String) As ViewResult
         Dim controller As New PortalLBController()
-        controller.ControllerContext = New ControllerContext(New FakeHttpContext("http://127.0.0.1:8002/PortalLB/GetContactUsContent"), New RouteData(), controller)
+        controller.ControllerContext = New ControllerContext(New FakeHttpContext(url:="http://127.0.0.1:8002/PortalLB/GetContactUsContent"), New RouteData(), controller)
         Dim form As New NameValueCollection From {{"Name", name}, {"EmailAddress", address}, {"Message", message}}
         Dim binding As New ModelBindingContext With {
             .ModelMetadata = ModelMetadataProviders.Current.GetMetadataForType(Nothing, GetType(EmailMessage)),
@@ -137,35 +137,5 @@ Public Class LightboxTests
         Dim email = DirectCast(New DefaultModelBinder().BindModel(controller.ControllerContext, binding), EmailMessage)
         Return DirectCast(controller.GetContactUsContent(email, "lb.css"), ViewResult)
     End Function
-
-    Private Class FakeHttpContext
-        Inherits HttpContextBase
-        Private ReadOnly _request As FakeRequest
-
-        Public Sub New(url As String)
-            _request = New FakeRequest(New Uri(url))
-        End Sub
-
-        Public Overrides ReadOnly Property Request As HttpRequestBase
-            Get
-                Return _request
-            End Get
-        End Property
-    End Class
-
-    Private Class FakeRequest
-        Inherits HttpRequestBase
-        Private ReadOnly _url As Uri
-
-        Public Sub New(url As Uri)
-            _url = url
-        End Sub
-
-        Public Overrides ReadOnly Property Url As Uri
-            Get
-                Return _url
-            End Get
-        End Property
-    End Class
 
 End Class

@@ -48,7 +48,7 @@ Public Class ProductionDatasetTests
         Assert.Equal({1, 2, 4, 6, 7, 8, 11, 14, 15, 17}, list.Items.Skip(4).Select(Function(p) p.Id).OrderBy(Function(i) i))
         Assert.Equal(10, production.Items.Count)
         Assert.Equal("Scotford Heights Upgrader", production.SelectedValue.Name)
-        Assert.Equal("Peace Valley Upgrading Inc.", production.SelectedValue.Operator)
+        Assert.Equal("Boreal Crest Energy Corp.", production.SelectedValue.Operator)
     End Sub
 
     <Fact>
@@ -71,7 +71,7 @@ Public Class ProductionDatasetTests
         Assert.Equal(rows1.Select(Function(r) r.FreshWaterUse), one.WaterUseHistory.Select(Function(h) h.FreshWaterUse))
         Assert.Equal(LastYear, one.WaterUseHistory.Last().Year)
         Assert.Equal(rows1.Zip(rows2, Function(a, b) a.FreshWaterUse + b.FreshWaterUse), two.WaterUseHistory.Select(Function(h) h.FreshWaterUse))
-        Assert.Equal("Athabasca Ridge Mining Ltd. / Northern Muskeg Oil Ltd.", two.OperatorName)
+        Assert.Equal("Athabasca Ridge Mining Ltd.", two.OperatorName)
         Assert.Equal("All Mines", mines.OperatorName)
         Assert.Equal(rows1.Last().FreshWaterUse + rows2.Last().FreshWaterUse + ProjectRows(4).Last().FreshWaterUse, mines.WaterUseHistory.Last().FreshWaterUse)
     End Sub
@@ -82,13 +82,13 @@ Public Class ProductionDatasetTests
         Dim byProject = DirectCast(New WaterUsePerOilProducedProvider().GetData(Params("Project", "17")), WaterUseIntensityHistory)
 
         Dim rows = ProjectRows(17)
-        Assert.Equal("Peace Valley Upgrading Inc. - Scotford Heights Upgrader", byId.ProjectName)
+        Assert.Equal("Boreal Crest Energy Corp. - Scotford Heights Upgrader", byId.ProjectName)
         Assert.Equal("Synthetic Crude Oil", byId.Production)
         Assert.True(byId.FrothTreatment)
         Assert.Equal(rows.Select(Function(r) r.FreshWaterUseIntensity.Value), byId.Values.OrderBy(Function(v) v.Year).Select(Function(v) v.WaterUsedPerBarrelProduced))
         Assert.Equal(rows.First().FreshWaterUse.Value / rows.First().Production, byId.Values.OrderBy(Function(v) v.Year).First().WaterUsedPerBarrelProduced, 2)
         Assert.Equal(byId.Values.OrderBy(Function(v) v.Year).Select(Function(v) v.WaterUsedPerBarrelProduced), byProject.Values.OrderBy(Function(v) v.Year).Select(Function(v) v.WaterUsedPerBarrelProduced))
-        Assert.Equal("Peace Valley Upgrading Inc. Scotford Heights Upgrader (Scotford Heights Upgrader)", byProject.ProjectName)
+        Assert.Equal("Boreal Crest Energy Corp. Scotford Heights Upgrader (Scotford Heights Upgrader)", byProject.ProjectName)
     End Sub
 
     <Fact>
@@ -108,7 +108,7 @@ Public Class ProductionDatasetTests
         Dim none = DirectCast(New YearlyProductionHistoryProvider().GetData(Params("ProjectId", "3")), ProductionHistory)
         Dim first = DirectCast(New YearlyProductionHistoryProvider().GetData(Params()), ProductionHistory)
 
-        Assert.Equal("Peace Valley Upgrading Inc. Scotford Heights Upgrader", scotford.ProjectName)
+        Assert.Equal("Boreal Crest Energy Corp. Scotford Heights Upgrader", scotford.ProjectName)
         Assert.True(scotford.FrothTreatment)
         Assert.Equal(ProjectRows(17).Select(Function(r) CType(r.Production, Decimal?)), scotford.ProductionData.OrderBy(Function(p) p.Year).Select(Function(p) p.ProductionValue))
         Assert.Null(none.ProjectId)
@@ -133,7 +133,7 @@ Public Class ProductionDatasetTests
 
         Assert.NotEmpty(licences)
         Assert.All(licences, Sub(l) Assert.Contains(l.Status, {"Active", "Approved"}))
-        Assert.Contains(licences, Function(l) l.LicenseNumber = "31003-00-00" AndAlso l.ProjectName = "Crest Lake Mine")
+        Assert.Contains(licences, Function(l) l.LicenseNumber = "31003-00-00" AndAlso l.ProjectName = "Ridge South Mine")
         Assert.DoesNotContain(licences, Function(l) l.ProjectName = "Muskeg Flats Mine")
     End Sub
 

@@ -98,34 +98,4 @@ Public Class StandInV4Tests
         Return DirectCast(controller.SpeciesDetails(), ViewResult)
     End Function
 
-    Private Class FakeHttpContext
-        Inherits HttpContextBase
-        Private ReadOnly _request As FakeRequest
-
-        Public Sub New(query As NameValueCollection)
-            _request = New FakeRequest(query)
-        End Sub
-
-        Public Overrides ReadOnly Property Request As HttpRequestBase
-            Get
-                Return _request
-            End Get
-        End Property
-    End Class
-
-    Private Class FakeRequest
-        Inherits HttpRequestBase
-        Private ReadOnly _query As NameValueCollection
-
-        Public Sub New(query As NameValueCollection)
-            _query = query
-        End Sub
-
-        Public Overrides ReadOnly Property QueryString As NameValueCollection
-            Get
-                Return _query
-            End Get
-        End Property
-    End Class
-
 End Class

@@ -22,7 +22,7 @@ Partial Public Class DataQueries
 
         Dim projects = From y As YearlySummaryByProject In
                         context.YearlySummariesByProject.Expand("Project").Expand("Project/Operators")
-                        Where If(y.FreshWaterUseIntensity, 0) > 0
+                        Where y.FreshWaterUseIntensity > 0
 
 
         Return projects.AsEnumerable.Select(Function(a) a.Project).Select(
@@ -42,7 +42,7 @@ Partial Public Class DataQueries
 
         Dim projects = From y As YearlySummaryByProject In
                        context.YearlySummariesByProject.Expand("Project").Expand("Project/Operators")
-                       Where (If(y.FreshWaterUse, 0) > 0 Or If(y.BrackishWaterUse, 0) > 0)
+                       Where (y.FreshWaterUse > 0 Or y.BrackishWaterUse > 0)
 
         Return projects.AsEnumerable.Select(Function(a) a.Project).Select(Function(p) New Objects.ConsolidatedProject With {
                                                                   .Id = p.ProjectId,

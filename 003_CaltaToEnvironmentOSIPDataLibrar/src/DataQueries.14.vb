@@ -10,8 +10,8 @@ Partial Public Class DataQueries
 
     Function GetProject(projectKey As Integer) As Project
         Dim ctx As New OilSands_Entities(_OilSandsProjectsService)
-        ' Returns Nothing when no project has this id.
-        Return (From p In ctx.Projects
+        ' Returns Nothing when no project has this id. Its callers name it from its operators and phases.
+        Return (From p In ctx.Projects.Expand("Operators").Expand("Phases")
                 Where p.ProjectId = projectKey).FirstOrDefault
     End Function
 
@@ -44,7 +44,7 @@ Partial Public Class DataQueries
     Function GetProjectWithSummaries(projectKey As Integer) As Project
         Dim ctx As New OilSands_Entities(_OilSandsProjectsService)
         ' First throws when no project matches, unlike GetProject, which returns Nothing.
-        Return (From p In ctx.Projects.Expand("YearlySummary").Expand("Project")
+        Return (From p In ctx.Projects.Expand("YearlySummaries")
                 Where p.ProjectId = projectKey).ToList.First
     End Function
 
@@ -72,7 +72,7 @@ Partial Public Class DataQueries
 
     Function GetAllProjectsWithSummaries() As List(Of Project)
         Dim ctx As New OilSands_Entities(_OilSandsProjectsService)
-        Return (From p In ctx.Projects.Expand("YearlySummary")).ToList
+        Return (From p In ctx.Projects.Expand("YearlySummaries")).ToList
 
     End Function
 

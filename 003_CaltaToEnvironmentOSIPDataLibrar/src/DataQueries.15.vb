@@ -39,9 +39,9 @@ Partial Public Class DataQueries
     Public Function GetWaterUseIntensityByProjectId(ByVal projectId As Integer) As List(Of YearlyWaterUsedPerBarrelProduced)
         Dim _Service As New OilSands_Entities(_OilSandsProjectsService)
         ' Casting to IEnumerable makes the Where run in memory, so every yearly summary from
-        ' the service is downloaded and then filtered by plant plan key.
+        ' the service is downloaded and then filtered by project id.
         Dim result = (From yps In CType(_Service.YearlySummariesByProject, IEnumerable(Of YearlySummaryByProject))
-                                        Where yps.ProjectId = projectId
+                                        Where yps.ProjectId = projectId AndAlso yps.FreshWaterUseIntensity.HasValue
                                         Select New YearlyWaterUsedPerBarrelProduced With {.Year = yps.Year,
                                                                          .WaterUsedPerBarrelProduced = yps.FreshWaterUseIntensity.Value}).ToList
 
@@ -60,6 +60,25 @@ Partial Public Class DataQueries
         If _ServerCache("GetProjectList") IsNot Nothing Then
             ProjectList = _ServerCache("GetProjectList")
         Else
+            ' Every project with its operators, phases and the figures of its latest yearly summary
+            ' before this year (none for a project without summaries).
+            Dim ctx As New OilSands_Entities(_OilSandsProjectsService)
+            For Each p In ctx.Projects.Expand("Operators").Expand("Phases").Expand("YearlySummaries").ToList()
+                Dim s = p.YearlySummaries.Where(Function(y) y.Year < Now.Year).OrderByDescending(Function(y) y.Year).FirstOrDefault()
+                Dim info As New ProjectInformation With {.ID = p.ProjectId, .Name = p.Name, .Status = p.Status, .Latitude = p.Latitude, .Longitude = p.Longitude,
+                    .Operator = p.Operators.Select(Function(o) o.Name).Distinct().ConcatValues("/"),
+                    .Type = p.Phases.Select(Function(ph) ph.IndustryType).Distinct().ConcatValues(", "),
+                    .Includes = p.Phases.Select(Function(ph) ph.Name).ConcatValues(", "),
+                    .AdvancedTechnologies = p.Phases.Select(Function(ph) ph.AdvancedTechnology).Where(Function(t) Not String.IsNullOrEmpty(t)).Distinct().ConcatValues(", ")}
+                If s IsNot Nothing Then
+                    info.TotalProduction = s.Production
+                    info.TotalWaterUsed = If(s.FreshWaterUse, 0) + If(s.BrackishWaterUse, 0)
+                    info.WaterUsedPerBarrel = If(s.TotalWaterUseIntensity, 0)
+                    info.TotalGHGEmissions = If(s.TotalGHGEmissions, 0)
+                    info.EmissionsPerBarrel = If(s.Emissionsintensity, 0)
+                End If
+                ProjectList.Add(info)
+            Next
 
             If _ServerCache("GetProjectList") Is Nothing Then
 

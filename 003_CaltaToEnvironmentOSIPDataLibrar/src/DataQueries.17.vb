@@ -35,9 +35,9 @@ Partial Public Class DataQueries
         Dim thisYear As Integer = Now.Year
         Dim u As String = projectKeys.GetOrString("ProjectId")
         ' The filter is a string predicate parsed by System.Linq.Dynamic and sent with the service
-        ' query.
-        Dim oo = From s In oilSandsContext.YearlySummariesByProject.Where(u)
-        Dim h As List(Of OperatorWaterUse) = (From s In oo
+        ' query; the year and the operator are taken in memory.
+        Dim oo = From s In oilSandsContext.YearlySummariesByProject.Expand("Project/Operators").Where(u)
+        Dim h As List(Of OperatorWaterUse) = (From s In oo.ToList()
                                               Where s.Year < thisYear
                                               Select New OperatorWaterUse With {
                                                   .BrackishWaterUse = s.BrackishWaterUse,

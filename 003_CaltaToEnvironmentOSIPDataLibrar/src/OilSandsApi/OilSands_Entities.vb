@@ -39,7 +39,8 @@ Namespace OilSandsApi
             ' or save can run. The two resolvers must stay inverses of each other, or entities
             ' sent and received would not map to the same class.
             Me.ResolveName = AddressOf Me.ResolveNameFromType
-            Me.ResolveType = AddressOf Me.ResolveTypeFromName
+            ' No ResolveType: each entity is read as the type its query or navigation expects, since
+            ' the yearly summaries (004's classes) carry 004's Project while Projects gives this one's.
         End Sub
 
         <Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Data.Services.Design", "1.0.0")> _

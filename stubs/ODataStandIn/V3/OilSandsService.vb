@@ -19,13 +19,14 @@ Public Class OilSandsService
         Dim lastYear = DateTime.Now.Year - 1
         ' A seed: ProjectId, first-yr Production (m3), yearly Growth, fresh and brackish water
         ' intensities (m3 water per m3 oil), GHG (tonnes per m3) and the SGER regime ("SGER", "SGRR" or none).
+        ' Water use is in m3, as production is (002 shows it divided by 1e6 as million m3).
         For Each seed As Dictionary(Of String, Object) In seeds
             Dim project = projects.Rows.First(Function(p) CInt(p.GetField("ProjectId")) = CInt(seed("ProjectId")))
             Dim industry = CStr(project.Type.Navigations("Phases").Resolve(project).First().GetField("IndustryType"))
             For yr = lastYear - 5 To lastYear
                 Dim volume = Math.Round(CDec(seed("Production")) * CDec(Math.Pow(1 + CDbl(seed("Growth")), yr - lastYear + 5)), 0)
-                Dim fresh = Math.Round(volume * CDec(seed("Fresh")) / 1000000D, 4)
-                Dim brackish = If(CDec(seed("Brackish")) > 0, CType(Math.Round(volume * CDec(seed("Brackish")) / 1000000D, 4), Decimal?), Nothing)
+                Dim fresh = Math.Round(volume * CDec(seed("Fresh")), 0)
+                Dim brackish = If(CDec(seed("Brackish")) > 0, CType(Math.Round(volume * CDec(seed("Brackish")), 0), Decimal?), Nothing)
                 Dim ghg = Math.Round(volume * CDec(seed("Ghg")), 0)
                 Dim row As New Dictionary(Of String, Object) From {
                     {"YearlySummaryId", byProject.Rows.Count + 1}, {"Year", yr}, {"ProjectId", project.GetField("ProjectId")},
@@ -98,9 +99,9 @@ Public Class OilSandsService
         Dim production = CDec(row("Production"))
         If production <= 0 Then Return
         Dim fresh = CType(row("FreshWaterUse"), Decimal?), brackish = CType(row("BrackishWaterUse"), Decimal?)
-        row("FreshWaterUseIntensity") = Math.Round(fresh.GetValueOrDefault() * 1000000D / production, 2)
-        If brackish.HasValue Then row("BrackishWaterUseIntensity") = Math.Round(brackish.Value * 1000000D / production, 2)
-        row("TotalWaterUseIntensity") = Math.Round((fresh.GetValueOrDefault() + brackish.GetValueOrDefault()) * 1000000D / production, 2)
+        row("FreshWaterUseIntensity") = Math.Round(fresh.GetValueOrDefault() / production, 2)
+        If brackish.HasValue Then row("BrackishWaterUseIntensity") = Math.Round(brackish.Value / production, 2)
+        row("TotalWaterUseIntensity") = Math.Round((fresh.GetValueOrDefault() + brackish.GetValueOrDefault()) / production, 2)
         If row("TotalGHGEmissions") IsNot Nothing Then row("Emissionsintensity") = Math.Round(CDec(row("TotalGHGEmissions")) / (production * 6.2898D), 4)
     End Sub
 End Class

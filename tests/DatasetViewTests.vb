@@ -1,0 +1,258 @@
+Imports System.Collections.Specialized
+Imports System.Web
+Imports System.Web.Mvc
+Imports System.Web.Routing
+Imports CaltaTo.Environment.OSIP.DataLibrary
+Imports CaltaTo.Environment.OSIP.DataLibrary.Controllers
+Imports CaltaTo.Environment.OSIP.DataLibrary.Models
+Imports CaltaTo.Environment.OSIP.DataLibrary.Models.ProviderObjects
+
+' The dataset views of 001 on the air quality archive datasets: DatasetController over the metadata
+' database stand-in (views of stubs/data/metadata-seed.sql and metadata-views-aq.sql), the view
+' mappings of 001's ViewToProviderMapping.xml and the /aqarchive stand-in of the running stand-in server.
+Public Class DatasetViewTests
+
+    Private Shared TestConfigSystem As Object
+
+    ''' <summary>A DatasetController with the request query string given and the application's provider mappings.</summary>
+    Private Shared Function NewController(Optional query As String = "") As DatasetController
+        ' As in MetadataTests: Mono's HttpRuntime (the controller takes HttpContext.Current.Cache) is
+        ' given the test folder as its application, and the test run's configuration system is put back.
+        AppDomain.CurrentDomain.SetData(".appPath", AppDomain.CurrentDomain.BaseDirectory)
+        AppDomain.CurrentDomain.SetData(".appVPath", "/")
+        Dim configSystem = GetType(System.Configuration.ConfigurationManager).GetField("configSystem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+        If TestConfigSystem Is Nothing Then TestConfigSystem = configSystem.GetValue(Nothing)
+        HttpContext.Current = New HttpContext(New HttpRequest("", "http://127.0.0.1/", ""), New HttpResponse(New IO.StringWriter()))
+        configSystem.SetValue(Nothing, TestConfigSystem)
+
+        ' The mappings as MvcApplication.Application_Start loads them.
+        Dim mappings As New Dictionary(Of String, String)
+        For Each el In XDocument.Load(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../001_CaltaToEnvironmentOSIPDataLibrar/src/ViewToProviderMapping.xml")).Descendants("Mapping")
+            mappings.Add(el.@View, el.@ProviderType)
+        Next
+
+        Dim result As New DatasetController
+        Dim routeData As New RouteData
+        routeData.Values("controller") = "Dataset"
+        result.ControllerContext = New ControllerContext(New FakeHttpContext(HttpUtility.ParseQueryString(query), mappings), routeData, result)
+        Return result
+    End Function
+
+    Private Shared Function Input(viewId As Integer, ParamArray pairs() As String) As ChartInput
+        Dim result As New ChartInput With {.ChartViewID = viewId}
+        For i = 0 To pairs.Length - 1 Step 2
+            result.Parameters.Add(New Parameter(pairs(i), pairs(i + 1)))
+        Next
+        Return result
+    End Function
+
+    <Fact>
+    Public Sub ChartShowsTheMonthlyIndexOfTheConfiguredStation()
+        Dim result = NewController().Chart(1)
+
+        Assert.Equal("Charts/AQIAggregateStationHistory", result.ViewName)
+        Dim history = DirectCast(DirectCast(result.ViewData.Model, ChartModel).Data, AQIStationHistory)
+        Assert.Equal("Fort McKay", history.Station.Name)
+        Assert.Equal(AggregationType.MonthlyAverage, history.Aggregation)
+        Assert.InRange(history.Measurements.Count, 24, 25)
+    End Sub
+
+    <Fact>
+    Public Sub RefreshChartDrawsTheChosenPollutantsOfOneStationBetweenTheDates()
+        Dim start = Today.AddDays(-10)
+
+        Dim result = NewController().RefreshChart(Input(1001, "StationID", "1", "PollutantID", "NO2", "PollutantID", "O3",
+                                                     "StartDate", start.ToString("yyyy-MM-dd"), "EndDate", Today.ToString("yyyy-MM-dd")))
+
+        Assert.Equal("Charts/PollutantTrendBarGraph", result.ViewName)
+        Dim trend = DirectCast(DirectCast(result.ViewData.Model, ChartModel).Data, PollutantTrend)
+        Assert.False(trend.MultipleStations)
+        Assert.Equal("Nitrogen Dioxide (ppb)|Ozone (ppb)", String.Join("|", trend.Measurements.Select(Function(m) m.ParameterWithUnit).Distinct().OrderBy(Function(p) p)))
+        Assert.Equal(80, trend.Measurements.Count)   ' four readings a day of each, for the ten days before today
+        Assert.True(trend.Measurements.All(Function(m) m.Station = "Fort McKay" AndAlso m.ReadingDateTime >= start AndAlso m.ReadingDateTime <= Today))
+    End Sub
+
+    <Theory>
+    <InlineData("StationID=1,PollutantID=A,PollutantID=B,PollutantID=C,PollutantID=D,PollutantID=E,PollutantID=F", "Cannot specify more than 5 pollutants")>
+    <InlineData("StationID=1,StationID=2,PollutantID=NO2,PollutantID=O3", "You must specify either 1 station and up to 5 pollutants, or 1 pollutant and up to 5 stations")>
+    <InlineData("StationID=1,PollutantID=NO2,StartDate=2020-01-01", "Start date and end date cannot be more than 180 days apart")>
+    <InlineData("", "")>
+    Public Sub RefreshChartGivesTheValidatorsMessageInTheErrorPartial(form As String, message As String)
+        Dim pairs = form.Split({","c}, StringSplitOptions.RemoveEmptyEntries).SelectMany(Function(p) p.Split("="c)).ToArray()
+
+        Dim result = NewController().RefreshChart(Input(1001, pairs))
+
+        Assert.Equal("Error", result.ViewName)
+        Assert.Equal(message, result.ViewData.Model)
+    End Sub
+
+    <Fact>
+    Public Sub ChartByIdShowsTheChartPage()
+        Dim result = DirectCast(NewController().ChartById(1), ViewResult)
+
+        Assert.Equal("ChartPage", result.ViewName)
+        Assert.Equal("Charts/AQIAggregateStationHistory", DirectCast(result.ViewData.Model, ChartModel).ViewName)
+    End Sub
+
+    <Theory>
+    <InlineData("C1", "CasaStationID=2&StartDate={0}", "ChartPage Chart Athabasca Valley DailyAverage")>
+    <InlineData("C1", "", "ErrorSimple Chart No CASA Station Id specified")>
+    <InlineData("ZZ9", "", "ChartNotFound Chart")>
+    Public Sub ChartByNumberTakesItsFiltersFromTheAddress(number As String, query As String, expected As String)
+        Dim result = DirectCast(NewController(("number=" & number & "&" & String.Format(query, Today.AddDays(-30).ToString("yyyy-MM-dd"))).TrimEnd("&"c)).ChartByNumber(number), ViewResult)
+
+        Dim described = result.ViewName & " " & result.MasterName
+        If TypeOf result.ViewData.Model Is String Then described &= " " & CStr(result.ViewData.Model)
+        If TypeOf result.ViewData.Model Is ChartModel Then
+            Dim history = DirectCast(DirectCast(result.ViewData.Model, ChartModel).Data, AQIStationHistory)
+            described &= " " & history.Station.Name & " " & history.Aggregation.ToString()
+            Assert.Equal(30, history.Measurements.Count)   ' the daily averages from the start date to yesterday
+        End If
+        Assert.Equal(expected, described)
+    End Sub
+
+    <Fact>
+    Public Sub GridPagesTheIndexReadings()
+        Dim pages = {1, 2}.Select(Function(p) NewController().Grid(New GridInput With {.GridViewID = 2, .Page = p})).ToList()
+
+        Assert.Equal("Grids/AQIStationHistory", pages(1).ViewName)
+        Dim models = pages.Select(Function(r) DirectCast(r.ViewData.Model, GridModel)).ToList()
+        Assert.Equal(2, models(1).Page)
+        Dim histories = models.Select(Function(m) DirectCast(m.Data, AQIStationHistory)).ToList()
+        Assert.Equal(15, histories(1).Measurements.Count)
+        Assert.InRange(histories(1).TotalCount, 365 * 2 * 4, 366 * 2 * 4)   ' four readings a day for two years
+        Assert.True(histories(0).Measurements.Last().ReadingDateTime < histories(1).Measurements.First().ReadingDateTime)
+    End Sub
+
+    <Theory>
+    <InlineData("G1", "CasaStationID=1&Page=3", "GridPage 3 15")>
+    <InlineData("AQG1", "StationID=1&PollutantID=SO2&PeriodID=24HR", "GridPage 1 Fort McKay Sulphur Dioxide 24 Hour")>
+    <InlineData("G1", "", "ErrorSimple Empty No CASA Station Id specified")>
+    <InlineData("G99", "", "GridNotFound")>
+    Public Sub GridByNumberTakesItsFiltersAndPageFromTheAddress(number As String, query As String, expected As String)
+        Dim result = DirectCast(NewController(("number=" & number & "&" & query).TrimEnd("&"c)).GridByNumber(number), ViewResult)
+
+        Dim described = (result.ViewName & " " & result.MasterName).Trim()
+        If TypeOf result.ViewData.Model Is String Then described &= " " & CStr(result.ViewData.Model)
+        If TypeOf result.ViewData.Model Is GridModel Then
+            Dim model = DirectCast(result.ViewData.Model, GridModel)
+            Assert.Null(model.Parameters.GetParameter("Page"))
+            described &= " " & model.Page
+            If TypeOf model.Data Is AQIStationHistory Then described &= " " & DirectCast(model.Data, AQIStationHistory).Measurements.Count
+            If TypeOf model.Data Is ExceedanceSummary Then
+                Dim e = DirectCast(model.Data, ExceedanceSummary).Exceedances.Single()
+                described &= " " & e.Station & " " & e.Pollutant & " " & e.Period
+            End If
+        End If
+        Assert.Equal(expected, described)
+    End Sub
+
+    <Fact>
+    Public Sub GridCountsTheExceedancesOfTheConfiguredChoices()
+        Dim result = NewController().Grid(New GridInput With {.GridViewID = 1004})
+
+        Assert.Equal("Grids/Exceedances", result.ViewName)
+        Dim counts = DirectCast(DirectCast(result.ViewData.Model, GridModel).Data, ExceedanceSummary).Exceedances
+        Assert.Equal("Fort McKay Nitrogen Dioxide 1 Hour|Fort McKay Sulphur Dioxide 1 Hour", String.Join("|", counts.Select(Function(c) c.Station & " " & c.Pollutant & " " & c.Period)))
+        Assert.True(counts.All(Function(c) c.Count > 0))
+    End Sub
+
+    <Fact>
+    Public Sub FormFilterOffersTheChoicesAndMarksTheConfiguredOnes()
+        Dim result = NewController().FormFilter(1003)
+
+        Assert.Equal("FormFilters/ExceedancesFilter", result.ViewName)
+        Dim filter = DirectCast(DirectCast(result.ViewData.Model, ViewModel).Data, ExceedancesPollutantsStationsFilter)
+        Assert.Equal("1HR,24HR", String.Join(",", filter.CollectionPeriods.Select(Function(p) p.Id)))
+        Assert.Equal("NO2,SO2", String.Join(",", filter.SelectedPollutants))
+        Assert.Equal({1}, filter.SelectedStations)
+        Assert.Equal({"1HR"}, filter.SelectedPeriods)
+    End Sub
+
+    <Fact>
+    Public Sub ODataLinksGiveTheArchiveFeedOfAFormFilterViewOnly()
+        Dim result = NewController().ODataLinks(1000)
+
+        Assert.Equal("ODataLinks\ODataLinks", result.ViewName)
+        Assert.Equal("http://127.0.0.1:8100/aqarchive", DirectCast(DirectCast(result.ViewData.Model, ViewModel).ODataURL, ODataLinks).ODataLink.First())
+        Assert.Equal("View returned is of type CHART. Expected view of type FORMFILTER.", Assert.Throws(Of Exception)(Sub() NewController().ODataLinks(1001)).Message)
+    End Sub
+
+    <Fact>
+    Public Sub ODataLinksChartRendersTheLinksPartialOfAChartView()
+        Dim result = NewController().ODataLinksChart(Input(1))
+
+        Assert.Equal("ODataLinks\ODataLinks", result.ViewName)
+        Assert.Null(DirectCast(result.ViewData.Model, ViewModel).ODataURL)
+        Assert.Equal("Error", NewController().ODataLinksChart(Input(1002, "StationID", "1")).ViewName)
+    End Sub
+
+    <Fact>
+    Public Sub DetailsShowsTheViewsOfThePollutantTrendDataset()
+        Dim result = DirectCast(NewController().Details(1000), ViewResult)
+
+        Dim dataset = DirectCast(result.ViewData.Model, DatasetDetailsModel).Dataset
+        Assert.Equal("Air Pollutant Trends", dataset.TITLE)
+        Assert.Equal("AQ1,AQ2", String.Join(",", dataset.ChartViews.Select(Function(v) v.View.Number)))
+        Assert.Equal("PollutantsStationsFilter", dataset.FormFilterView.View.ControlName)
+        Assert.Null(dataset.GridDisplayView)
+    End Sub
+
+    Private Class FakeHttpContext
+        Inherits HttpContextBase
+        Private ReadOnly _request As FakeRequest
+        Private ReadOnly _application As New FakeApplication
+        Private ReadOnly _items As New Hashtable
+        Public Sub New(query As NameValueCollection, mappings As Dictionary(Of String, String))
+            _request = New FakeRequest(query)
+            _application("ProviderMappings") = mappings
+        End Sub
+        Public Overrides ReadOnly Property Request As HttpRequestBase
+            Get
+                Return _request
+            End Get
+        End Property
+        Public Overrides ReadOnly Property Application As HttpApplicationStateBase
+            Get
+                Return _application
+            End Get
+        End Property
+        Public Overrides ReadOnly Property Items As IDictionary
+            Get
+                Return _items
+            End Get
+        End Property
+    End Class
+
+    Private Class FakeApplication
+        Inherits HttpApplicationStateBase
+        Private ReadOnly _values As New Dictionary(Of String, Object)
+        Default Public Overrides Property Item(name As String) As Object
+            Get
+                Return _values(name)
+            End Get
+            Set(value As Object)
+                _values(name) = value
+            End Set
+        End Property
+    End Class
+
+    Private Class FakeRequest
+        Inherits HttpRequestBase
+        Private ReadOnly _query As NameValueCollection
+        Public Sub New(query As NameValueCollection)
+            _query = query
+        End Sub
+        Public Overrides ReadOnly Property QueryString As NameValueCollection
+            Get
+                Return _query
+            End Get
+        End Property
+        Public Overrides ReadOnly Property Form As NameValueCollection
+            Get
+                Return New NameValueCollection
+            End Get
+        End Property
+    End Class
+
+End Class
