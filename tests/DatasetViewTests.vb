@@ -34,7 +34,9 @@ Public Class DatasetViewTests
         Dim result As New DatasetController
         Dim routeData As New RouteData
         routeData.Values("controller") = "Dataset"
-        result.ControllerContext = New ControllerContext(New FakeHttpContext(HttpUtility.ParseQueryString(query), mappings), routeData, result)
+        Dim context As New FakeHttpContext(HttpUtility.ParseQueryString(query))
+        context.Application("ProviderMappings") = mappings
+        result.ControllerContext = New ControllerContext(context, routeData, result)
         Return result
     End Function
 
@@ -197,62 +199,5 @@ Public Class DatasetViewTests
         Assert.Equal("PollutantsStationsFilter", dataset.FormFilterView.View.ControlName)
         Assert.Null(dataset.GridDisplayView)
     End Sub
-
-    Private Class FakeHttpContext
-        Inherits HttpContextBase
-        Private ReadOnly _request As FakeRequest
-        Private ReadOnly _application As New FakeApplication
-        Private ReadOnly _items As New Hashtable
-        Public Sub New(query As NameValueCollection, mappings As Dictionary(Of String, String))
-            _request = New FakeRequest(query)
-            _application("ProviderMappings") = mappings
-        End Sub
-        Public Overrides ReadOnly Property Request As HttpRequestBase
-            Get
-                Return _request
-            End Get
-        End Property
-        Public Overrides ReadOnly Property Application As HttpApplicationStateBase
-            Get
-                Return _application
-            End Get
-        End Property
-        Public Overrides ReadOnly Property Items As IDictionary
-            Get
-                Return _items
-            End Get
-        End Property
-    End Class
-
-    Private Class FakeApplication
-        Inherits HttpApplicationStateBase
-        Private ReadOnly _values As New Dictionary(Of String, Object)
-        Default Public Overrides Property Item(name As String) As Object
-            Get
-                Return _values(name)
-            End Get
-            Set(value As Object)
-                _values(name) = value
-            End Set
-        End Property
-    End Class
-
-    Private Class FakeRequest
-        Inherits HttpRequestBase
-        Private ReadOnly _query As NameValueCollection
-        Public Sub New(query As NameValueCollection)
-            _query = query
-        End Sub
-        Public Overrides ReadOnly Property QueryString As NameValueCollection
-            Get
-                Return _query
-            End Get
-        End Property
-        Public Overrides ReadOnly Property Form As NameValueCollection
-            Get
-                Return New NameValueCollection
-            End Get
-        End Property
-    End Class
 
 End Class

@@ -38,7 +38,7 @@ Public Class WaterDatasetTests
         Dim mappings = XDocument.Load("../../../../001_CaltaToEnvironmentOSIPDataLibrar/src/ViewToProviderMapping.xml").Root.Elements("Mapping").ToDictionary(Function(m) m.@View, Function(m) m.@ProviderType)
         Dim views = New MetadataDataContext().DatasetViews.Where(Function(dv) dv.DatasetID >= 4 AndAlso dv.DatasetID <= 11).ToList()
 
-        Assert.Equal(16, views.Count)
+        Assert.Equal(18, views.Count)
         For Each dv In views
             Dim name = New ViewModel With {.DatasetView = dv}.ViewName
             Dim provider = DirectCast(Activator.CreateInstance(GetType(IDataProvider).Assembly.GetType(mappings(name), True)), IDataProvider)

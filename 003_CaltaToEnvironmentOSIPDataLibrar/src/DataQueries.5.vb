@@ -34,7 +34,7 @@ Partial Public Class DataQueries
     Public Function GetSGERTotals() As List(Of YearlySummary)
         Dim srv As New OilSands_Entities(_OilSandsProjectsService)
 
-        Dim tmp As List(Of YearlySummary) = (From ys In srv.YearlySummaries Where If(ys.TotalGHGEmissions, 0) > 0).ToList
+        Dim tmp As List(Of YearlySummary) = (From ys In srv.YearlySummaries Where ys.TotalGHGEmissions > 0).ToList
         ' Repeats the emissions test in memory and adds the compliance-or-EPC condition.
         Dim dataVal As List(Of YearlySummary) = (From ys In tmp Where If(ys.TotalGHGEmissions, 0) > 0 And (ys.TotalCompliance IsNot Nothing Or If(ys.EPCsGenerated, 0) > 0)).Distinct.ToList
 
@@ -76,7 +76,7 @@ Partial Public Class DataQueries
         Dim srv As New OilSands_Entities(_OilSandsProjectsService)
 
         ' Only positive intensities are kept, each scaled by 1000, e.g. 0.065 becomes 65.
-        Return (From ys In srv.YearlySummariesByProject.Expand("Projects") Where ys.ProjectId = projectKey AndAlso ys.Emissionsintensity > 0 _
+        Return (From ys In srv.YearlySummariesByProject.Expand("Project") Where ys.ProjectId = projectKey AndAlso ys.Emissionsintensity > 0 _
                 Select New EmissionIntensity With {.Intensity = (ys.Emissionsintensity * 1000), .Year = ys.Year}).ToList
     End Function
 

@@ -9,7 +9,7 @@ Partial Public Class DataQueries
 
         Dim service = New SpecGasEntities(_SpecifiedGasService)
         Dim projectService = New OilSands_Entities(_OilSandsProjectsService)
-        Dim projectQuery = projectService.Projects.Expand("Project/Operators").Expand("Phases").Expand("Phases/SGERIDs").Expand("Phases/SGRRIDs")
+        Dim projectQuery = projectService.Projects.Expand("Operators").Expand("Phases").Expand("Phases/SGERIDs").Expand("Phases/SGRRIDs")
         Dim filteredList = projectQuery.Where(Function(p) p.ProjectId = projectKey)
         Dim sgerids As New List(Of String)
         Dim sgrrids As New List(Of String)
@@ -22,8 +22,8 @@ Partial Public Class DataQueries
         For Each sgrrid In proj.Phases.SelectMany(Function(dl) dl.SGRRIDs)
             If Not sgrrids.Contains(sgrrid.ReferenceValue) Then sgrrids.Add(sgrrid.ReferenceValue)
         Next
-        Dim sgerl = sgerids.GetOrString("SGERID")
-        Dim sgrrl = sgrrids.GetOrString("SGRRID")
+        Dim sgerl = If(sgerids.Count > 0, sgerids.GetOrString("SGERID"), "1 = 0")
+        Dim sgrrl = If(sgrrids.Count > 0, sgrrids.GetOrString("SGRRID"), "1 = 0")
         Dim sgcoll = sgerl & " or " & sgrrl
         ' Both ID lists are joined into one dynamic filter, so facilities matching either kind of
         ' ID come back in a single request.

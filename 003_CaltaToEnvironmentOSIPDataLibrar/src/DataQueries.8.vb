@@ -22,7 +22,7 @@ Partial Public Class DataQueries
     Dim specGasContext As New SpecGas.SpecGasEntities(_SpecifiedGasService)
     Dim oilSandsContext As New OilSandsApi.OilSands_Entities(_OilSandsProjectsService)
     ' Phases and their id links must be expanded here, or the loops below find nothing.
-    Dim projects = oilSandsContext.Projects.Expand("Project/Operators").Expand("Phases").Expand("Phases/SGERIDs").Expand("Phases/SGRRIDs")
+    Dim projects = oilSandsContext.Projects.Expand("Operators").Expand("Phases").Expand("Phases/SGERIDs").Expand("Phases/SGRRIDs")
 
     Dim query As IQueryable(Of OilSandsApi.Project) = From p In projects Where p.ProjectId = projectId
     Dim sgerIds As New List(Of String)
@@ -45,8 +45,8 @@ Partial Public Class DataQueries
     Next
 
     Dim companyName As String = Extensions.ConcatValues(operatorNames.Distinct(), "/")
-    Dim sgerFilter As String = Extensions.GetOrString(sgerIds, "SGERID")
-    Dim sgrrFilter As String = Extensions.GetOrString(sgrrIds, "SGRRID")
+    Dim sgerFilter As String = If(sgerIds.Count > 0, Extensions.GetOrString(sgerIds, "SGERID"), "1 = 0")
+    Dim sgrrFilter As String = If(sgrrIds.Count > 0, Extensions.GetOrString(sgrrIds, "SGRRID"), "1 = 0")
     Dim filter As String = sgerFilter & " or " & sgrrFilter
 
     Dim facilities As IQueryable(Of SpecGas.Facility) = specGasContext.Facilities.Expand("PollutantSummaries").Where(filter)

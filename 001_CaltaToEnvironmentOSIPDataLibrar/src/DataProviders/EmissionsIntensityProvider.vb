@@ -22,6 +22,7 @@ Namespace DataProviders
       If projectName IsNot Nothing Then
         'see if we can get the project ID with project name
         Dim projectIdFromName As Integer = CInt(projectName.Value)
+        Return GetData(New List(Of Models.Parameter) From {New Models.Parameter With {.Name = "ProjectId", .Value = CStr(projectIdFromName)}})
       Else
         Dim qid As Integer = 0
         ' With neither Project nor ProjectId given, the first project reporting to SGER is used;

@@ -17,6 +17,7 @@ Public Class SGERComplianceProvider
 
         If (projectParameter IsNot Nothing) Then
             Dim project As Integer = projectParameter.Value
+            Return GetData(New List(Of Parameter) From {New Parameter With {.Name = "ProjectId", .Value = CStr(project)}})
         Else
             Dim projectid As Integer = 0
 

@@ -1,0 +1,43 @@
+<%@ Control Language="VB" Inherits="System.Web.Mvc.ViewUserControl(Of CaltaTo.Environment.OSIP.DataLibrary.Models.ChartModel)" %>
+<%@ Import Namespace="System.Web.UI.DataVisualization.Charting" %>
+<%-- SGER compliance of all oil sands projects together (List(Of YearlySummary), in year order):
+     the means of compliance stacked, against the reductions required. --%>
+<% Dim totals As List(Of ixdelia.osip.data.OilSandsApi.YearlySummary) = Model.Data
+   If totals.Count = 0 Then %>
+<p class="noData">No SGER compliance reported.</p>
+<% Else
+       Dim chart As New Chart()
+       chart.Width = System.Web.UI.WebControls.Unit.Pixel(720)
+       chart.Height = System.Web.UI.WebControls.Unit.Pixel(360)
+       chart.Titles.Add(Model.DatasetView.View.Name)
+       chart.Titles.Add("All oil sands projects reporting to SGER, tonnes CO2 equivalent")
+       Dim area As ChartArea = chart.ChartAreas.Add("Years")
+       area.AxisY.Title = "Tonnes CO2e"
+       Dim legend As Legend = chart.Legends.Add("Legend")
+       legend.Docking = Docking.Bottom
+       Dim names As String() = {"Emission reductions", "Cogeneration credits", "Emission performance credits", "Offsets", "Fund credits"}
+       Dim means As New List(Of Series)
+       For i As Integer = 0 To names.Length - 1
+           Dim s As Series = chart.Series.Add(names(i))
+           s.ChartType = SeriesChartType.StackedColumn
+           s.Color = Model.Colors(i)
+           s.ToolTip = "#SERIESNAME, #AXISLABEL: #VALY{N0} t"
+           means.Add(s)
+       Next
+       Dim required As Series = chart.Series.Add("Reductions required")
+       required.ChartType = SeriesChartType.Line
+       required.Color = Model.Colors(5)
+       required.BorderWidth = 2
+       required.ToolTip = "#SERIESNAME, #AXISLABEL: #VALY{N0} t"
+       For Each y As ixdelia.osip.data.OilSandsApi.YearlySummary In totals
+           Dim label As String = y.Year.ToString()
+           means(0).Points.AddXY(label, If(y.EmissionsNetCompliance, 0D))
+           means(1).Points.AddXY(label, If(y.CogenEfficiencyCredit, 0D))
+           means(2).Points.AddXY(label, If(y.EPCsRetired, 0))
+           means(3).Points.AddXY(label, If(y.OffsetsSubmitted, 0))
+           means(4).Points.AddXY(label, If(y.FundCreditsPurchased, 0))
+           required.Points.AddXY(label, y.CreditsRequired)
+       Next
+       Model.FormatChart(chart) %>
+<%= chart.ToHtml() %>
+<% End If %>
