@@ -19,10 +19,10 @@ Public Class AirWaterQuantityTests
     Public Sub ArchiveStationNameAndAllIdNamesInNameOrder()
         Dim controller As New AirQualityArchiveController()
 
-        Assert.Equal("Fort McKay", controller.GetStationName(1).Data)
+        Assert.Equal("Fort McKay", controller.GetStationName(1071).Data)
         Dim names = DirectCast(controller.GetAllStationIdNames().Data, List(Of Object))
         Assert.Equal({"Athabasca Valley", "Fort Chipewyan", "Fort McKay", "Mannix"}, names.Select(Function(n) CStr(n.Name)))
-        Assert.Equal(3, CInt(names(1).Id))
+        Assert.Equal(1070, CInt(names(1).Id))
     End Sub
 
     <Fact>
@@ -74,7 +74,7 @@ Public Class AirWaterQuantityTests
 
     <Fact>
     Public Sub ChemicalMeasurementsAreTheStationsLatestCurrentReadingsWithoutTheAQI()
-        Dim view = DirectCast(New AirQualityLBController().ChemicalMeasurements("lightbox.css", "Fort McKay", "current", 1), ViewResult)
+        Dim view = DirectCast(New AirQualityLBController().ChemicalMeasurements("lightbox.css", "Fort McKay", "current", 1071), ViewResult)
         Dim model = DirectCast(view.Model, ChemicalMeasurementModel)
 
         Assert.Equal("current", view.ViewData("type"))
@@ -89,7 +89,7 @@ Public Class AirWaterQuantityTests
 
     <Fact>
     Public Sub ChemicalMeasurementsFallBackToTheArchiveWhenTheStationHasNoCurrentReadings()
-        Dim view = DirectCast(New AirQualityLBController().ChemicalMeasurements("lightbox.css", "Anzac", "current", 3), ViewResult)
+        Dim view = DirectCast(New AirQualityLBController().ChemicalMeasurements("lightbox.css", "Anzac", "current", 1070), ViewResult)
         Dim model = DirectCast(view.Model, ChemicalMeasurementModel)
 
         Assert.Equal("Archive", view.ViewData("type"))

@@ -63,7 +63,7 @@ Public Class DatasetViewTests
     Public Sub RefreshChartDrawsTheChosenPollutantsOfOneStationBetweenTheDates()
         Dim start = Today.AddDays(-10)
 
-        Dim result = NewController().RefreshChart(Input(1001, "StationID", "1", "PollutantID", "NO2", "PollutantID", "O3",
+        Dim result = NewController().RefreshChart(Input(1001, "StationID", "1071", "PollutantID", "42602", "PollutantID", "44201",
                                                      "StartDate", start.ToString("yyyy-MM-dd"), "EndDate", Today.ToString("yyyy-MM-dd")))
 
         Assert.Equal("Charts/PollutantTrendBarGraph", result.ViewName)
@@ -75,9 +75,9 @@ Public Class DatasetViewTests
     End Sub
 
     <Theory>
-    <InlineData("StationID=1,PollutantID=A,PollutantID=B,PollutantID=C,PollutantID=D,PollutantID=E,PollutantID=F", "Cannot specify more than 5 pollutants")>
-    <InlineData("StationID=1,StationID=2,PollutantID=NO2,PollutantID=O3", "You must specify either 1 station and up to 5 pollutants, or 1 pollutant and up to 5 stations")>
-    <InlineData("StationID=1,PollutantID=NO2,StartDate=2020-01-01", "Start date and end date cannot be more than 180 days apart")>
+    <InlineData("StationID=1071,PollutantID=A,PollutantID=B,PollutantID=C,PollutantID=D,PollutantID=E,PollutantID=F", "Cannot specify more than 5 pollutants")>
+    <InlineData("StationID=1071,StationID=1065,PollutantID=42602,PollutantID=44201", "You must specify either 1 station and up to 5 pollutants, or 1 pollutant and up to 5 stations")>
+    <InlineData("StationID=1071,PollutantID=42602,StartDate=2020-01-01", "Start date and end date cannot be more than 180 days apart")>
     <InlineData("", "")>
     Public Sub RefreshChartGivesTheValidatorsMessageInTheErrorPartial(form As String, message As String)
         Dim pairs = form.Split({","c}, StringSplitOptions.RemoveEmptyEntries).SelectMany(Function(p) p.Split("="c)).ToArray()
@@ -97,7 +97,7 @@ Public Class DatasetViewTests
     End Sub
 
     <Theory>
-    <InlineData("C1", "CasaStationID=2&StartDate={0}", "ChartPage Chart Athabasca Valley DailyAverage")>
+    <InlineData("C1", "CasaStationID=1065&StartDate={0}", "ChartPage Chart Athabasca Valley DailyAverage")>
     <InlineData("C1", "", "ErrorSimple Chart No CASA Station Id specified")>
     <InlineData("ZZ9", "", "ChartNotFound Chart")>
     Public Sub ChartByNumberTakesItsFiltersFromTheAddress(number As String, query As String, expected As String)
@@ -127,8 +127,8 @@ Public Class DatasetViewTests
     End Sub
 
     <Theory>
-    <InlineData("G1", "CasaStationID=1&Page=3", "GridPage 3 15")>
-    <InlineData("AQG1", "StationID=1&PollutantID=SO2&PeriodID=24HR", "GridPage 1 Fort McKay Sulphur Dioxide 24 Hour")>
+    <InlineData("G1", "CasaStationID=1071&Page=3", "GridPage 3 15")>
+    <InlineData("AQG1", "StationID=1071&PollutantID=42401&PeriodID=24HR", "GridPage 1 Fort McKay Sulphur Dioxide 24 Hour")>
     <InlineData("G1", "", "ErrorSimple Empty No CASA Station Id specified")>
     <InlineData("G99", "", "GridNotFound")>
     Public Sub GridByNumberTakesItsFiltersAndPageFromTheAddress(number As String, query As String, expected As String)
@@ -166,8 +166,8 @@ Public Class DatasetViewTests
         Assert.Equal("FormFilters/ExceedancesFilter", result.ViewName)
         Dim filter = DirectCast(DirectCast(result.ViewData.Model, ViewModel).Data, ExceedancesPollutantsStationsFilter)
         Assert.Equal("1HR,24HR", String.Join(",", filter.CollectionPeriods.Select(Function(p) p.Id)))
-        Assert.Equal("NO2,SO2", String.Join(",", filter.SelectedPollutants))
-        Assert.Equal({1}, filter.SelectedStations)
+        Assert.Equal("42602,42401", String.Join(",", filter.SelectedPollutants))
+        Assert.Equal({1071}, filter.SelectedStations)
         Assert.Equal({"1HR"}, filter.SelectedPeriods)
     End Sub
 
@@ -186,7 +186,7 @@ Public Class DatasetViewTests
 
         Assert.Equal("ODataLinks\ODataLinks", result.ViewName)
         Assert.Null(DirectCast(result.ViewData.Model, ViewModel).ODataURL)
-        Assert.Equal("Error", NewController().ODataLinksChart(Input(1002, "StationID", "1")).ViewName)
+        Assert.Equal("Error", NewController().ODataLinksChart(Input(1002, "StationID", "1071")).ViewName)
     End Sub
 
     <Fact>

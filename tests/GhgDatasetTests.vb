@@ -98,6 +98,11 @@ Public Class GhgDatasetTests
         Dim rows = ProjectRows(1)
         Assert.Equal(rows.Select(Function(r) r.Year), history.YearlyValues.Select(Function(h) h.Year))
         Assert.Equal(rows.Select(Function(r) r.GHGFromProduction), history.YearlyValues.Select(Function(h) h.SGERProduction))
+
+        ' Leismer Creek SAGD reports under SGRR: its totals without a split.
+        Dim sgrr = DirectCast(New GHGEmissionsHistoryProvider().GetData(Params("ProjectId", "7")), GHGEmissionHistorySummary)
+        Assert.Equal(ProjectRows(7).Select(Function(r) r.TotalGHGEmissions), sgrr.YearlyValues.Select(Function(h) h.SGRRTotal))
+        Assert.All(sgrr.YearlyValues, Sub(h) Assert.Null(h.SGERTotal))
     End Sub
 
     <Fact>

@@ -126,7 +126,7 @@ Public Class MetadataTests
         Dim dataset = DirectCast(result.ViewData.Model, DatasetDetailsModel).Dataset
         Assert.Equal("Air Quality Index - Fort McKay", dataset.TITLE)
         Assert.Equal("C1", dataset.ChartViews.Single().View.Number)
-        Assert.Equal("CasaStationID=1", dataset.GridDisplayView.ViewFilters.Select(Function(f) f.Field & "=" & f.Value).Single())
+        Assert.Equal("CasaStationID=1071", dataset.GridDisplayView.ViewFilters.Select(Function(f) f.Field & "=" & f.Value).Single())
         Assert.Equal(2, dataset.DatasetLinks.Count)
         Assert.Equal(2, dataset.RelatedDatasets.Count)
         Assert.Equal(True, result.ViewData("IS_RELATED_LINKS_VISIBLE"))
@@ -143,7 +143,7 @@ Public Class MetadataTests
     <InlineData("Number=S1", "route Details Dataset 15")>
     <InlineData("number=S1", "redirect /Dataset/Details/15?number=S1")>
     <InlineData("number=A3", "view Listing 1,2,3")>
-    <InlineData("number=A3&CasaStationID=2", "redirect /Dataset/Details/2?number=A3&CasaStationID=2")>
+    <InlineData("number=A3&CasaStationID=1065", "redirect /Dataset/Details/2?number=A3&CasaStationID=1065")>
     <InlineData("number=A3&StationID=90", "redirect /Dataset/Details/3?number=A3&StationID=90")>
     <InlineData("number=WA5&Source=S102", "redirect /Dataset/Details/5?number=WA5&Source=S102")>
     <InlineData("number=WA5&Source=S999", "view NotFound")>

@@ -116,7 +116,7 @@ Public Class ReportDatasetTests
     <InlineData(6000, "", "ok")>
     <InlineData(6004, "", "ok")>
     <InlineData(6003, "", "No CASA Station Id specified")>
-    <InlineData(6003, "CasaStationID=3", "ok")>
+    <InlineData(6003, "CasaStationID=1070", "ok")>
     Public Sub ValidateDownLoadParametersGivesOkOrTheValidatorsMessage(id As Integer, query As String, expected As String)
         Dim result = DirectCast(Dataset(query).ValidateDownLoadParameters(id), JavaScriptResult)
 

@@ -138,7 +138,7 @@ INSERT INTO DATASETS_VIEWS_X_REFS (DATASET_VIEW_ID, VIEW_ID, DATASET_ID, [ORDER]
  (5, 3, 4, 1, 0), (6, 3, 5, 1, 0), (7, 4, 6, 1, 0), (8, 4, 7, 1, 0), (9, 4, 8, 1, 0), (10, 4, 9, 1, 0);
 
 INSERT INTO VIEW_FILTERS (VIEW_FILTER_ID, DATASET_VIEW_ID, FIELD, VALUE) VALUES
- (1, 1, 'CasaStationID', '1'), (2, 2, 'CasaStationID', '1'), (3, 3, 'CasaStationID', '2'), (4, 4, 'StationID', '90'),
+ (1, 1, 'CasaStationID', '1071'), (2, 2, 'CasaStationID', '1071'), (3, 3, 'CasaStationID', '1065'), (4, 4, 'StationID', '90'),
  (5, 5, 'SensorID', '101'), (6, 6, 'SensorID', '102'), (7, 7, 'StationID', 'L1'), (8, 8, 'StationID', 'L2'),
  (9, 9, 'StationNo', 'AB07DD0010'), (10, 10, 'StationNo', 'AB07DD0105');
 

@@ -24,5 +24,5 @@ INSERT INTO DATASETS_VIEWS_X_REFS (DATASET_VIEW_ID, VIEW_ID, DATASET_ID, [ORDER]
 
 -- The exceedance filter and grid start from the same choices; the trend charts start empty.
 INSERT INTO VIEW_FILTERS (VIEW_FILTER_ID, DATASET_VIEW_ID, FIELD, VALUE) VALUES
- (1000, 1003, 'StationID', '1'), (1001, 1003, 'PollutantID', 'NO2'), (1002, 1003, 'PollutantID', 'SO2'), (1003, 1003, 'PeriodID', '1HR'),
- (1004, 1004, 'StationID', '1'), (1005, 1004, 'PollutantID', 'NO2'), (1006, 1004, 'PollutantID', 'SO2'), (1007, 1004, 'PeriodID', '1HR');
+ (1000, 1003, 'StationID', '1071'), (1001, 1003, 'PollutantID', '42602'), (1002, 1003, 'PollutantID', '42401'), (1003, 1003, 'PeriodID', '1HR'),
+ (1004, 1004, 'StationID', '1071'), (1005, 1004, 'PollutantID', '42602'), (1006, 1004, 'PollutantID', '42401'), (1007, 1004, 'PeriodID', '1HR');

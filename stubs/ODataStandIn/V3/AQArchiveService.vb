@@ -1,6 +1,7 @@
 ''' <summary>
 ''' Stand-in for the air quality archive (/aqarchive, OData V2, AQArchiveModel.*): stations,
-''' parameters and collection methods, types and periods from stubs/data/aqarchive. Computed here
+''' parameters and collection methods, types and periods from stubs/data/aqarchive (station and
+''' parameter ids from the lists of 001's AQ filter providers). Computed here
 ''' for the two years before the day the stand-in starts, for each station with a Level: a one-hour
 ''' reading of each pollutant (a parameter with a Base) every six hours, ending at 06:00, 12:00,
 ''' 18:00 and 24:00, with the station's Air Quality Index at the same time (50 x the highest

@@ -18,7 +18,8 @@ Public Class OilSandsService
         Dim byProject = EntitySet("YearlySummariesByProject")
         Dim lastYear = DateTime.Now.Year - 1
         ' A seed: ProjectId, first-yr Production (m3), yearly Growth, fresh and brackish water
-        ' intensities (m3 water per m3 oil), GHG (tonnes per m3) and the SGER regime ("SGER", "SGRR" or none).
+        ' intensities (m3 water per m3 oil), GHG (tonnes per m3) and the SGER regime ("SGER", "SGRR" or none);
+        ' only SGER projects split their emissions into production and electricity.
         ' Water use is in m3, as production is (002 shows it divided by 1e6 as million m3).
         For Each seed As Dictionary(Of String, Object) In seeds
             Dim project = projects.Rows.First(Function(p) CInt(p.GetField("ProjectId")) = CInt(seed("ProjectId")))
@@ -32,11 +33,12 @@ Public Class OilSandsService
                     {"YearlySummaryId", byProject.Rows.Count + 1}, {"Year", yr}, {"ProjectId", project.GetField("ProjectId")},
                     {"ProjectIdentifier", project.GetField("ProjectIdentifier")}, {"IndustryType", industry}, {"Production", volume},
                     {"FreshWaterUse", fresh}, {"BrackishWaterUse", brackish},
-                    {"TotalGHGEmissions", ghg}, {"GHGFromElectricity", Math.Round(ghg * 0.15D, 0)}, {"GHGFromProduction", ghg - Math.Round(ghg * 0.15D, 0)}}
+                    {"TotalGHGEmissions", ghg}}
                 If industry = "Upgrader" Then row("TotalSyntheticCrudeOil") = volume
                 If industry = "Oil Sands Mine" Then row("TotalBitumen") = volume : row("TotalMarketableOilSandsProduction") = Math.Round(volume * 0.9D, 0)
                 If industry.Contains("In Situ") Then row("TotalMarketableInSituBitumen") = volume : row("TotalMarketableOilSandsProduction") = volume
                 If CStr(seed("Sger")) = "SGER" Then
+                    row("GHGFromElectricity") = Math.Round(ghg * 0.15D, 0) : row("GHGFromProduction") = ghg - Math.Round(ghg * 0.15D, 0)
                     row("CreditsRequired") = Math.Round(ghg * 0.12D, 0)
                     row("TotalCompliance") = Math.Round(ghg * 0.12D, 0)
                     row("EmissionsNetCompliance") = Math.Round(ghg * 0.1D, 0)
