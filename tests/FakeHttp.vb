@@ -134,3 +134,38 @@ Friend Class FakeApplicationState
         End Set
     End Property
 End Class
+
+''' <summary>What the tests of 001's dataset views share.</summary>
+Friend Module DatasetTestSupport
+
+    ''' <summary>
+    ''' DataQueries takes HttpRuntime.Cache, and Mono's HttpRuntime would then put the web configuration
+    ''' system (no Web.config here) in place of the test run's unless its default is already set.
+    ''' </summary>
+    Public Sub KeepTestConfiguration()
+        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static
+        Dim config = GetType(System.Web.Configuration.WebConfigurationManager).GetField("config", flags)
+        config.SetValue(Nothing, config.FieldType.GetMethod("GetInstance", flags).Invoke(Nothing, Nothing))
+    End Sub
+
+    ''' <summary>Provider parameters from name/value pairs.</summary>
+    Public Function Params(ParamArray pairs As String()) As List(Of CaltaTo.Environment.OSIP.DataLibrary.Models.Parameter)
+        Dim list As New List(Of CaltaTo.Environment.OSIP.DataLibrary.Models.Parameter)
+        For i = 0 To pairs.Length - 2 Step 2
+            list.Add(New CaltaTo.Environment.OSIP.DataLibrary.Models.Parameter(pairs(i), pairs(i + 1)))
+        Next
+        Return list
+    End Function
+
+    ''' <summary>A DatasetController on a GET with this query, its mappings read as Application_Start does.</summary>
+    Public Function DatasetOnGet(query As String) As CaltaTo.Environment.OSIP.DataLibrary.Controllers.DatasetController
+        HttpContext.Current = New HttpContext(New HttpRequest("", "http://127.0.0.1/", ""), New HttpResponse(New IO.StringWriter()))
+        Dim context As New FakeHttpContext(HttpUtility.ParseQueryString(query))
+        context.Application("ProviderMappings") = XDocument.Load(context.Server.MapPath("001_CaltaToEnvironmentOSIPDataLibrar/src/ViewToProviderMapping.xml")).
+            Descendants("Mapping").ToDictionary(Function(m) m.@View, Function(m) m.@ProviderType)
+        Dim controller As New CaltaTo.Environment.OSIP.DataLibrary.Controllers.DatasetController
+        controller.ControllerContext = New System.Web.Mvc.ControllerContext(context, New System.Web.Routing.RouteData, controller)
+        Return controller
+    End Function
+
+End Module

@@ -19,21 +19,9 @@ Imports System.Web.Routing
 ''' </summary>
 Public Class GhgDatasetTests
 
-    ' DataQueries takes HttpRuntime.Cache, and Mono's HttpRuntime would then put the web configuration
-    ' system (no Web.config here) in place of the test run's unless its default is already set.
     Shared Sub New()
-        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static
-        Dim config = GetType(System.Web.Configuration.WebConfigurationManager).GetField("config", flags)
-        config.SetValue(Nothing, config.FieldType.GetMethod("GetInstance", flags).Invoke(Nothing, Nothing))
+        KeepTestConfiguration()
     End Sub
-
-    Private Shared Function Params(ParamArray pairs As String()) As List(Of Parameter)
-        Dim list As New List(Of Parameter)
-        For i = 0 To pairs.Length - 2 Step 2
-            list.Add(New Parameter(pairs(i), pairs(i + 1)))
-        Next
-        Return list
-    End Function
 
     Private Shared Function Setting(key As String) As Uri
         Return New Uri(System.Configuration.ConfigurationManager.AppSettings(key))
@@ -43,24 +31,13 @@ Public Class GhgDatasetTests
         Return New OS.OilSands_Entities(Setting("oilSandsApiDataService")).YearlySummariesByProject.Where(Function(s) s.ProjectId = projectId).ToList().OrderBy(Function(s) s.Year).ToList()
     End Function
 
-    ''' <summary>A DatasetController on a GET with this query, its mappings read as Application_Start does.</summary>
-    Private Shared Function Dataset(query As String) As DatasetController
-        HttpContext.Current = New HttpContext(New HttpRequest("", "http://127.0.0.1/", ""), New HttpResponse(New IO.StringWriter()))
-        Dim context As New FakeHttpContext(HttpUtility.ParseQueryString(query))
-        context.Application("ProviderMappings") = XDocument.Load(context.Server.MapPath("001_CaltaToEnvironmentOSIPDataLibrar/src/ViewToProviderMapping.xml")).
-            Descendants("Mapping").ToDictionary(Function(m) m.@View, Function(m) m.@ProviderType)
-        Dim controller As New DatasetController
-        controller.ControllerContext = New ControllerContext(context, New RouteData, controller)
-        Return controller
-    End Function
-
     ''' <summary>The numbers 002's climate change lightboxes embed, with their ProjectId, Width and Height.</summary>
     <Fact>
     Public Sub LightboxNumbersGiveTheProjectsComplianceIntensityAndEmissions()
         Const query = "ProjectId=6&Width=705&Height=365"
-        Dim c30 = DirectCast(DirectCast(Dataset(query).ChartByNumber("C30"), ViewResult).ViewData.Model, ChartModel)
-        Dim c31 = DirectCast(DirectCast(Dataset(query).ChartByNumber("C31"), ViewResult).ViewData.Model, ChartModel)
-        Dim c32 = DirectCast(DirectCast(Dataset(query).ChartByNumber("C32"), ViewResult).ViewData.Model, ChartModel)
+        Dim c30 = DirectCast(DirectCast(DatasetOnGet(query).ChartByNumber("C30"), ViewResult).ViewData.Model, ChartModel)
+        Dim c31 = DirectCast(DirectCast(DatasetOnGet(query).ChartByNumber("C31"), ViewResult).ViewData.Model, ChartModel)
+        Dim c32 = DirectCast(DirectCast(DatasetOnGet(query).ChartByNumber("C32"), ViewResult).ViewData.Model, ChartModel)
 
         Assert.Equal({"Charts/SGERComplianceHistory", "Charts/GHGIntensity", "Charts/GHGEmissionsHistory"}, {c30.ViewName, c31.ViewName, c32.ViewName})
         Assert.Equal({705, 365}, {c30.ChartWidth.Value, c30.ChartHeight.Value})

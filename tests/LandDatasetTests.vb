@@ -16,50 +16,27 @@ Imports System.Web.Routing
 ''' </summary>
 Public Class LandDatasetTests
 
-    ' DataQueries takes HttpRuntime.Cache, and Mono's HttpRuntime would then put the web configuration
-    ' system (no Web.config here) in place of the test run's unless its default is already set.
     Shared Sub New()
-        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static
-        Dim config = GetType(System.Web.Configuration.WebConfigurationManager).GetField("config", flags)
-        config.SetValue(Nothing, config.FieldType.GetMethod("GetInstance", flags).Invoke(Nothing, Nothing))
+        KeepTestConfiguration()
     End Sub
-
-    ''' <summary>A DatasetController on a GET with this query, its mappings read as Application_Start does.</summary>
-    Private Shared Function Dataset(query As String) As DatasetController
-        HttpContext.Current = New HttpContext(New HttpRequest("", "http://127.0.0.1/", ""), New HttpResponse(New IO.StringWriter()))
-        Dim context As New FakeHttpContext(HttpUtility.ParseQueryString(query))
-        context.Application("ProviderMappings") = XDocument.Load(context.Server.MapPath("001_CaltaToEnvironmentOSIPDataLibrar/src/ViewToProviderMapping.xml")).
-            Descendants("Mapping").ToDictionary(Function(m) m.@View, Function(m) m.@ProviderType)
-        Dim controller As New DatasetController
-        controller.ControllerContext = New ControllerContext(context, New RouteData, controller)
-        Return controller
-    End Function
 
     ''' <summary>The numbers 002's land impacts lightbox embeds, with its Unit, Width and Height.</summary>
     <Fact>
     Public Sub LightboxNumbersGiveTheLandImpactViewsInTheUnitAndSizeAsked()
         Const query = "Unit=2&Width=705&Height=370"
         For Each number In {"GD8", "GD9"}
-            Dim grid = DirectCast(DirectCast(Dataset(query).GridByNumber(number), ViewResult).ViewData.Model, GridModel)
+            Dim grid = DirectCast(DirectCast(DatasetOnGet(query).GridByNumber(number), ViewResult).ViewData.Model, GridModel)
             Assert.Equal(If(number = "GD8", "Grids/CurrentReclamationSummary", "Grids/YearlyOilSandsImpactSummary"), grid.ViewName)
             Assert.Equal(LandReclamationUnits.KmSquared, CType(grid.Data.Unit, LandReclamationUnits))
             Assert.Equal("705", grid.Parameters.GetParameter("Width").Value)
         Next
         For Each number In {"C17", "C18"}
-            Dim chart = DirectCast(DirectCast(Dataset(query).ChartByNumber(number), ViewResult).ViewData.Model, ChartModel)
+            Dim chart = DirectCast(DirectCast(DatasetOnGet(query).ChartByNumber(number), ViewResult).ViewData.Model, ChartModel)
             Assert.Equal(If(number = "C17", "Charts/CurrentReclamationSummary", "Charts/YearlyOilSandsImpactSummary"), chart.ViewName)
             Assert.Equal(LandReclamationUnits.KmSquared, CType(chart.Data.Unit, LandReclamationUnits))
             Assert.Equal({705, 370}, {chart.ChartWidth.Value, chart.ChartHeight.Value})
         Next
     End Sub
-
-    Private Shared Function Params(ParamArray pairs As String()) As List(Of Parameter)
-        Dim list As New List(Of Parameter)
-        For i = 0 To pairs.Length - 2 Step 2
-            list.Add(New Parameter(pairs(i), pairs(i + 1)))
-        Next
-        Return list
-    End Function
 
     Private Shared Function Summaries() As List(Of LR.ReclamationSummary)
         Return New LR.LandReclamationEntities(New Uri(System.Configuration.ConfigurationManager.AppSettings("landReclamationDataService"))).ReclamationSummaries.ToList()

@@ -12,23 +12,11 @@ Imports OS = CaltaTo.Environment.OSIP.DataLibrary.Data.OilSandsApi
 ''' </summary>
 Public Class ProductionDatasetTests
 
-    ' DataQueries takes HttpRuntime.Cache, and Mono's HttpRuntime would then put the web configuration
-    ' system (no Web.config here) in place of the test run's unless its default is already set.
     Shared Sub New()
-        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static
-        Dim config = GetType(System.Web.Configuration.WebConfigurationManager).GetField("config", flags)
-        config.SetValue(Nothing, config.FieldType.GetMethod("GetInstance", flags).Invoke(Nothing, Nothing))
+        KeepTestConfiguration()
     End Sub
 
     Private Shared ReadOnly LastYear As Integer = Now.Year - 1
-
-    Private Shared Function Params(ParamArray pairs As String()) As List(Of Parameter)
-        Dim list As New List(Of Parameter)
-        For i = 0 To pairs.Length - 2 Step 2
-            list.Add(New Parameter(pairs(i), pairs(i + 1)))
-        Next
-        Return list
-    End Function
 
     Private Shared Function OilSands() As OS.OilSands_Entities
         Return New OS.OilSands_Entities(New Uri(System.Configuration.ConfigurationManager.AppSettings("oilSandsApiDataService")))

@@ -17,12 +17,8 @@ Public Class ReportDatasetTests
 
     Private Shared ReadOnly Site As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../001_CaltaToEnvironmentOSIPDataLibrar/src"))
 
-    ' DataQueries takes HttpRuntime.Cache, and Mono's HttpRuntime would then put the web configuration
-    ' system (no Web.config here) in place of the test run's unless its default is already set.
     Shared Sub New()
-        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static
-        Dim config = GetType(System.Web.Configuration.WebConfigurationManager).GetField("config", flags)
-        config.SetValue(Nothing, config.FieldType.GetMethod("GetInstance", flags).Invoke(Nothing, Nothing))
+        KeepTestConfiguration()
     End Sub
 
     ''' <summary>ReportRenderer maps "~/" through HttpContext.Current: a request of 001's site folder.</summary>

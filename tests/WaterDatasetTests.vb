@@ -13,13 +13,8 @@ Imports WQn = CaltaTo.Environment.OSIP.DataLibrary.Data.WaterQuantity
 ''' </summary>
 Public Class WaterDatasetTests
 
-    ' DataQueries takes HttpRuntime.Cache, and Mono's HttpRuntime would then put the web configuration
-    ' system (no Web.config here, so no metadata connection string) in place of the test run's unless
-    ' its default is already set.
     Shared Sub New()
-        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static
-        Dim config = GetType(System.Web.Configuration.WebConfigurationManager).GetField("config", flags)
-        config.SetValue(Nothing, config.FieldType.GetMethod("GetInstance", flags).Invoke(Nothing, Nothing))
+        KeepTestConfiguration()
     End Sub
 
     ''' <summary>The view filters of a dataset view in the metadata database, then the pairs given (which replace same-named ones, as a query string does).</summary>
