@@ -157,6 +157,12 @@ Friend Module DatasetTestSupport
         Return list
     End Function
 
+    ''' <summary>The oil sands stand-in's yearly summaries of one project, by year.</summary>
+    Public Function ProjectRows(projectId As Integer) As List(Of ixdelia.osip.data.OilSandsApi.YearlySummaryByProject)
+        Return New CaltaTo.Environment.OSIP.DataLibrary.Data.OilSandsApi.OilSands_Entities(New Uri(System.Configuration.ConfigurationManager.AppSettings("oilSandsApiDataService"))).
+            YearlySummariesByProject.Where(Function(s) s.ProjectId = projectId).ToList().OrderBy(Function(s) s.Year).ToList()
+    End Function
+
     ''' <summary>A DatasetController on a GET with this query, its mappings read as Application_Start does.</summary>
     Public Function DatasetOnGet(query As String) As CaltaTo.Environment.OSIP.DataLibrary.Controllers.DatasetController
         HttpContext.Current = New HttpContext(New HttpRequest("", "http://127.0.0.1/", ""), New HttpResponse(New IO.StringWriter()))

@@ -27,9 +27,6 @@ Public Class GhgDatasetTests
         Return New Uri(System.Configuration.ConfigurationManager.AppSettings(key))
     End Function
 
-    Private Shared Function ProjectRows(projectId As Integer) As List(Of ixdelia.osip.data.OilSandsApi.YearlySummaryByProject)
-        Return New OS.OilSands_Entities(Setting("oilSandsApiDataService")).YearlySummariesByProject.Where(Function(s) s.ProjectId = projectId).ToList().OrderBy(Function(s) s.Year).ToList()
-    End Function
 
     ''' <summary>The numbers 002's climate change lightboxes embed, with their ProjectId, Width and Height.</summary>
     <Fact>

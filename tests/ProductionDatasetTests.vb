@@ -22,9 +22,6 @@ Public Class ProductionDatasetTests
         Return New OS.OilSands_Entities(New Uri(System.Configuration.ConfigurationManager.AppSettings("oilSandsApiDataService")))
     End Function
 
-    Private Shared Function ProjectRows(projectId As Integer) As List(Of ixdelia.osip.data.OilSandsApi.YearlySummaryByProject)
-        Return OilSands().YearlySummariesByProject.Where(Function(s) s.ProjectId = projectId).ToList().OrderBy(Function(s) s.Year).ToList()
-    End Function
 
     <Fact>
     Public Sub ProjectFilterOfTheWaterUseSetLeadsWithTheGroupsAndSelectsTheOneAsked()

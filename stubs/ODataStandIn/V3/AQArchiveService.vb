@@ -87,14 +87,6 @@ Public Class AQArchiveService
         Return Math.Round(CDec(p.GetField("Base")) * level * CDec(season * (0.4 + 1.2 * r1)), 1)
     End Function
 
-    ''' <summary>A number in [0, 1) fixed by its seeds (FNV-1a).</summary>
-    Private Shared Function Scatter(ParamArray seeds As Long()) As Double
-        Dim h = 2166136261L
-        For Each x In seeds
-            h = ((h Xor (x And &HFFFFFFFFL)) * 16777619L) And &HFFFFFFFFL
-        Next
-        Return h / 4294967296.0
-    End Function
 
     Private Shared Function Add(target As V3EntityType, s As V3Entity, p As V3Entity, period As V3Entity, method As V3Entity, type As V3Entity,
                                 start As DateTime, [end] As DateTime, value As Decimal) As V3Entity

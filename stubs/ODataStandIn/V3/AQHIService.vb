@@ -104,14 +104,6 @@ Public Class AQHIService
         Next
     End Sub
 
-    ''' <summary>A number in [0, 1) fixed by its seeds (FNV-1a).</summary>
-    Private Shared Function Scatter(ParamArray seeds As Long()) As Double
-        Dim h = 2166136261L
-        For Each x In seeds
-            h = ((h Xor (x And &HFFFFFFFFL)) * 16777619L) And &HFFFFFFFFL
-        Next
-        Return h / 4294967296.0
-    End Function
 
     ''' <summary>One station measurement with its join fields (Date as yyyyMMdd, Time as the hour).</summary>
     Private Shared Function Reading(s As V3Entity, p As V3Entity, determinant As V3Entity, t As DateTime, value As Decimal, zone As V3Entity) As Dictionary(Of String, Object)

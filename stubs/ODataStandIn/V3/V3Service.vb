@@ -364,6 +364,15 @@ Public Class V3Service
             response.OutputStream.Write(bytes, 0, bytes.Length)
         End Sub
     End Class
+
+    ''' <summary>A number in [0, 1) fixed by its seeds (FNV-1a).</summary>
+    Protected Shared Function Scatter(ParamArray seeds As Long()) As Double
+        Dim h = 2166136261L
+        For Each x In seeds
+            h = ((h Xor (x And &HFFFFFFFFL)) * 16777619L) And &HFFFFFFFFL
+        Next
+        Return h / 4294967296.0
+    End Function
 End Class
 
 ''' <summary>One service-operation call: its query string, with parameters read as OData literals.</summary>
@@ -376,4 +385,5 @@ Public Class V3Request
         If String.IsNullOrEmpty(text) Then Return Nothing
         Return V3Expression.ParseLiteral(text)
     End Function
+
 End Class

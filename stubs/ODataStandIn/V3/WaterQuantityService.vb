@@ -60,14 +60,6 @@ Public Class WaterQuantityService
         AddOperation("GetMeasurementsCount", Nothing, Function(r) Selected(r).Count())
     End Sub
 
-    ''' <summary>A number in [0, 1) fixed by its seeds (FNV-1a).</summary>
-    Private Shared Function Scatter(ParamArray seeds As Long()) As Double
-        Dim h = 2166136261L
-        For Each x In seeds
-            h = ((h Xor (x And &HFFFFFFFFL)) * 16777619L) And &HFFFFFFFFL
-        Next
-        Return h / 4294967296.0
-    End Function
 
     ''' <summary>The values plus the keys and names of the station, sensor, parameter and interval.</summary>
     Private Shared Function Row(s As V3Entity, sensor As V3Entity, p As V3Entity, interval As V3Entity, values As Dictionary(Of String, Object)) As Dictionary(Of String, Object)
