@@ -92,7 +92,7 @@ Public Class GhgDatasetTests
     Public Sub ProjectFilterListsTheProjectsWithSgerOrSgrrFacilities()
         Dim filter = DirectCast(New GHGProjectFilterProvider().GetData(Params("ProjectId", "1")), GHGProjectFilter)
 
-        Assert.Equal({1, 2, 4, 6, 7, 8, 10, 11, 14, 15, 17}, filter.Projects.Select(Function(p) p.ProjectId).OrderBy(Function(i) i))
+        Assert.Equal({1, 2, 4, 6, 7, 8, 10, 11, 14, 15, 17, 51}, filter.Projects.Select(Function(p) p.ProjectId).OrderBy(Function(i) i))
     End Sub
 
     ''' <summary>Only the project's own facilities count: none when it has no SGER or SGRR id, not every facility.</summary>

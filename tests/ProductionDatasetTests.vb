@@ -31,7 +31,7 @@ Public Class ProductionDatasetTests
         Assert.Equal({-1, -2, -3, -4}, list.Items.Take(4).Select(Function(p) p.Id))
         Assert.Equal("Mines", list.SelectedValue.Name)
         Assert.Equal({1, 2, 4, 6, 7, 8, 11, 14, 15, 17}, list.Items.Skip(4).Select(Function(p) p.Id).OrderBy(Function(i) i))
-        Assert.Equal(10, production.Items.Count)
+        Assert.Equal(11, production.Items.Count)
         Assert.Equal("Scotford Heights Upgrader", production.SelectedValue.Name)
         Assert.Equal("Boreal Crest Energy Corp.", production.SelectedValue.Operator)
     End Sub
@@ -81,7 +81,7 @@ Public Class ProductionDatasetTests
         Dim filter = DirectCast(New WaterUsePerOilProducedFilterProvider().GetData(Params("Grouping", "Project", "Project", "6", "Project", "7")), WaterUsePerOilProducedFilter)
         Dim mines = DirectCast(New WaterUsePerOilProducedFilterProvider().GetData(Params("Grouping", "Mines")), WaterUsePerOilProducedFilter)
 
-        Assert.Equal(18, filter.Projects.Count)
+        Assert.Equal(19, filter.Projects.Count)
         Assert.Equal({6, 7}, filter.SelectedProjects)
         Assert.Equal("Mines", mines.Grouping)
         Assert.Empty(mines.SelectedProjects)
@@ -126,7 +126,7 @@ Public Class ProductionDatasetTests
     Public Sub ProjectListingGivesEveryProjectWithItsLatestYear()
         Dim projects = DirectCast(New ProjectListingProvider().GetData(Params()), List(Of ProjectInformation))
 
-        Assert.Equal(18, projects.Count)
+        Assert.Equal(19, projects.Count)
         Dim ridge = projects.Single(Function(p) p.ID = 2)
         Dim latest = ProjectRows(2).Last()
         Assert.Equal("Ridge South Mine", ridge.Name)

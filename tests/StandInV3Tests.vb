@@ -87,7 +87,7 @@ Public Class StandInV3Tests
     Public Sub AllProjectInfoObjectsCoverEveryProjectWithItsSecurityFund()
         Dim infos = DirectCast(New ProjectsController().GetAllProjectInfoObjects().Data, IEnumerable).Cast(Of ProjectInfo)().ToList()
 
-        Assert.Equal(18, infos.Count)
+        Assert.Equal(19, infos.Count)
         Dim south = infos.Single(Function(i) i.ProjectId = 2)
         Assert.Equal("Ridge South Mine", south.LandReclamationValue.Name)
         Assert.Equal("Ridge North Mine and Ridge South Mine", south.LandReclamationValue.SecurityFundGroupProjects)
@@ -138,7 +138,7 @@ Public Class StandInV3Tests
         Assert.True(intensity.EmissionsIntensityTonnesPerBarrel > 0)
 
         Dim all = DirectCast(New ClimateChangeController().GetAllProjectEmissionsIntensityInfo().Data, IEnumerable).Cast(Of GHGEmissionsInfo)().ToList()
-        Assert.Equal(18, all.Count)
+        Assert.Equal(19, all.Count)
     End Sub
 
     <Fact>

@@ -1,3 +1,4 @@
+' Part of the remote-services stand-in server (stubs/ODataStandIn): the contract of one hosted service.
 Imports System.Net
 
 ''' <summary>

@@ -1,3 +1,4 @@
+' Stand-in server for the remote services (OData v1-3, OData v4, ArcGIS map service): one HttpListener on 127.0.0.1.
 Imports System.IO
 Imports System.Net
 Imports System.Reflection

@@ -1,3 +1,4 @@
+' Stand-in for the ArcGIS map service (/mapservice): answers layer queries from stubs/data/mapservice.
 Imports System.IO
 Imports System.Net
 Imports System.Text

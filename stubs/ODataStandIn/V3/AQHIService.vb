@@ -1,3 +1,4 @@
+' Stand-in for the AQHI "EDW" service (/aqhi, OData V2, EDWModel.*), on the OData v1-3 stand-in engine.
 Imports System.Globalization
 
 ''' <summary>

@@ -1,3 +1,4 @@
+' Part of the OData v1-3 stand-in engine: parses and evaluates $filter, $orderby and literals.
 Imports System.Globalization
 Imports System.Xml
 

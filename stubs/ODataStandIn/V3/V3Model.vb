@@ -1,3 +1,4 @@
+' Part of the OData v1-3 stand-in engine: reads a service's model.txt and JSON rows into an EDM model.
 Imports System.Globalization
 Imports System.IO
 Imports Microsoft.Data.Edm
