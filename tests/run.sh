@@ -6,7 +6,8 @@ here=$(cd "$(dirname "$0")" && pwd)
 dotnet build "$here/Tests.vbproj" -nologo -v q >/tmp/tests-build.log 2>&1 || { tail -30 /tmp/tests-build.log; echo "0 passed, 1 failed"; exit 1; }
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe)
 cd "$here/bin/Debug/net48"
-MONO_IOMAP=all mono "$runner" Tests.dll -noshadow -xml /tmp/tests-result.xml "$@" | grep -v "^\s*$"
+rm -f /tmp/tests-result.xml
+MONO_IOMAP=all timeout 1200 mono "$runner" Tests.dll -noshadow -xml /tmp/tests-result.xml "$@" | grep -v "^\s*$"
 python3 - <<'PY'
 import xml.etree.ElementTree as ET, sys
 r = ET.parse('/tmp/tests-result.xml').getroot()
