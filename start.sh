@@ -9,7 +9,7 @@ cd "$root"
 run="$root/.run"
 site1="$root/001_CaltaToEnvironmentOSIPDataLibrar/src"
 site2="$root/002_ixdeliaosiplightboxserver/src"
-mkdir -p "$run/nginx" "$site2/App_Data/mail"
+mkdir -p "$run/nginx" "$site2/App_Data/mail/"{new,cur,tmp}
 # One start at a time (a second one waits, then restarts); long-lived children get fd 9 closed.
 exec 9>"$run/start.lock"; flock 9
 ./stop.sh >/dev/null 2>&1 || true
@@ -35,6 +35,8 @@ start() { local name=$1; shift; nohup "$@" >"$run/$name.log" 2>&1 9>&- & echo $!
 
 standin=stubs/ODataStandIn/bin/Debug/net48/ODataStandIn.exe
 [ -f "$standin" ] && start odata-standin mono "$standin" $STANDIN_PORT
+# SMTP server for 002's contact form mail: Debian's aiosmtpd stores each message in the Maildir App_Data/mail (new/).
+start smtp /usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:$SMTP_PORT -c aiosmtpd.handlers.Mailbox "$site2/App_Data/mail"
 
 # fastcgi servers: stubs/ on PATH gives Mono's VB code provider its vbnc; MONO_IOMAP=all lets
 # Windows-style view paths (ODataLinks\ODataLinks) resolve.

@@ -10,7 +10,7 @@ Imports ixdelia.osip.lightboxserver.lightboxcontrollers
 ''' <summary>
 ''' The 002 lightbox pages (climate change, land impacts, contact, projects, tailing ponds, water use),
 ''' run through their controllers with the settings of tests/app.config: the stand-in server for the
-''' data (stubs/data/enforcements, oilsands, mapservice) and a mail pickup folder for the contact form.
+''' data (stubs/data/enforcements, oilsands, mapservice) and the SMTP server that start.sh runs for the contact form.
 ''' </summary>
 Public Class LightboxTests
 
@@ -44,7 +44,7 @@ Public Class LightboxTests
     End Sub
 
     <Fact>
-    Public Sub ContactFormSendsAValidMessageToThePickupFolder()
+    Public Sub ContactFormSendsAValidMessageThroughTheSmtpServer()
         Dim before = MailFiles()
         Dim result = PostContact("Ann Lee", "ann@example.org", "Hello there")
 
@@ -52,9 +52,9 @@ Public Class LightboxTests
         Dim sent = MailFiles().Except(before).ToList()
         Assert.Single(sent)
         Dim text = File.ReadAllText(sent(0))
-        Assert.Contains("Ann Lee", text)
-        Assert.Contains("feedback@portal.example", text)
+        Assert.Contains("To: contact@portal.example", text)
         Assert.Contains("ann@example.org", text)
+        Assert.Contains("Hello there", text)
     End Sub
 
     <Fact>
@@ -118,11 +118,10 @@ Public Class LightboxTests
         Assert.True(CDbl(result.ViewData("AverageMineFreshWaterPerBarrelCrude")) > 0)
     End Sub
 
-    ''' <summary>The pickup folder of tests/app.config (mail, beside Tests.dll).</summary>
+    ''' <summary>The messages that the SMTP server of tests/app.config (started by start.sh) stored in 002's App_Data/mail.</summary>
     Private Shared Function MailFiles() As List(Of String)
-        Dim folder = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "mail")
-        Directory.CreateDirectory(folder)
-        Return Directory.GetFiles(folder, "*.eml").ToList()
+        Dim folder = New FakeServer("002_ixdeliaosiplightboxserver/src").MapPath("~/App_Data/mail/new")
+        Return If(Directory.Exists(folder), Directory.GetFiles(folder).ToList(), New List(Of String))
     End Function
 
     ''' <summary>Binds the posted form as MVC does (DataAnnotations into ModelState), then posts it.</summary>

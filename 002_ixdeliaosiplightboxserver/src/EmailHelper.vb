@@ -19,13 +19,6 @@ Public Module EmailHelper
         mail.IsBodyHtml = True
         mail.Body = messageBody
         Dim smtp As New SmtpClient(smtpServerName)
-        ' Mono's SmtpClient takes only the network part of <smtp>: apply a pickup folder set there,
-        ' a relative one against the application folder.
-        Dim smtpSettings = CType(System.Configuration.ConfigurationManager.GetSection("system.net/mailSettings/smtp"), System.Net.Configuration.SmtpSection)
-        If smtpSettings IsNot Nothing AndAlso smtpSettings.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory Then
-            smtp.DeliveryMethod = SmtpDeliveryMethod.SpecifiedPickupDirectory
-            smtp.PickupDirectoryLocation = System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, smtpSettings.SpecifiedPickupDirectory.PickupDirectoryLocation)
-        End If
         ' Any exception from Send is caught and dropped, so callers get no sign of whether
         ' delivery succeeded.
         Try

@@ -96,7 +96,6 @@ Partial Public Class DataQueries
     End Function
 
     Public Function GetLandODataURL() As String
-
         Dim landODataURL As String = _LandReclamationService.ToString
 
         Return landODataURL

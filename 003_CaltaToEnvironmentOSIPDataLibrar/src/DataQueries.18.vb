@@ -65,7 +65,8 @@ Partial Public Class DataQueries
         Dim responseString As Stream = request.GetResponse().GetResponseStream()
         Dim reader As XmlReader = XmlReader.Create(responseString)
         Dim root As XElement = XElement.Load(reader)
-        responseString.Close() ' frees the connection: unclosed, two of them block every later request to the host
+        ' Frees the connection: unclosed, two of them block every later request to the host.
+        responseString.Close()
 
         Dim count As Integer
         ' The count may come back as the text of the first child or as the root's own text, so

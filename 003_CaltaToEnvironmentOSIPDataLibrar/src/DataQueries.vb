@@ -111,7 +111,8 @@ Partial Public Class DataQueries
             Dim response As System.IO.Stream = request.GetResponse().GetResponseStream()
             Dim reader As System.Xml.XmlReader = System.Xml.XmlReader.Create(response)
             Dim colData As System.Xml.Linq.XElement = System.Xml.Linq.XElement.Load(reader)
-            response.Close() ' frees the connection: unclosed, two of them block every later request to the host
+            ' Frees the connection: unclosed, two of them block every later request to the host.
+            response.Close()
             Dim iReturn As Integer
             ' The count is read either from the first child element or, when there are no
             ' children, from the root text. A non-numeric value throws when it is converted to

@@ -31,7 +31,6 @@ Namespace Models
     Private _Data As Object
     Public Property Data As Object
       Set(value As Object)
-
         _Data = Value
       End Set
       Get

@@ -35,9 +35,8 @@ Namespace OilSandsApi
         Public Sub New(ByVal serviceRoot As Global.System.Uri)
             ' Requests use OData protocol V3 against the given service root.
             MyBase.New(serviceRoot, Global.System.Data.Services.Common.DataServiceProtocolVersion.V3)
-            ' The resolvers are attached in the constructor, so they are in place before any query
-            ' or save can run. The two resolvers must stay inverses of each other, or entities
-            ' sent and received would not map to the same class.
+            ' The name resolver is attached in the constructor, so it is in place before any query
+            ' or save can run.
             Me.ResolveName = AddressOf Me.ResolveNameFromType
             ' No ResolveType: each entity is read as the type its query or navigation expects, since
             ' the yearly summaries (004's classes) carry 004's Project while Projects gives this one's.

@@ -7,8 +7,7 @@ Public Class StationWaterQualityIndexHistory
 
     Private _Records As List(Of Data.WaterQualityService.WaterQualityRecord)
     Public Property Records As List(Of Data.WaterQualityService.WaterQualityRecord)
-        Set(
-value As List(Of Data.WaterQualityService.WaterQualityRecord))
+        Set(value As List(Of Data.WaterQualityService.WaterQualityRecord))
             ' Years is rebuilt from the distinct PeriodStartYear values, skipping records without
             ' one: 2010, 2010, none, 2011 gives 2010, 2011. Setting Nothing throws
             ' ArgumentNullException.

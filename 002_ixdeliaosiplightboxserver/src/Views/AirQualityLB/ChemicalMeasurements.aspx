@@ -3,7 +3,7 @@
 <asp:Content ID="Content1" ContentPlaceHolderID="TitleContent" runat="server"><%: ViewData("stationName") %></asp:Content>
 <asp:Content ID="Content2" ContentPlaceHolderID="MainContent" runat="server">
     <h2><%: ViewData("stationName") %></h2>
-    <p><%: If(CStr(ViewData("type")) = "Archive", "Archived readings", "Current readings") %> of <%: Model.DateTimeStamp.ToString("MMMM d, yyyy h:mm tt") %></p>
+    <p><%: If(If(CStr(ViewData("type")), "").ToLower() = "current", "Current readings", "Archived readings") %> of <%: Model.DateTimeStamp.ToString("MMMM d, yyyy h:mm tt") %></p>
     <table>
         <tr><th>Parameter</th><th>Reading</th><th>Objective</th></tr>
         <% For Each measurement As ChemicalMeasurement In Model.ChemicalMeasurements %>
