@@ -12,33 +12,9 @@ Imports CaltaTo.Environment.OSIP.DataLibrary.Models.ProviderObjects
 ' mappings of 001's ViewToProviderMapping.xml and the /aqarchive stand-in of the running stand-in server.
 Public Class DatasetViewTests
 
-    Private Shared TestConfigSystem As Object
-
-    ''' <summary>A DatasetController with the request query string given and the application's provider mappings.</summary>
-    Private Shared Function NewController(Optional query As String = "") As DatasetController
-        ' As in MetadataTests: Mono's HttpRuntime (the controller takes HttpContext.Current.Cache) is
-        ' given the test folder as its application, and the test run's configuration system is put back.
-        AppDomain.CurrentDomain.SetData(".appPath", AppDomain.CurrentDomain.BaseDirectory)
-        AppDomain.CurrentDomain.SetData(".appVPath", "/")
-        Dim configSystem = GetType(System.Configuration.ConfigurationManager).GetField("configSystem", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-        If TestConfigSystem Is Nothing Then TestConfigSystem = configSystem.GetValue(Nothing)
-        HttpContext.Current = New HttpContext(New HttpRequest("", "http://127.0.0.1/", ""), New HttpResponse(New IO.StringWriter()))
-        configSystem.SetValue(Nothing, TestConfigSystem)
-
-        ' The mappings as MvcApplication.Application_Start loads them.
-        Dim mappings As New Dictionary(Of String, String)
-        For Each el In XDocument.Load(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../001_CaltaToEnvironmentOSIPDataLibrar/src/ViewToProviderMapping.xml")).Descendants("Mapping")
-            mappings.Add(el.@View, el.@ProviderType)
-        Next
-
-        Dim result As New DatasetController
-        Dim routeData As New RouteData
-        routeData.Values("controller") = "Dataset"
-        Dim context As New FakeHttpContext(HttpUtility.ParseQueryString(query))
-        context.Application("ProviderMappings") = mappings
-        result.ControllerContext = New ControllerContext(context, routeData, result)
-        Return result
-    End Function
+    Shared Sub New()
+        KeepTestConfiguration()
+    End Sub
 
     Private Shared Function Input(viewId As Integer, ParamArray pairs() As String) As ChartInput
         Dim result As New ChartInput With {.ChartViewID = viewId}
@@ -50,7 +26,7 @@ Public Class DatasetViewTests
 
     <Fact>
     Public Sub ChartShowsTheMonthlyIndexOfTheConfiguredStation()
-        Dim result = NewController().Chart(1)
+        Dim result = DatasetOnGet().Chart(1)
 
         Assert.Equal("Charts/AQIAggregateStationHistory", result.ViewName)
         Dim history = DirectCast(DirectCast(result.ViewData.Model, ChartModel).Data, AQIStationHistory)
@@ -63,7 +39,7 @@ Public Class DatasetViewTests
     Public Sub RefreshChartDrawsTheChosenPollutantsOfOneStationBetweenTheDates()
         Dim start = Today.AddDays(-10)
 
-        Dim result = NewController().RefreshChart(Input(1001, "StationID", "1071", "PollutantID", "42602", "PollutantID", "44201",
+        Dim result = DatasetOnGet().RefreshChart(Input(1001, "StationID", "1071", "PollutantID", "42602", "PollutantID", "44201",
                                                      "StartDate", start.ToString("yyyy-MM-dd"), "EndDate", Today.ToString("yyyy-MM-dd")))
 
         Assert.Equal("Charts/PollutantTrendBarGraph", result.ViewName)
@@ -82,7 +58,7 @@ Public Class DatasetViewTests
     Public Sub RefreshChartGivesTheValidatorsMessageInTheErrorPartial(form As String, message As String)
         Dim pairs = form.Split({","c}, StringSplitOptions.RemoveEmptyEntries).SelectMany(Function(p) p.Split("="c)).ToArray()
 
-        Dim result = NewController().RefreshChart(Input(1001, pairs))
+        Dim result = DatasetOnGet().RefreshChart(Input(1001, pairs))
 
         Assert.Equal("Error", result.ViewName)
         Assert.Equal(message, result.ViewData.Model)
@@ -90,7 +66,7 @@ Public Class DatasetViewTests
 
     <Fact>
     Public Sub ChartByIdShowsTheChartPage()
-        Dim result = DirectCast(NewController().ChartById(1), ViewResult)
+        Dim result = DirectCast(DatasetOnGet().ChartById(1), ViewResult)
 
         Assert.Equal("ChartPage", result.ViewName)
         Assert.Equal("Charts/AQIAggregateStationHistory", DirectCast(result.ViewData.Model, ChartModel).ViewName)
@@ -101,7 +77,7 @@ Public Class DatasetViewTests
     <InlineData("C1", "", "ErrorSimple Chart No CASA Station Id specified")>
     <InlineData("ZZ9", "", "ChartNotFound Chart")>
     Public Sub ChartByNumberTakesItsFiltersFromTheAddress(number As String, query As String, expected As String)
-        Dim result = DirectCast(NewController(("number=" & number & "&" & String.Format(query, Today.AddDays(-30).ToString("yyyy-MM-dd"))).TrimEnd("&"c)).ChartByNumber(number), ViewResult)
+        Dim result = DirectCast(DatasetOnGet(("number=" & number & "&" & String.Format(query, Today.AddDays(-30).ToString("yyyy-MM-dd"))).TrimEnd("&"c)).ChartByNumber(number), ViewResult)
 
         Dim described = result.ViewName & " " & result.MasterName
         If TypeOf result.ViewData.Model Is String Then described &= " " & CStr(result.ViewData.Model)
@@ -115,7 +91,7 @@ Public Class DatasetViewTests
 
     <Fact>
     Public Sub GridPagesTheIndexReadings()
-        Dim pages = {1, 2}.Select(Function(p) NewController().Grid(New GridInput With {.GridViewID = 2, .Page = p})).ToList()
+        Dim pages = {1, 2}.Select(Function(p) DatasetOnGet().Grid(New GridInput With {.GridViewID = 2, .Page = p})).ToList()
 
         Assert.Equal("Grids/AQIStationHistory", pages(1).ViewName)
         Dim models = pages.Select(Function(r) DirectCast(r.ViewData.Model, GridModel)).ToList()
@@ -132,7 +108,7 @@ Public Class DatasetViewTests
     <InlineData("G1", "", "ErrorSimple Empty No CASA Station Id specified")>
     <InlineData("G99", "", "GridNotFound")>
     Public Sub GridByNumberTakesItsFiltersAndPageFromTheAddress(number As String, query As String, expected As String)
-        Dim result = DirectCast(NewController(("number=" & number & "&" & query).TrimEnd("&"c)).GridByNumber(number), ViewResult)
+        Dim result = DirectCast(DatasetOnGet(("number=" & number & "&" & query).TrimEnd("&"c)).GridByNumber(number), ViewResult)
 
         Dim described = (result.ViewName & " " & result.MasterName).Trim()
         If TypeOf result.ViewData.Model Is String Then described &= " " & CStr(result.ViewData.Model)
@@ -151,7 +127,7 @@ Public Class DatasetViewTests
 
     <Fact>
     Public Sub GridCountsTheExceedancesOfTheConfiguredChoices()
-        Dim result = NewController().Grid(New GridInput With {.GridViewID = 1004})
+        Dim result = DatasetOnGet().Grid(New GridInput With {.GridViewID = 1004})
 
         Assert.Equal("Grids/Exceedances", result.ViewName)
         Dim counts = DirectCast(DirectCast(result.ViewData.Model, GridModel).Data, ExceedanceSummary).Exceedances
@@ -161,7 +137,7 @@ Public Class DatasetViewTests
 
     <Fact>
     Public Sub FormFilterOffersTheChoicesAndMarksTheConfiguredOnes()
-        Dim result = NewController().FormFilter(1003)
+        Dim result = DatasetOnGet().FormFilter(1003)
 
         Assert.Equal("FormFilters/ExceedancesFilter", result.ViewName)
         Dim filter = DirectCast(DirectCast(result.ViewData.Model, ViewModel).Data, ExceedancesPollutantsStationsFilter)
@@ -173,25 +149,25 @@ Public Class DatasetViewTests
 
     <Fact>
     Public Sub ODataLinksGiveTheArchiveFeedOfAFormFilterViewOnly()
-        Dim result = NewController().ODataLinks(1000)
+        Dim result = DatasetOnGet().ODataLinks(1000)
 
         Assert.Equal("ODataLinks\ODataLinks", result.ViewName)
         Assert.Equal("http://127.0.0.1:8100/aqarchive", DirectCast(DirectCast(result.ViewData.Model, ViewModel).ODataURL, ODataLinks).ODataLink.First())
-        Assert.Equal("View returned is of type CHART. Expected view of type FORMFILTER.", Assert.Throws(Of Exception)(Sub() NewController().ODataLinks(1001)).Message)
+        Assert.Equal("View returned is of type CHART. Expected view of type FORMFILTER.", Assert.Throws(Of Exception)(Sub() DatasetOnGet().ODataLinks(1001)).Message)
     End Sub
 
     <Fact>
     Public Sub ODataLinksChartRendersTheLinksPartialOfAChartView()
-        Dim result = NewController().ODataLinksChart(Input(1))
+        Dim result = DatasetOnGet().ODataLinksChart(Input(1))
 
         Assert.Equal("ODataLinks\ODataLinks", result.ViewName)
         Assert.Null(DirectCast(result.ViewData.Model, ViewModel).ODataURL)
-        Assert.Equal("Error", NewController().ODataLinksChart(Input(1002, "StationID", "1071")).ViewName)
+        Assert.Equal("Error", DatasetOnGet().ODataLinksChart(Input(1002, "StationID", "1071")).ViewName)
     End Sub
 
     <Fact>
     Public Sub DetailsShowsTheViewsOfThePollutantTrendDataset()
-        Dim result = DirectCast(NewController().Details(1000), ViewResult)
+        Dim result = DirectCast(DatasetOnGet().Details(1000), ViewResult)
 
         Dim dataset = DirectCast(result.ViewData.Model, DatasetDetailsModel).Dataset
         Assert.Equal("Air Pollutant Trends", dataset.TITLE)

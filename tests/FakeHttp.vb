@@ -163,15 +163,65 @@ Friend Module DatasetTestSupport
             YearlySummariesByProject.Where(Function(s) s.ProjectId = projectId).ToList().OrderBy(Function(s) s.Year).ToList()
     End Function
 
-    ''' <summary>A DatasetController on a GET with this query, its mappings read as Application_Start does.</summary>
-    Public Function DatasetOnGet(query As String) As CaltaTo.Environment.OSIP.DataLibrary.Controllers.DatasetController
-        HttpContext.Current = New HttpContext(New HttpRequest("", "http://127.0.0.1/", ""), New HttpResponse(New IO.StringWriter()))
-        Dim context As New FakeHttpContext(HttpUtility.ParseQueryString(query))
-        context.Application("ProviderMappings") = XDocument.Load(context.Server.MapPath("001_CaltaToEnvironmentOSIPDataLibrar/src/ViewToProviderMapping.xml")).
+    ''' <summary>ReportRenderer maps "~/" through HttpContext.Current: a request of 001's site folder.</summary>
+    Private Class SiteRequest
+        Inherits Hosting.SimpleWorkerRequest
+
+        Private Shared ReadOnly Site As String = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../001_CaltaToEnvironmentOSIPDataLibrar/src"))
+
+        Public Sub New()
+            MyBase.New("/", Site, "", "", New IO.StringWriter())
+        End Sub
+
+        Public Overrides Function MapPath(virtualPath As String) As String
+            Return IO.Path.Combine(Site, virtualPath.TrimStart("~"c, "/"c))
+        End Function
+    End Class
+
+    ''' <summary>A DatasetController of 001 on a GET with this query, its application state loaded as Application_Start does.</summary>
+    Public Function DatasetOnGet(Optional query As String = "") As CaltaTo.Environment.OSIP.DataLibrary.Controllers.DatasetController
+        AppDomain.CurrentDomain.SetData(".appVPath", "/")
+        HttpContext.Current = New HttpContext(New SiteRequest())
+        Dim context As New FakeHttpContext(HttpUtility.ParseQueryString(query), site:="001_CaltaToEnvironmentOSIPDataLibrar/src")
+        context.Application("ProviderMappings") = XDocument.Load(context.Server.MapPath("~/ViewToProviderMapping.xml")).
             Descendants("Mapping").ToDictionary(Function(m) m.@View, Function(m) m.@ProviderType)
+        Dim reports As New List(Of CaltaTo.Environment.OSIP.DataLibrary.ReportInfo)
+        For Each el In XDocument.Load(context.Server.MapPath("~/ReportProperties.xml")).Descendants("Report")
+            Dim r As New CaltaTo.Environment.OSIP.DataLibrary.ReportInfo With {.Name = el.@Name}
+            For Each child In el.Elements.Where(Function(c) c.Name.LocalName <> "Parameters")
+                r.Properties.Add(child.Name.LocalName, child.Value)
+            Next
+            For Each p In el.Descendants("Parameter")
+                r.ParameterPropertyMappings.Add(p.@Name, p.@Property)
+            Next
+            reports.Add(r)
+        Next
+        context.Application("ReportProperties") = reports
+        Dim routeData As New System.Web.Routing.RouteData
+        routeData.Values("controller") = "Dataset"
         Dim controller As New CaltaTo.Environment.OSIP.DataLibrary.Controllers.DatasetController
-        controller.ControllerContext = New System.Web.Mvc.ControllerContext(context, New System.Web.Routing.RouteData, controller)
+        controller.ControllerContext = New System.Web.Mvc.ControllerContext(context, routeData, controller)
         Return controller
+    End Function
+
+End Module
+
+''' <summary>The sites that start.sh started (ports of stubs/ports.env): their pages, with the views rendered.</summary>
+Friend Module StartedSites
+
+    ''' <summary>GETs the address without following a redirect: the status code, the Location header and the body.</summary>
+    Public Function Fetch(url As String) As (Status As Integer, Location As String, Body As String)
+        Dim request = DirectCast(Net.WebRequest.Create(url), Net.HttpWebRequest)
+        request.AllowAutoRedirect = False
+        Dim response As Net.HttpWebResponse
+        Try
+            response = DirectCast(request.GetResponse(), Net.HttpWebResponse)
+        Catch ex As Net.WebException When ex.Response IsNot Nothing
+            response = DirectCast(ex.Response, Net.HttpWebResponse)
+        End Try
+        Using reader As New IO.StreamReader(response.GetResponseStream())
+            Return (CInt(response.StatusCode), response.Headers("Location"), reader.ReadToEnd())
+        End Using
     End Function
 
 End Module

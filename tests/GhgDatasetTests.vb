@@ -12,7 +12,7 @@ Imports System.Web.Mvc
 Imports System.Web.Routing
 
 ''' <summary>
-''' The greenhouse gas, emissions and SGER compliance dataset views of 001 (issue 10): each
+''' The greenhouse gas, emissions and SGER compliance dataset views of 001: each
 ''' provider's GetData with the parameters of the seed rows (stubs/data/metadata-views-ghg.sql),
 ''' against the stand-in server of tests/app.config (stubs/data/oilsands and specgas), and the
 ''' XML files embedded in 003.

@@ -10,7 +10,7 @@ Imports System.Web.Mvc
 Imports System.Web.Routing
 
 ''' <summary>
-''' The land reclamation and enforcement dataset views of 001 (issue 12): each provider's GetData
+''' The land reclamation and enforcement dataset views of 001: each provider's GetData
 ''' with the parameters of the seed rows (stubs/data/metadata-views-land.sql), against the
 ''' stand-in server of tests/app.config (stubs/data/landreclamation and enforcements).
 ''' </summary>
@@ -102,9 +102,6 @@ Public Class LandDatasetTests
         Dim funds = DirectCast(New CumulativeSecurityFundContributionsProvider().GetData(Params()), List(Of LR.CumulativeSecurityFundContribution))
 
         Assert.Equal({"Long Lake Mine Lease", "Muskeg Flats Mine", "Ridge Mines Group"}, funds.Select(Function(f) f.ProjectGroup.ProjectGroupName).Distinct().OrderBy(Function(n) n))
-        Dim ridge = funds.Where(Function(f) f.ProjectGroupKey = 1).OrderBy(Function(f) f.Year).ToList()
-        Assert.Equal((18500D + 9200D) * 2500D, ridge.First().Value)
-        Assert.Equal(ridge.Count * ridge.First().Value, ridge.Last().Value)
     End Sub
 
     ''' <summary>

@@ -79,14 +79,13 @@ Public Class LightboxTests
 
     <Fact>
     Public Sub TotalProductionIsLastYearsInMillionBarrelsAndCubicMetres()
-        Dim totals = New ixdelia.osip.lightboxserver.areas.moduledata.controllers.ProjectsController().GetTotalProductionAllProjects()
         Dim result = DirectCast(New ProjectsLBController().GetTotalProduction("lb.css"), ViewResult)
 
+        ' stubs/data/oilsands/YearlySeeds.json, last year: the mines (1, 2, 4, 51) market 27,015,132 m³
+        ' (90 % of their bitumen), the in situ projects (6, 7, 8) 16,560,153 m³; a m³ is 6.2898 barrels.
         Assert.Equal(LastYear, result.ViewData("mineYear"))
         Assert.Equal(LastYear, result.ViewData("inSituYear"))
-        Assert.True(CDec(result.ViewData("mineProduction")) > 0)
-        Assert.Equal(Math.Round(totals.MineProduction / 1000000D, 2), result.ViewData("mineProduction"))
-        Assert.Equal(Math.Round(totals.InSituProduction / 6.2898D / 1000000D, 2), result.ViewData("inSituProductionM"))
+        Assert.Equal({169.92D, 27.02D, 104.16D, 16.56D}, {"mineProduction", "mineProductionM", "inSituProduction", "inSituProductionM"}.Select(Function(k) CDec(result.ViewData(k))))
     End Sub
 
     <Fact>
@@ -116,6 +115,34 @@ Public Class LightboxTests
         Assert.Equal(Math.Round(use.TotalInSituWaterUse / 1000000, 2), result.ViewData("totalInSituWater"))
         Assert.Equal(LastYear, result.ViewData("AverageMineFreshWaterPerBarrelCrudeYear"))
         Assert.True(CDbl(result.ViewData("AverageMineFreshWaterPerBarrelCrude")) > 0)
+    End Sub
+
+    ''' <summary>The opening heading of 002's Content/About.html, and the stylesheet link of the Lightbox master for cssPage=lb.css.</summary>
+    Private Const AboutHeading As String = "<h1>About the Oil Sands Information Portal</h1>"
+    Private Const StylesheetLink As String = "<link rel=""stylesheet"" type=""text/css"" href=""lb.css"" />"
+
+    <Fact>
+    Public Sub StyledLightBoxShowsTheContentPageUnderTheStylesheetWithItsDate()
+        Dim page = Fetch("http://127.0.0.1:8002/LightboxLB/GetStyledLightBox?cssPage=lb.css&contentPage=About.html").Body
+
+        Assert.Contains(StylesheetLink, page)
+        Assert.Contains(AboutHeading, page)
+        Assert.Contains("<p class=""modified"">Last modified: ", page)
+    End Sub
+
+    <Fact>
+    Public Sub AboutContentIsTheBodyOfTheAboutPageUnderTheStylesheet()
+        Dim page = Fetch("http://127.0.0.1:8002/PortalLB/GetAboutContent?cssPage=lb.css").Body
+
+        Assert.Contains(StylesheetLink, page)
+        Assert.Contains(AboutHeading, page)
+        Assert.DoesNotContain("<title>About the Oil Sands Information Portal</title>", page)
+    End Sub
+
+    <Fact>
+    Public Sub PageContentIsTheNamedPageOrSaysItCouldNotBeLoaded()
+        Assert.Contains(AboutHeading, Fetch("http://127.0.0.1:8002/PortalLB/GetPageContent?cssPage=lb.css&contentPage=About.html").Body)
+        Assert.Contains("Couldn't load file: '~/Content/Missing.html'", Fetch("http://127.0.0.1:8002/PortalLB/GetPageContent?cssPage=lb.css&contentPage=Missing.html").Body)
     End Sub
 
     ''' <summary>The messages that the SMTP server of tests/app.config (started by start.sh) stored in 002's App_Data/mail.</summary>

@@ -10,6 +10,27 @@ Imports CaltaTo.Environment.OSIP.DataLibrary.Data.Metadata
 ' (stubs/data/metadata.sqlite from 003's Metadata/Schema.sql and stubs/data/metadata-seed.sql).
 Public Class MetadataTests
 
+    <Theory>
+    <InlineData("")>
+    <InlineData("Home/Index")>
+    Public Sub HomeRedirectsToTheDataBrowser(path As String)
+        Dim home = Fetch("http://127.0.0.1:8001/" & path)
+
+        Assert.Equal(302, home.Status)
+        Assert.Equal("/Browser", home.Location)
+    End Sub
+
+    <Fact>
+    Public Sub BrowserPageHoldsTheSearchFormTheFilterListsAndTheMapLink()
+        Dim page = Fetch("http://127.0.0.1:8001/Browser")
+
+        Assert.Equal(200, page.Status)
+        Assert.Contains("<h1>Data browser</h1>", page.Body)
+        Assert.Contains("<form id=""searchForm""", page.Body)
+        Assert.Contains("<div id=""listCategory""></div>", page.Body)
+        Assert.Contains("<a id=""mapSiteLink"" href=""http://127.0.0.1:8002/"">Map</a>", page.Body)
+    End Sub
+
     Private Shared Function Search(page As Integer, sort As String, ParamArray pairs() As String) As SearchGridModel
         Dim input As New SearchInput With {.Page = page, .Sort = sort}
         For i = 0 To pairs.Length - 1 Step 2

@@ -6,7 +6,7 @@ Imports CaltaTo.Environment.OSIP.DataLibrary.Data.Objects
 Imports OS = CaltaTo.Environment.OSIP.DataLibrary.Data.OilSandsApi
 
 ''' <summary>
-''' The production, water use, licence and project dataset views of 001 (issue 11): each provider's
+''' The production, water use, licence and project dataset views of 001: each provider's
 ''' GetData with the parameters of the seed rows (stubs/data/metadata-views-production.sql), against
 ''' the stand-in server of tests/app.config (stubs/data/oilsands and waterallocations).
 ''' </summary>

@@ -8,55 +8,16 @@ Imports CaltaTo.Environment.OSIP.DataLibrary.Controllers
 Imports CaltaTo.Environment.OSIP.DataLibrary.Models
 
 ''' <summary>
-''' The PDF and Excel downloads of 001 (issue 14): DatasetController's PDF, Excel and
+''' The PDF and Excel downloads of 001: DatasetController's PDF, Excel and
 ''' ValidateDownLoadParameters over the DOWNLOAD views of stubs/data/metadata-views-reports.sql, 001's
 ''' Views/Dataset/Reports/*.rdlc, ReportProperties.xml and ViewToProviderMapping.xml, and the
 ''' stand-in server of tests/app.config.
 ''' </summary>
 Public Class ReportDatasetTests
 
-    Private Shared ReadOnly Site As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../001_CaltaToEnvironmentOSIPDataLibrar/src"))
-
     Shared Sub New()
         KeepTestConfiguration()
     End Sub
-
-    ''' <summary>ReportRenderer maps "~/" through HttpContext.Current: a request of 001's site folder.</summary>
-    Private Class SiteRequest
-        Inherits Hosting.SimpleWorkerRequest
-
-        Public Sub New()
-            MyBase.New("/", Site, "", "", New StringWriter())
-        End Sub
-
-        Public Overrides Function MapPath(virtualPath As String) As String
-            Return Path.Combine(Site, virtualPath.TrimStart("~"c, "/"c))
-        End Function
-    End Class
-
-    ''' <summary>A DatasetController on a GET with this query; mappings and reports read as Application_Start does.</summary>
-    Private Shared Function Dataset(Optional query As String = "") As DatasetController
-        AppDomain.CurrentDomain.SetData(".appVPath", "/")
-        HttpContext.Current = New HttpContext(New SiteRequest())
-        Dim context As New FakeHttpContext(HttpUtility.ParseQueryString(query), site:="001_CaltaToEnvironmentOSIPDataLibrar/src")
-        context.Application("ProviderMappings") = XDocument.Load(context.Server.MapPath("~/ViewToProviderMapping.xml")).
-            Descendants("Mapping").ToDictionary(Function(m) m.@View, Function(m) m.@ProviderType)
-        Dim reports As New List(Of ReportInfo)
-        For Each el In XDocument.Load(context.Server.MapPath("~/ReportProperties.xml")).Descendants("Report")
-            Dim r As New ReportInfo With {.Name = el.@Name}
-            For Each child In el.Elements.Where(Function(c) c.Name.LocalName <> "Parameters")
-                r.Properties.Add(child.Name.LocalName, child.Value)
-            Next
-            For Each p In el.Descendants("Parameter")
-                r.ParameterPropertyMappings.Add(p.@Name, p.@Property)
-            Next
-            reports.Add(r)
-        Next
-        context.Application("ReportProperties") = reports
-        Dim controller As New DatasetController
-        controller.ControllerContext = New ControllerContext(context, New RouteData, controller)
-        Return controller
-    End Function
 
     Private Shared Function PdfText(file As FileContentResult) As String
         Return Encoding.GetEncoding(28591).GetString(file.FileContents)
@@ -64,19 +25,18 @@ Public Class ReportDatasetTests
 
     <Fact>
     Public Sub TotalProductionPdfIsNamedAfterTheProjectAndListsEveryYear()
-        Dim file = DirectCast(Dataset().PDF(6000), FileContentResult)
+        Dim file = DirectCast(DatasetOnGet().PDF(6000), FileContentResult)
 
-        Dim totals = DirectCast(New DataProviders.YearlyTotalProductionProvider().GetData(New List(Of Parameter)), YearlyProductionTotals)
         Assert.Equal("Total Oil Sands Production.pdf", file.FileDownloadName)
         Assert.Equal("application/pdf", file.ContentType)
         Dim text = PdfText(file)
         Assert.StartsWith("%PDF-1.4", text)
         Assert.Contains("(Project: Total Oil Sands Production) Tj", text)
-        Assert.NotEmpty(totals.ProductionData)
-        For Each total In totals.ProductionData
-            Assert.Contains("(" & total.Year & ") Tj", text)
-            Assert.Contains("(" & total.TotalMiningBitumenM3.Value.ToString("N0") & ") Tj", text)
+        For y = Now.Year - 6 To Now.Year - 1
+            Assert.Contains("(" & y & ") Tj", text)
         Next
+        ' stubs/data/oilsands/YearlySeeds.json, last year: the bitumen of the mines 1, 2, 4 and 51.
+        Assert.Contains("(30,016,814) Tj", text)
     End Sub
 
     ''' <summary>A download is the full set of the paged grid of the same station: one sheet row per reading.</summary>
@@ -84,9 +44,9 @@ Public Class ReportDatasetTests
     <InlineData(6001, 2, "Air Quality Index Measurements.xls", "ReadingDateTime")>
     <InlineData(6004, 5, "Water Quantity Measurements.xls", "ReadingDate")>
     Public Sub ExcelHoldsTheFullSetOfThePagedGrid(downloadId As Integer, gridId As Integer, name As String, dateField As String)
-        Dim file = DirectCast(Dataset().Excel(downloadId), FileContentResult)
+        Dim file = DirectCast(DatasetOnGet().Excel(downloadId), FileContentResult)
 
-        Dim grid = DirectCast(Dataset().Grid(New GridInput With {.GridViewID = gridId}).ViewData.Model, GridModel)
+        Dim grid = DirectCast(DatasetOnGet().Grid(New GridInput With {.GridViewID = gridId}).ViewData.Model, GridModel)
         Assert.Equal(name, file.FileDownloadName)
         Assert.Equal("application/vnd.ms-excel", file.ContentType)
         Dim ss As XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
@@ -100,11 +60,11 @@ Public Class ReportDatasetTests
 
     <Fact>
     Public Sub PartyEnforcementsPdfListsOnlyTheNamedPartyWithItsTotalPenalty()
-        Dim text = PdfText(DirectCast(Dataset().PDF(6007), FileContentResult))
+        Dim text = PdfText(DirectCast(DatasetOnGet().PDF(6007), FileContentResult))
 
-        Dim actions = New Data.DataQueries().GetEnforcementsByAccountableParty("Athabasca Ridge Mining Ltd.")
-        Assert.Contains("(" & actions.Count & " actions) Tj", text)
-        Assert.Contains("(" & actions.Sum(Function(a) a.Penalty.GetValueOrDefault).ToString("N0") & ") Tj", text)
+        ' stubs/data/enforcements/Enforcements.json: the party's three actions in the oil sands area, one with a penalty of $45,000.
+        Assert.Contains("(3 actions) Tj", text)
+        Assert.Contains("(45,000) Tj", text)
         Assert.DoesNotContain("Cold Lake Heavy Oil Company", text)
     End Sub
 
@@ -114,7 +74,7 @@ Public Class ReportDatasetTests
     <InlineData(6003, "", "No CASA Station Id specified")>
     <InlineData(6003, "CasaStationID=1070", "ok")>
     Public Sub ValidateDownLoadParametersGivesOkOrTheValidatorsMessage(id As Integer, query As String, expected As String)
-        Dim result = DirectCast(Dataset(query).ValidateDownLoadParameters(id), JavaScriptResult)
+        Dim result = DirectCast(DatasetOnGet(query).ValidateDownLoadParameters(id), JavaScriptResult)
 
         Assert.Equal(expected, result.Script)
     End Sub

@@ -6,7 +6,7 @@ Imports CaltaTo.Environment.OSIP.DataLibrary.Data.Metadata
 Imports WQn = CaltaTo.Environment.OSIP.DataLibrary.Data.WaterQuantity
 
 ''' <summary>
-''' The water quality and water quantity dataset views of 001 (issue 13): each provider's GetData
+''' The water quality and water quantity dataset views of 001: each provider's GetData
 ''' with the view filters of its seed rows (stubs/data/metadata-views-water.sql on the main seed's
 ''' water datasets 4-11, the ones DetailsRedirect reaches for WA5, WA6, WA9/WA15 and WA10), against
 ''' the stand-in server of tests/app.config (stubs/data/waterquantity and waterquality).

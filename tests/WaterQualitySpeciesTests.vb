@@ -10,7 +10,7 @@ Imports WQ = ixdelia.osip.data.WaterQualityService
 ''' The jobs on the OData v4 services (water quality AWIC, species at risk), run through the
 ''' controllers against the stand-in server of tests/app.config and its data under stubs/data.
 ''' </summary>
-Public Class StandInV4Tests
+Public Class WaterQualitySpeciesTests
 
     <Fact>
     Public Sub LakeStationIsTheInventoryLabelledWithTheStationNameAndLocation()

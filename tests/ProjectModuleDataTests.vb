@@ -7,7 +7,7 @@ Imports OS = ixdelia.osip.data.OilSandsApi
 ''' through the controllers against the stand-in server of tests/app.config and its data under
 ''' stubs/data/oilsands, enforcements and landreclamation. Yearly data runs to last year.
 ''' </summary>
-Public Class StandInV3Tests
+Public Class ProjectModuleDataTests
 
     Private Shared ReadOnly LastYear As Integer = DateTime.Now.Year - 1
 
