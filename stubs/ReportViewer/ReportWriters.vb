@@ -4,7 +4,6 @@
 Imports System.Globalization
 Imports System.IO
 Imports System.Text
-Imports System.Text.RegularExpressions
 Imports System.Xml
 
 Namespace Global.Microsoft.Reporting.WebForms
@@ -37,16 +36,14 @@ Namespace Global.Microsoft.Reporting.WebForms
             Dim c = _content
             Dim usable = c.PageWidth - c.MarginLeft - c.MarginRight
             NewPage()
-            For i = 0 To c.Headings.Count - 1
-                Paragraph(c.Headings(i), If(i = 0, 14, 10), i = 0, usable)
-            Next
+            Paragraph(c.Title, 14, True, usable)
             For Each p In c.Parameters
                 Paragraph(p.Key & ": " & p.Value, CellSize, False, usable)
             Next
             _y -= 8
 
             ' column widths: each column's natural width, shared out fairly when they do not fit
-            Dim columns = If(c.Rows.Count = 0, 0, c.Rows.Max(Function(r) r.Values.Count))
+            Dim columns = c.Rows.Max(Function(r) r.Values.Count)
             Dim natural = Enumerable.Range(0, columns).Select(Function(i) c.Rows.Max(Function(r) TextWidth(r.Text(i), CellSize, r.IsHeader)) + 8).ToArray()
             Dim widths(columns - 1) As Double
             Dim remaining = usable
@@ -80,7 +77,6 @@ Namespace Global.Microsoft.Reporting.WebForms
 
         Private Sub Paragraph(text As String, size As Double, bold As Boolean, width As Double)
             For Each line In Wrap(text, width, size, bold)
-                If _y - size * 1.3 < _content.MarginBottom + 14 Then NewPage()
                 _y -= size * 1.3
                 Show(_content.MarginLeft, _y + size * 0.25, line, size, bold)
             Next
@@ -97,8 +93,8 @@ Namespace Global.Microsoft.Reporting.WebForms
             Dim total = widths.Sum()
             If row.IsHeader Then _page.AppendFormat("0.9 g {0} {1} {2} {3} re f 0 g" & vbLf, N(x), N(_y - height), N(total), N(height))
             For i = 0 To widths.Length - 1
-                Dim value = If(i < row.Values.Count, row.Values(i), Nothing)
-                Dim numeric = TypeOf value Is Decimal OrElse TypeOf value Is Double OrElse TypeOf value Is Single OrElse TypeOf value Is Integer OrElse TypeOf value Is Long OrElse TypeOf value Is Short
+                Dim value = row.Values(i)
+                Dim numeric = TypeOf value Is Decimal OrElse TypeOf value Is Double OrElse TypeOf value Is Integer
                 Dim lines = Wrap(row.Text(i), widths(i) - 6, CellSize, row.IsHeader)
                 For k = 0 To lines.Count - 1
                     Dim left = If(numeric, x + widths(i) - 3 - TextWidth(lines(k), CellSize, row.IsHeader), x + 3)
@@ -208,16 +204,14 @@ Namespace Global.Microsoft.Reporting.WebForms
         Private Shared ReadOnly Ss As XNamespace = "urn:schemas-microsoft-com:office:spreadsheet"
 
         Public Shared Function Write(content As ReportContent) As Byte()
-            Dim columns = If(content.Rows.Count = 0, 1, Math.Max(1, content.Rows.Max(Function(r) r.Values.Count)))
+            Dim columns = content.Rows.Max(Function(r) r.Values.Count)
             Dim table As New XElement(Ss + "Table")
             For i = 0 To columns - 1
                 Dim index = i
-                Dim longest = content.Rows.Select(Function(r) r.Text(index).Length).DefaultIfEmpty(0).Max()
+                Dim longest = content.Rows.Max(Function(r) r.Text(index).Length)
                 table.Add(New XElement(Ss + "Column", New XAttribute(Ss + "Width", Math.Min(300, Math.Max(50, longest * 6 + 10)))))
             Next
-            For i = 0 To content.Headings.Count - 1
-                table.Add(TextRow(content.Headings(i), If(i = 0, "title", Nothing)))
-            Next
+            table.Add(New XElement(Ss + "Row", Cell(content.Title, "String", "title")))
             For Each p In content.Parameters
                 table.Add(New XElement(Ss + "Row", Cell(p.Key, "String", "bold"), Cell(p.Value, "String", Nothing)))
             Next
@@ -228,12 +222,10 @@ Namespace Global.Microsoft.Reporting.WebForms
                     Dim value = r.Values(i)
                     If r.IsHeader Then
                         row.Add(Cell(r.Text(i), "String", "header"))
-                    ElseIf TypeOf value Is Decimal OrElse TypeOf value Is Double OrElse TypeOf value Is Single OrElse TypeOf value Is Integer OrElse TypeOf value Is Long OrElse TypeOf value Is Short OrElse TypeOf value Is Byte Then
+                    ElseIf TypeOf value Is Decimal OrElse TypeOf value Is Double OrElse TypeOf value Is Integer Then
                         row.Add(Cell(Convert.ToString(value, CultureInfo.InvariantCulture), "Number", Nothing))
                     ElseIf TypeOf value Is Date Then
                         row.Add(Cell(CDate(value).ToString("yyyy-MM-ddTHH:mm:ss.fff", CultureInfo.InvariantCulture), "DateTime", "date"))
-                    ElseIf TypeOf value Is Boolean Then
-                        row.Add(Cell(If(CBool(value), "1", "0"), "Boolean", Nothing))
                     Else
                         row.Add(Cell(r.Text(i), "String", Nothing))
                     End If
@@ -248,7 +240,7 @@ Namespace Global.Microsoft.Reporting.WebForms
                     Style("bold", New XElement(Ss + "Font", New XAttribute(Ss + "Bold", 1))),
                     Style("header", New XElement(Ss + "Font", New XAttribute(Ss + "Bold", 1)), New XElement(Ss + "Interior", New XAttribute(Ss + "Color", "#E6E6E6"), New XAttribute(Ss + "Pattern", "Solid"))),
                     Style("date", New XElement(Ss + "NumberFormat", New XAttribute(Ss + "Format", "General Date")))),
-                New XElement(Ss + "Worksheet", New XAttribute(Ss + "Name", SheetName(content.Name)), table))
+                New XElement(Ss + "Worksheet", New XAttribute(Ss + "Name", content.Name), table))
             Dim doc As New XDocument(New XDeclaration("1.0", "utf-8", Nothing), New XProcessingInstruction("mso-application", "progid=""Excel.Sheet"""), workbook)
 
             Using output As New MemoryStream
@@ -263,21 +255,10 @@ Namespace Global.Microsoft.Reporting.WebForms
             Return New XElement(Ss + "Style", New XAttribute(Ss + "ID", id), children)
         End Function
 
-        Private Shared Function TextRow(text As String, styleId As String) As XElement
-            Return New XElement(Ss + "Row", Cell(text, "String", styleId))
-        End Function
-
         Private Shared Function Cell(value As String, type As String, styleId As String) As XElement
             Dim result As New XElement(Ss + "Cell", New XElement(Ss + "Data", New XAttribute(Ss + "Type", type), If(value, "")))
             If styleId IsNot Nothing Then result.Add(New XAttribute(Ss + "StyleID", styleId))
             Return result
-        End Function
-
-        ''' <summary>A worksheet name Excel accepts: at most 31 characters, none of []:*?/\.</summary>
-        Private Shared Function SheetName(name As String) As String
-            Dim clean = Regex.Replace(If(name, ""), "[\[\]:*?/\\]", "_")
-            If clean.Length > 31 Then clean = clean.Substring(0, 31)
-            Return If(clean = "", "Sheet1", clean)
         End Function
     End Class
 
