@@ -1,5 +1,6 @@
 ' Stand-in for ELMAH, which is not served: only the members the sites call. Each error handed to
-' it is written as an XML file under ~/App_Data/errors, unless the errorFilter section excludes it.
+' it is written as an XML file under ~/App_Data/errors, unless the errorFilter section excludes
+' its HTTP status code.
 Imports System.Configuration
 Imports System.IO
 Imports System.Web
@@ -7,7 +8,6 @@ Imports System.Web
 Namespace Global.Elmah
 
     Public Class [Error]
-        Public Property Exception As Exception
         Public Property Type As String
         Public Property Message As String
         Public Property Detail As String
@@ -16,7 +16,6 @@ Namespace Global.Elmah
         Public Property Time As DateTime
 
         Public Sub New(e As Exception, context As HttpContext)
-            Exception = e
             Dim baseException = e.GetBaseException()
             Type = baseException.GetType().FullName
             Message = baseException.Message
@@ -78,11 +77,9 @@ Namespace Global.Elmah
     Public Class ErrorFilterModule
         Public Class AssertionHelperContext
             Public ReadOnly Property Exception As Exception
-            Public ReadOnly Property Context As HttpContext
 
             Public Sub New(e As Exception, context As HttpContext)
                 Exception = e
-                Me.Context = context
             End Sub
 
             Public ReadOnly Property HttpStatusCode As Integer
@@ -95,8 +92,8 @@ Namespace Global.Elmah
     End Class
 
     ''' <summary>
-    ''' A filter rule: &lt;test&gt; holding &lt;equal binding="HttpStatusCode" value="404"/&gt; or
-    ''' &lt;is-type binding="BaseException" type="Full.Type.Name"/&gt; elements; any match filters the error out.
+    ''' A filter rule: &lt;test&gt; holding &lt;equal binding="HttpStatusCode" value="404"/&gt; elements;
+    ''' any match filters the error out.
     ''' </summary>
     Public Class ErrorFilterAssertion
         Private ReadOnly _rules As List(Of XElement)
@@ -107,12 +104,7 @@ Namespace Global.Elmah
 
         Public Function Test(context As ErrorFilterModule.AssertionHelperContext) As Boolean
             For Each rule In _rules
-                Select Case rule.Name.LocalName
-                    Case "equal"
-                        If CStr(rule.Attribute("binding")) = "HttpStatusCode" AndAlso CStr(rule.Attribute("value")) = context.HttpStatusCode.ToString() Then Return True
-                    Case "is-type"
-                        If context.Exception.GetBaseException().GetType().FullName = CStr(rule.Attribute("type")) Then Return True
-                End Select
+                If rule.Name.LocalName = "equal" AndAlso CStr(rule.Attribute("binding")) = "HttpStatusCode" AndAlso CStr(rule.Attribute("value")) = context.HttpStatusCode.ToString() Then Return True
             Next
             Return False
         End Function
@@ -128,8 +120,7 @@ Namespace Global.Elmah
 
         Public Function Create(parent As Object, configContext As Object, section As Xml.XmlNode) As Object Implements IConfigurationSectionHandler.Create
             Dim element = XElement.Parse(section.OuterXml)
-            Dim test = element.Element("test")
-            Return New ErrorFilterConfiguration With {.Assertion = New ErrorFilterAssertion(If(test Is Nothing, Enumerable.Empty(Of XElement)(), test.Elements()))}
+            Return New ErrorFilterConfiguration With {.Assertion = New ErrorFilterAssertion(element.Element("test").Elements())}
         End Function
     End Class
 
