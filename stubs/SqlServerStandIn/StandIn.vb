@@ -20,14 +20,6 @@ Namespace Global.SqlServerStandIn
         Public Overrides Function CreateConnection() As DbConnection
             Return New StandInConnection
         End Function
-
-        Public Overrides Function CreateCommand() As DbCommand
-            Return New StandInCommand
-        End Function
-
-        Public Overrides Function CreateParameter() As DbParameter
-            Return New SqliteParameter
-        End Function
     End Class
 
     Public Class StandInConnection
@@ -35,13 +27,6 @@ Namespace Global.SqlServerStandIn
 
         Private _connectionString As String = ""
         Friend ReadOnly Inner As New SqliteConnection
-
-        Public Sub New()
-        End Sub
-
-        Public Sub New(connectionString As String)
-            _connectionString = connectionString
-        End Sub
 
         ''' <summary>
         ''' Reports MultipleActiveResultSets, as SQLite reads several result sets on one connection at
