@@ -24,5 +24,5 @@
            series.Points.AddXY(m.ReadingDateTime, m.Value)
        Next
        Model.FormatChart(chart) %>
-<%= chart.ToHtml() %>
+<% chart.RenderControl(New HtmlTextWriter(ViewContext.Writer)) %>
 <% End If %>

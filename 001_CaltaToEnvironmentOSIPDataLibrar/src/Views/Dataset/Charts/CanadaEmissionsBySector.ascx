@@ -20,4 +20,4 @@
        series.Points(series.Points.AddXY(s.Sector, s.Emissions)).Label = "#PERCENT{P0}"
    Next
    Model.FormatChart(chart) %>
-<%= chart.ToHtml() %>
+<% chart.RenderControl(New HtmlTextWriter(ViewContext.Writer)) %>

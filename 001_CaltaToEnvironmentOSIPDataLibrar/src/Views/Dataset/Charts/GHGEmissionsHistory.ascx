@@ -32,5 +32,5 @@
            sgrr.Points.AddXY(h.Year.ToString(), h.SGRRTotal)
        Next
        Model.FormatChart(chart) %>
-<%= chart.ToHtml() %>
+<% chart.RenderControl(New HtmlTextWriter(ViewContext.Writer)) %>
 <% End If %>

@@ -22,5 +22,5 @@
            series.Points.AddXY(i.Year.ToString(), i.Intensity)
        Next
        Model.FormatChart(chart) %>
-<%= chart.ToHtml() %>
+<% chart.RenderControl(New HtmlTextWriter(ViewContext.Writer)) %>
 <% End If %>

@@ -20,4 +20,4 @@
        If c.Country = "Canada" Then series.Points(index).Color = Model.Colors(2)
    Next
    Model.FormatChart(chart) %>
-<%= chart.ToHtml() %>
+<% chart.RenderControl(New HtmlTextWriter(ViewContext.Writer)) %>

@@ -29,5 +29,5 @@
            brackish.Points.AddXY(u.Year.ToString(), If(u.BrackishWaterUse.HasValue, u.BrackishWaterUse.Value / 1000000D, 0D))
        Next
        Model.FormatChart(chart) %>
-<%= chart.ToHtml() %>
+<% chart.RenderControl(New HtmlTextWriter(ViewContext.Writer)) %>
 <% End If %>

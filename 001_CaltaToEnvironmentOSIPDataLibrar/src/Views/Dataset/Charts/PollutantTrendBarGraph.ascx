@@ -31,5 +31,5 @@
            index += 1
        Next
        Model.FormatChart(chart) %>
-<%= chart.ToHtml() %>
+<% chart.RenderControl(New HtmlTextWriter(ViewContext.Writer)) %>
 <% End If %>

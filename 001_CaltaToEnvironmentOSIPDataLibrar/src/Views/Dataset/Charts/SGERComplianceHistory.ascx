@@ -40,5 +40,5 @@
            required.Points.AddXY(label, y.CreditsRequired)
        Next
        Model.FormatChart(chart) %>
-<%= chart.ToHtml() %>
+<% chart.RenderControl(New HtmlTextWriter(ViewContext.Writer)) %>
 <% End If %>

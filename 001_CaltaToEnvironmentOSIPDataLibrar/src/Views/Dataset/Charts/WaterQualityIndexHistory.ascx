@@ -49,7 +49,7 @@
            index += 1
        Next
        Model.FormatChart(chart) %>
-<%= chart.ToHtml() %>
+<% chart.RenderControl(New HtmlTextWriter(ViewContext.Writer)) %>
 <p class="ratings">
 <% For Each rating As WaterQualityRating In history.Ratings %>
     <span style="border-left: 1em solid <%: rating.WebColor %>; padding-left: 0.3em; margin-right: 1em;"><%: rating.Name %> (<%: rating.MinValue %>-<%: rating.MaxValue %>)</span>

@@ -26,5 +26,5 @@
            series.Points.AddXY(v.SampleDate, v.Value.Value)
        Next
        Model.FormatChart(chart) %>
-<%= chart.ToHtml() %>
+<% chart.RenderControl(New HtmlTextWriter(ViewContext.Writer)) %>
 <% End If %>

@@ -25,5 +25,5 @@
            series.Points.AddXY(m.Date, m.Value)
        Next
        Model.FormatChart(chart) %>
-<%= chart.ToHtml() %>
+<% chart.RenderControl(New HtmlTextWriter(ViewContext.Writer)) %>
 <% End If %>

@@ -22,5 +22,5 @@
            series.Points.AddXY(v.Year.ToString(), v.WaterUsedPerBarrelProduced)
        Next
        Model.FormatChart(chart) %>
-<%= chart.ToHtml() %>
+<% chart.RenderControl(New HtmlTextWriter(ViewContext.Writer)) %>
 <% End If %>

@@ -22,5 +22,5 @@
            series.Points.AddXY(p.Year.ToString(), p.ProductionValue)
        Next
        Model.FormatChart(chart) %>
-<%= chart.ToHtml() %>
+<% chart.RenderControl(New HtmlTextWriter(ViewContext.Writer)) %>
 <% End If %>

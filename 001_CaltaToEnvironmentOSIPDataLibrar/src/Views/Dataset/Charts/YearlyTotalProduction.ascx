@@ -28,6 +28,6 @@
            chart.Series(3).Points.AddXY(t.Year, t.TotalSyntheticCrudeOilBBL)
        Next
        Model.FormatChart(chart) %>
-<%= chart.ToHtml() %>
+<% chart.RenderControl(New HtmlTextWriter(ViewContext.Writer)) %>
 <p class="note"><%: totals.FrothTreatmentProjectNames %></p>
 <% End If %>
