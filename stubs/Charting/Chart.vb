@@ -1,32 +1,30 @@
 ' Stand-in for ASP.NET's chart control (System.Web.UI.DataVisualization.Charting), which Mono
-' lacks. A renderer: Render (and ToHtml) writes the chart as inline SVG computed from its series,
+' lacks. A renderer: RenderControl writes the chart as inline SVG computed from its series,
 ' titles, chart areas and legends; there is no image handler.
 '
-' Members view writers can use (a plain subset of the real API):
-'   Chart (a WebControl): Series, ChartAreas, Legends, Titles, Palette, PaletteCustomColors,
-'     Width/Height (Unit, pixels; default 300x300), BackColor, CssClass, ID, BorderlineWidth,
-'     BorderlineColor, BorderlineDashStyle, BorderSkin.SkinStyle, ImageStorageMode (ignored),
-'     RenderControl(writer) / ToHtml() As String.
+' Members the project uses (a plain subset of the real API):
+'   Chart (a WebControl): Series, ChartAreas, Legends, Titles, PaletteCustomColors,
+'     Width/Height (Unit, pixels; 300 when not above 0), BorderlineWidth, BorderlineColor,
+'     BorderlineDashStyle, BorderSkin.SkinStyle and ImageStorageMode (the last three ignored),
+'     RenderControl(writer).
 '   Collections (Series, ChartAreas, Legends, Titles): Add(name) returns the new element
-'     (Titles.Add(text) sets Text), Add(element), item by index or by name, FindByName(name), Count.
-'   Series: Name, ChartType (SeriesChartType), Color, LegendText, IsVisibleInLegend, ChartArea
-'     (name), BorderWidth, ToolTip, IsValueShownAsLabel, Enabled, Points.
-'   Points (DataPointCollection): AddXY(x, y) and AddY(y) return the index; DataBindXY(xs, ys),
-'     DataBindY(ys), Add(DataPoint), Clear(). x may be a number, a Date or a String (a string
-'     becomes the point's AxisLabel); a y of Nothing/DBNull gives an empty (undrawn) point.
-'   DataPoint: XValue, YValues, AxisLabel, Color, Label, ToolTip, IsEmpty.
-'   SeriesChartType: Point, Line, Spline (drawn as a line), Bar, StackedBar, Column,
-'     StackedColumn, Area, StackedArea, Pie, Doughnut.
-'   ChartArea: Name, AxisX, AxisY, Axes. Axis: Title, TitleFont, Minimum, Maximum, Interval
-'     (NaN/0 = automatic), IsStartedFromZero, LabelStyle (Format, Angle, Font), MajorGrid
-'     (Enabled, LineColor). Bar charts put AxisX on the left, as the real control does.
-'   Legend: Name, Docking (Top/Right/Bottom/Left), Enabled, Font. No legend unless one is added.
-'   Title: Name, Text, Font, Docking (Top/Bottom), ForeColor.
-'   ChartColorPalette: None, BrightPastel (default), Bright, Pastel, Grayscale; a non-empty
-'     PaletteCustomColors wins over Palette.
+'     (Titles.Add(text) sets Text), item by index, Count.
+'   Series: Name, ChartType (SeriesChartType), Color, LegendText (the entries of a pie's legend),
+'     ChartArea (name), BorderWidth, ToolTip, Points.
+'   Points (DataPointCollection): AddXY(x, y) returns the index. x is a Date or a String (a string
+'     becomes the point's AxisLabel); a y of Nothing gives an empty (undrawn) point.
+'   DataPoint: Color, Label, ToolTip.
+'   SeriesChartType: Line, Bar, Column, StackedColumn, Pie. Bar charts put AxisX on the left, as
+'     the real control does.
+'   ChartArea: Name, AxisX, AxisY, Axes. Axis: Title, TitleFont, Minimum, Maximum,
+'     IsStartedFromZero, LabelStyle (Format, Font).
+'   Legend: Name, Docking (Right/Bottom). No legend unless one is added; its text is 8pt.
+'   Title: Name, Text, Font.
 '   Text keywords in Label, ToolTip and LegendText: #VALX, #VALY, #SERIESNAME, #AXISLABEL,
 '     #PERCENT, each optionally with a format, e.g. #VALY{N0}.
-' Series without a matching ChartArea go to the first area; several areas stack vertically.
+' The fonts of the titles and axes must be set (ChartModel.FormatChart sets them). A series
+' without a Color, and each point of a pie, take PaletteCustomColors in turn. Series without a
+' matching ChartArea go to the first area; several areas stack vertically.
 Imports System.Collections.ObjectModel
 Imports System.Drawing
 Imports System.Globalization
@@ -39,59 +37,34 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
 
     Public Enum ImageStorageMode
         UseHttpHandler
-        UseImageLocation
     End Enum
 
     Public Enum BorderSkinStyle
-        None
-        Emboss
         Raised
-        Sunken
     End Enum
 
     Public Enum ChartDashStyle
-        NotSet
-        Dash
-        DashDot
-        DashDotDot
-        Dot
         Solid
     End Enum
 
     Public Enum SeriesChartType
-        Point
         Line
-        Spline
         Bar
-        StackedBar
         Column
         StackedColumn
-        Area
-        StackedArea
         Pie
-        Doughnut
     End Enum
 
     Public Enum Docking
-        Top
         Right
         Bottom
-        Left
-    End Enum
-
-    Public Enum ChartColorPalette
-        None
-        BrightPastel
-        Bright
-        Pastel
-        Grayscale
     End Enum
 
     Public MustInherit Class ChartNamedElement
         Public Property Name As String = ""
     End Class
 
-    ''' <summary>A collection whose elements are also found by name; Add(name) creates one.</summary>
+    ''' <summary>A collection of named elements; Add(name) creates one.</summary>
     Public Class NamedCollection(Of T As ChartNamedElement)
         Inherits Collection(Of T)
 
@@ -102,18 +75,6 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
             _prefix = prefix
             _create = create
         End Sub
-
-        Default Public Overloads ReadOnly Property Item(name As String) As T
-            Get
-                Dim found = FindByName(name)
-                If found Is Nothing Then Throw New ArgumentException(String.Format("A chart element with the name '{0}' could not be found in the '{1}' collection.", name, _prefix))
-                Return found
-            End Get
-        End Property
-
-        Public Function FindByName(name As String) As T
-            Return Me.FirstOrDefault(Function(e) e.Name = name)
-        End Function
 
         Public Overloads Function Add(name As String) As T
             Dim element = _create(name)
@@ -159,11 +120,6 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
         Inherits ChartNamedElement
         Public Property Text As String = ""
         Public Property Font As Font
-        Public Property Docking As Docking = Docking.Top
-        Public Property ForeColor As Color = Color.Black
-
-        Public Sub New()
-        End Sub
 
         Public Sub New(text As String)
             Me.Text = text
@@ -173,22 +129,14 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
     Public Class LabelStyle
         Public Property Font As Font
         Public Property Format As String = ""
-        Public Property Angle As Integer
-    End Class
-
-    Public Class Grid
-        Public Property Enabled As Boolean = True
-        Public Property LineColor As Color = Color.LightGray
     End Class
 
     Public Class Axis
         Public Property Title As String = ""
         Public Property TitleFont As Font
         Public Property LabelStyle As New LabelStyle
-        Public Property MajorGrid As New Grid
         Public Property Minimum As Double = Double.NaN
         Public Property Maximum As Double = Double.NaN
-        Public Property Interval As Double = Double.NaN
         Public Property IsStartedFromZero As Boolean = True
     End Class
 
@@ -207,8 +155,6 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
     Public Class Legend
         Inherits ChartNamedElement
         Public Property Docking As Docking = Docking.Right
-        Public Property Enabled As Boolean = True
-        Public Property Font As Font
     End Class
 
     Public Class BorderSkin
@@ -223,14 +169,6 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
         Public Property Label As String = ""
         Public Property ToolTip As String = ""
         Public Property IsEmpty As Boolean
-
-        Public Sub New()
-        End Sub
-
-        Public Sub New(xValue As Double, yValue As Double)
-            Me.XValue = xValue
-            YValues = {yValue}
-        End Sub
     End Class
 
     Public Class DataPointCollection
@@ -249,49 +187,15 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
                 _series.XIsDate = True
             ElseIf TypeOf xValue Is String Then
                 point.AxisLabel = CStr(xValue)
-            ElseIf xValue IsNot Nothing AndAlso Not IsDBNull(xValue) Then
-                point.XValue = Convert.ToDouble(xValue, CultureInfo.InvariantCulture)
-                _series.XIsNumeric = True
             End If
-            SetY(point, yValues)
-            Add(point)
-            Return Count - 1
-        End Function
-
-        Public Function AddY(ParamArray yValues As Object()) As Integer
-            Dim point As New DataPoint With {.XValue = Count + 1}
-            SetY(point, yValues)
-            Add(point)
-            Return Count - 1
-        End Function
-
-        Public Sub DataBindXY(xValues As IEnumerable, ParamArray yValues As IEnumerable())
-            Clear()
-            Dim ys = yValues.Select(Function(e) e.Cast(Of Object)().ToList()).ToList()
-            Dim i = 0
-            For Each x In xValues
-                AddXY(x, ys.Select(Function(l) If(i < l.Count, l(i), Nothing)).ToArray())
-                i += 1
-            Next
-        End Sub
-
-        Public Sub DataBindY(ParamArray yValues As IEnumerable())
-            Clear()
-            Dim ys = yValues.Select(Function(e) e.Cast(Of Object)().ToList()).ToList()
-            For i = 0 To If(ys.Count = 0, 0, ys.Max(Function(l) l.Count)) - 1
-                Dim index = i
-                AddY(ys.Select(Function(l) If(index < l.Count, l(index), Nothing)).ToArray())
-            Next
-        End Sub
-
-        Private Shared Sub SetY(point As DataPoint, yValues As Object())
-            If yValues Is Nothing OrElse yValues.Length = 0 OrElse yValues(0) Is Nothing OrElse IsDBNull(yValues(0)) Then
+            If yValues(0) Is Nothing Then
                 point.IsEmpty = True
-                point.YValues = {0.0}
             Else
-                point.YValues = yValues.Select(Function(y) If(y Is Nothing OrElse IsDBNull(y), 0.0, Convert.ToDouble(y, CultureInfo.InvariantCulture))).ToArray()
+                point.YValues = {Convert.ToDouble(yValues(0), CultureInfo.InvariantCulture)}
             End If
-        End Sub
+            Add(point)
+            Return Count - 1
+        End Function
     End Class
 
     Public Class Series
@@ -299,23 +203,15 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
         Public Property ChartType As SeriesChartType = SeriesChartType.Column
         Public Property Color As Color = Color.Empty
         Public Property LegendText As String = ""
-        Public Property IsVisibleInLegend As Boolean = True
         Public Property ChartArea As String = ""
         Public Property BorderWidth As Integer = 1
         Public Property ToolTip As String = ""
-        Public Property IsValueShownAsLabel As Boolean
-        Public Property Enabled As Boolean = True
         Public ReadOnly Property Points As DataPointCollection
         Friend Property XIsDate As Boolean
-        Friend Property XIsNumeric As Boolean
-
-        Public Sub New()
-            Points = New DataPointCollection(Me)
-        End Sub
 
         Public Sub New(name As String)
-            Me.New()
             Me.Name = name
+            Points = New DataPointCollection(Me)
         End Sub
     End Class
 
@@ -327,21 +223,16 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
         Public ReadOnly Property ChartAreas As New ChartAreaCollection
         Public ReadOnly Property Legends As New LegendCollection
         Public ReadOnly Property Titles As New TitleCollection
-        Public Property Palette As ChartColorPalette = ChartColorPalette.BrightPastel
         Public Property PaletteCustomColors As Color() = New Color() {}
         Public Property BorderSkin As New BorderSkin
         Public Property BorderlineWidth As Integer
         Public Property BorderlineColor As Color
         Public Property BorderlineDashStyle As ChartDashStyle
 
+        ''' <summary>Writes the chart as an inline SVG element.</summary>
         Protected Overrides Sub Render(writer As HtmlTextWriter)
-            writer.Write(ToHtml())
+            writer.Write(New SvgChartWriter(Me).Write())
         End Sub
-
-        ''' <summary>The chart as an inline SVG element.</summary>
-        Public Function ToHtml() As String
-            Return New SvgChartWriter(Me).Write()
-        End Function
     End Class
 
     ''' <summary>Lays out and draws one chart as SVG.</summary>
@@ -351,21 +242,9 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
         Private ReadOnly _colors As New Dictionary(Of Series, Color)
         Private ReadOnly _palette As Color()
 
-        Private Shared ReadOnly Palettes As New Dictionary(Of ChartColorPalette, Color()) From {
-            {ChartColorPalette.BrightPastel, {Color.FromArgb(65, 140, 240), Color.FromArgb(252, 180, 65), Color.FromArgb(224, 64, 10), Color.FromArgb(5, 100, 146), Color.FromArgb(191, 191, 191), Color.FromArgb(26, 59, 105), Color.FromArgb(255, 227, 130), Color.FromArgb(18, 156, 221), Color.FromArgb(202, 107, 75), Color.FromArgb(0, 92, 219), Color.FromArgb(243, 210, 136), Color.FromArgb(80, 99, 129)}},
-            {ChartColorPalette.Bright, {Color.Green, Color.Blue, Color.Purple, Color.Lime, Color.Fuchsia, Color.Teal, Color.Yellow, Color.Gray, Color.Aqua, Color.Navy, Color.Maroon, Color.Red}},
-            {ChartColorPalette.Pastel, {Color.SkyBlue, Color.LimeGreen, Color.MediumOrchid, Color.LightCoral, Color.SteelBlue, Color.YellowGreen, Color.Turquoise, Color.HotPink, Color.Khaki, Color.Tan, Color.DarkSeaGreen, Color.CornflowerBlue}},
-            {ChartColorPalette.Grayscale, {Color.FromArgb(200, 200, 200), Color.FromArgb(150, 150, 150), Color.FromArgb(100, 100, 100), Color.FromArgb(60, 60, 60), Color.FromArgb(180, 180, 180), Color.FromArgb(120, 120, 120), Color.FromArgb(80, 80, 80), Color.FromArgb(30, 30, 30)}}}
-
         Public Sub New(chart As Chart)
             _chart = chart
-            If chart.PaletteCustomColors IsNot Nothing AndAlso chart.PaletteCustomColors.Length > 0 Then
-                _palette = chart.PaletteCustomColors
-            ElseIf Palettes.ContainsKey(chart.Palette) Then
-                _palette = Palettes(chart.Palette)
-            Else
-                _palette = Palettes(ChartColorPalette.BrightPastel)
-            End If
+            _palette = chart.PaletteCustomColors
             Dim i = 0
             For Each s In chart.Series
                 _colors(s) = If(s.Color.IsEmpty, _palette(i Mod _palette.Length), s.Color)
@@ -375,24 +254,18 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
 
         Public Function Write() As String
             Dim width = PixelSize(_chart.Width), height = PixelSize(_chart.Height)
-            _svg.AppendFormat("<svg xmlns=""http://www.w3.org/2000/svg"" width=""{0}"" height=""{1}"" viewBox=""0 0 {0} {1}"" font-family=""Arial, Helvetica, sans-serif""", width, height)
-            If Not String.IsNullOrEmpty(_chart.ID) Then _svg.AppendFormat(" id=""{0}""", Esc(_chart.ID))
-            If Not String.IsNullOrEmpty(_chart.CssClass) Then _svg.AppendFormat(" class=""{0}""", Esc(_chart.CssClass))
-            _svg.Append(" role=""img"">")
-            Dim back = If(_chart.BackColor.IsEmpty, Color.White, _chart.BackColor)
-            Dim border = If(_chart.BorderlineWidth > 0 AndAlso _chart.BorderlineDashStyle <> ChartDashStyle.NotSet, String.Format(" stroke=""{0}"" stroke-width=""{1}""", Css(If(_chart.BorderlineColor.IsEmpty, Color.Black, _chart.BorderlineColor)), _chart.BorderlineWidth), "")
-            _svg.AppendFormat("<rect x=""0.5"" y=""0.5"" width=""{0}"" height=""{1}"" fill=""{2}""{3}/>", N(width - 1), N(height - 1), Css(back), border)
+            _svg.AppendFormat("<svg xmlns=""http://www.w3.org/2000/svg"" width=""{0}"" height=""{1}"" viewBox=""0 0 {0} {1}"" font-family=""Arial, Helvetica, sans-serif"" role=""img"">", width, height)
+            _svg.AppendFormat("<rect x=""0.5"" y=""0.5"" width=""{0}"" height=""{1}"" fill=""#ffffff"" stroke=""{2}"" stroke-width=""{3}""/>", N(width - 1), N(height - 1), Css(_chart.BorderlineColor), _chart.BorderlineWidth)
 
             Dim region As New RectangleF(6, 6, width - 12, height - 12)
             DrawTitles(region)
             DrawLegend(region)
 
             Dim areas = _chart.ChartAreas.ToList()
-            If areas.Count = 0 AndAlso _chart.Series.Count > 0 Then areas.Add(New ChartArea With {.Name = "ChartArea1"})
             For i = 0 To areas.Count - 1
                 Dim area = areas(i)
-                Dim series = _chart.Series.Where(Function(s) s.Enabled AndAlso (s.ChartArea = area.Name OrElse
-                    (area Is areas(0) AndAlso Not areas.Any(Function(a) a.Name = s.ChartArea)))).ToList()
+                Dim series = _chart.Series.Where(Function(s) s.ChartArea = area.Name OrElse
+                    (area Is areas(0) AndAlso Not areas.Any(Function(a) a.Name = s.ChartArea))).ToList()
                 Dim box As New RectangleF(region.X, region.Y + i * region.Height / areas.Count, region.Width, region.Height / areas.Count)
                 Dim pie = series.FirstOrDefault(Function(s) IsPie(s))
                 If pie IsNot Nothing Then
@@ -410,50 +283,42 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
         Private Sub DrawTitles(ByRef region As RectangleF)
             For Each t In _chart.Titles
                 If String.IsNullOrEmpty(t.Text) Then Continue For
-                Dim size = FontPx(t.Font, 10)
+                Dim size = FontPx(t.Font)
                 Dim lineHeight = size * 1.3F
-                Dim y As Single
-                If t.Docking = Docking.Bottom Then
-                    y = region.Bottom - size * 0.3F
-                    region.Height -= lineHeight
-                Else
-                    y = region.Y + size
-                    region.Y += lineHeight
-                    region.Height -= lineHeight
-                End If
-                Text(region.X + region.Width / 2, y, t.Text, size, IsBold(t.Font), "middle", 0, t.ForeColor)
+                Dim y = region.Y + size
+                region.Y += lineHeight
+                region.Height -= lineHeight
+                Text(region.X + region.Width / 2, y, t.Text, size, t.Font.Bold, "middle")
             Next
         End Sub
 
         Private Sub DrawLegend(ByRef region As RectangleF)
-            Dim legend = _chart.Legends.FirstOrDefault(Function(l) l.Enabled)
+            Dim legend = _chart.Legends.FirstOrDefault()
             If legend Is Nothing Then Return
             Dim items As New List(Of KeyValuePair(Of String, Color))
-            For Each s In _chart.Series.Where(Function(x) x.Enabled AndAlso x.IsVisibleInLegend)
+            For Each s In _chart.Series
                 If IsPie(s) Then
                     For j = 0 To s.Points.Count - 1
-                        items.Add(New KeyValuePair(Of String, Color)(PointLabel(s, s.Points(j), New Axis), PointColor(s, j)))
+                        items.Add(New KeyValuePair(Of String, Color)(Keywords(s.LegendText, s, s.Points(j), 0), PointColor(s, j)))
                     Next
                 Else
-                    Dim text = If(String.IsNullOrEmpty(s.LegendText), s.Name, Keywords(s.LegendText, s, Nothing, 0))
-                    items.Add(New KeyValuePair(Of String, Color)(text, _colors(s)))
+                    items.Add(New KeyValuePair(Of String, Color)(s.Name, _colors(s)))
                 End If
             Next
             If items.Count = 0 Then Return
 
-            Dim size = FontPx(legend.Font, 8)
+            Dim size = 8.0F * 4 / 3
             Dim lineHeight = size * 1.5F
             Dim itemWidths = items.Select(Function(it) TextWidth(it.Key, size) + size * 2.2F).ToList()
             Dim positions As New List(Of PointF)
-            If legend.Docking = Docking.Left OrElse legend.Docking = Docking.Right Then
+            If legend.Docking = Docking.Right Then
                 Dim w = itemWidths.Max() + 6
-                Dim x = If(legend.Docking = Docking.Right, region.Right - w, region.X)
+                Dim x = region.Right - w
                 Dim y = region.Y + Math.Max(0, (region.Height - items.Count * lineHeight) / 2)
                 For i = 0 To items.Count - 1
                     positions.Add(New PointF(x, y + i * lineHeight))
                 Next
                 region.Width -= w + 4
-                If legend.Docking = Docking.Left Then region.X += w + 4
             Else
                 Dim rows As New List(Of List(Of Integer)) From {New List(Of Integer)}
                 Dim used = 0F
@@ -462,7 +327,7 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
                     rows.Last().Add(i)
                     used += itemWidths(i)
                 Next
-                Dim top = If(legend.Docking = Docking.Top, region.Y, region.Bottom - rows.Count * lineHeight)
+                Dim top = region.Bottom - rows.Count * lineHeight
                 For r = 0 To rows.Count - 1
                     Dim x = region.X + (region.Width - rows(r).Sum(Function(i) itemWidths(i))) / 2
                     For Each i In rows(r)
@@ -471,7 +336,6 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
                     Next
                 Next
                 region.Height -= rows.Count * lineHeight + 4
-                If legend.Docking = Docking.Top Then region.Y += rows.Count * lineHeight + 4
             End If
 
             _svg.Append("<g class=""legend"">")
@@ -504,22 +368,15 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
                                           N(cx), N(cy), N(cx + r * Math.Cos(angle)), N(cy + r * Math.Sin(angle)), N(r), If(sweep > Math.PI, 1, 0),
                                           N(cx + r * Math.Cos(angle + sweep)), N(cy + r * Math.Sin(angle + sweep)), Css(PointColor(s, j)), tip)
                     End If
-                    Dim label = If(Not String.IsNullOrEmpty(p.Label), Keywords(p.Label, s, p, total),
-                                   If(s.IsValueShownAsLabel, FormatNumber(p.YValues(0), ""), p.AxisLabel))
-                    If Not String.IsNullOrEmpty(label) Then
-                        Dim mid = angle + sweep / 2
-                        Text(cx + r * 0.65 * Math.Cos(mid), cy + r * 0.65 * Math.Sin(mid), label, 10, False, "middle")
-                    End If
+                    Dim mid = angle + sweep / 2
+                    Text(cx + r * 0.65 * Math.Cos(mid), cy + r * 0.65 * Math.Sin(mid), Keywords(p.Label, s, p, total), 10, False, "middle")
                     angle += sweep
                 Next
-                If s.ChartType = SeriesChartType.Doughnut Then
-                    _svg.AppendFormat("<circle cx=""{0}"" cy=""{1}"" r=""{2}"" fill=""#fff""/>", N(cx), N(cy), N(r * 0.45))
-                End If
             End If
             _svg.Append("</g>")
         End Sub
 
-        ' ---- columns, bars, lines, areas, points ----
+        ' ---- columns, bars, lines ----
 
         Private Class Segment
             Public Series As Series
@@ -531,10 +388,9 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
         End Class
 
         Private Sub DrawCartesian(area As ChartArea, series As List(Of Series), box As RectangleF)
-            Dim horizontal = series.Any(Function(s) s.ChartType = SeriesChartType.Bar OrElse s.ChartType = SeriesChartType.StackedBar)
-            Dim categorical = series.Any(Function(s) s.ChartType <> SeriesChartType.Line AndAlso s.ChartType <> SeriesChartType.Spline AndAlso
-                                             s.ChartType <> SeriesChartType.Point AndAlso s.ChartType <> SeriesChartType.Area) OrElse
-                              series.Any(Function(s) Not s.XIsDate AndAlso Not s.XIsNumeric AndAlso s.Points.Count > 0)
+            Dim horizontal = series.Any(Function(s) s.ChartType = SeriesChartType.Bar)
+            Dim categorical = series.Any(Function(s) s.ChartType <> SeriesChartType.Line) OrElse
+                              series.Any(Function(s) Not s.XIsDate AndAlso s.Points.Count > 0)
 
             ' Each point becomes a segment from Y0 to Y1; stacked series start where the last one ended.
             Dim categories As New List(Of String)
@@ -553,10 +409,10 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
                     Dim y = p.YValues(0)
                     Dim y0 = 0.0
                     If IsStacked(s) Then
-                        Dim stackKey = String.Format("{0}|{1}|{2}", If(s.ChartType = SeriesChartType.StackedArea, "a", "c"), x, Math.Sign(y))
+                        Dim stackKey = String.Format("{0}|{1}", x, Math.Sign(y))
                         stacks.TryGetValue(stackKey, y0)
                         stacks(stackKey) = y0 + y
-                    ElseIf s.ChartType = SeriesChartType.Line OrElse s.ChartType = SeriesChartType.Spline OrElse s.ChartType = SeriesChartType.Point Then
+                    ElseIf s.ChartType = SeriesChartType.Line Then
                         y0 = y
                         y = 0
                     End If
@@ -584,16 +440,14 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
             ' layout: labels and titles of the left and bottom axes take room from the box
             Dim leftAxis = If(horizontal, area.AxisX, area.AxisY), bottomAxis = If(horizontal, area.AxisY, area.AxisX)
             Dim leftTicks = If(horizontal, xTicks, vTicks), bottomTicks = If(horizontal, vTicks, xTicks)
-            Dim leftSize = FontPx(leftAxis.LabelStyle.Font, 8), bottomSize = FontPx(bottomAxis.LabelStyle.Font, 8)
-            Dim leftTitleSize = FontPx(leftAxis.TitleFont, 9), bottomTitleSize = FontPx(bottomAxis.TitleFont, 9)
+            Dim leftSize = FontPx(leftAxis.LabelStyle.Font), bottomSize = FontPx(bottomAxis.LabelStyle.Font)
+            Dim leftTitleSize = FontPx(leftAxis.TitleFont), bottomTitleSize = FontPx(bottomAxis.TitleFont)
             Dim leftWidth = If(leftTicks.Count = 0, 0, leftTicks.Max(Function(t) TextWidth(t.Value, leftSize))) + 6 +
                             If(String.IsNullOrEmpty(leftAxis.Title), 0, leftTitleSize * 1.4F)
-            Dim angle = bottomAxis.LabelStyle.Angle * Math.PI / 180
             Dim longest = If(bottomTicks.Count = 0, 0, bottomTicks.Max(Function(t) TextWidth(t.Value, bottomSize)))
-            Dim bottomHeight = CSng(longest * Math.Abs(Math.Sin(angle)) + bottomSize * Math.Abs(Math.Cos(angle))) + 6 +
-                               If(String.IsNullOrEmpty(bottomAxis.Title), 0, bottomTitleSize * 1.4F)
+            Dim bottomHeight = bottomSize + 6 + If(String.IsNullOrEmpty(bottomAxis.Title), 0, bottomTitleSize * 1.4F)
             Dim rightWidth = 14.0
-            If bottomAxis.LabelStyle.Angle = 0 AndAlso bottomTicks.Count > 0 Then
+            If bottomTicks.Count > 0 Then
                 ' room for half of the first and last labels, which sit on the plot's edges on a numeric axis
                 leftWidth = Math.Max(leftWidth, TextWidth(bottomTicks.First().Value, bottomSize) / 2 + 2)
                 rightWidth = Math.Max(rightWidth, TextWidth(bottomTicks.Last().Value, bottomSize) / 2 + 2)
@@ -612,11 +466,10 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
 
             _svg.AppendFormat("<g class=""chart-area"" data-area=""{0}"">", Esc(area.Name))
             ' grid lines
-            For Each axisTicks In {New With {.Axis = area.AxisX, .Ticks = xTickFractions, .Value = False}, New With {.Axis = area.AxisY, .Ticks = vTickFractions, .Value = True}}
-                If Not axisTicks.Axis.MajorGrid.Enabled Then Continue For
+            For Each axisTicks In {New With {.Ticks = xTickFractions, .Value = False}, New With {.Ticks = vTickFractions, .Value = True}}
                 For Each t In axisTicks.Ticks
                     Dim a = If(axisTicks.Value, at(0, t.Key), at(t.Key, 0)), b = If(axisTicks.Value, at(1, t.Key), at(t.Key, 1))
-                    Line(a, b, axisTicks.Axis.MajorGrid.LineColor, 1)
+                    Line(a, b, Color.LightGray, 1)
                 Next
             Next
             Line(at(0, 0), If(horizontal, at(1, 0), at(0, 1)), Color.Black, 1)
@@ -628,34 +481,29 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
             For i = 0 To leftFractions.Count - 1 Step leftStep
                 Text(plot.X - 4, plot.Bottom - leftFractions(i).Key * plot.Height + leftSize * 0.35, leftFractions(i).Value, leftSize, False, "end")
             Next
-            Dim slot = If(bottomAxis.LabelStyle.Angle = 0, longest + 4, bottomSize * 1.2)
+            Dim slot As Double = longest + 4
             Dim bottomStep = Math.Max(1, CInt(Math.Ceiling(bottomFractions.Count * slot / plot.Width)))
             For i = 0 To bottomFractions.Count - 1 Step bottomStep
                 Dim x = plot.X + bottomFractions(i).Key * plot.Width
-                If bottomAxis.LabelStyle.Angle = 0 Then
-                    Text(x, plot.Bottom + bottomSize + 3, bottomFractions(i).Value, bottomSize, False, "middle")
-                Else
-                    Text(x, plot.Bottom + 6, bottomFractions(i).Value, bottomSize, False, If(bottomAxis.LabelStyle.Angle < 0, "end", "start"), bottomAxis.LabelStyle.Angle)
-                End If
+                Text(x, plot.Bottom + bottomSize + 3, bottomFractions(i).Value, bottomSize, False, "middle")
             Next
             If Not String.IsNullOrEmpty(bottomAxis.Title) Then
-                Text(plot.X + plot.Width / 2, box.Bottom - 4, bottomAxis.Title, bottomTitleSize, IsBold(bottomAxis.TitleFont) OrElse bottomAxis.TitleFont Is Nothing, "middle")
+                Text(plot.X + plot.Width / 2, box.Bottom - 4, bottomAxis.Title, bottomTitleSize, bottomAxis.TitleFont.Bold, "middle")
             End If
             If Not String.IsNullOrEmpty(leftAxis.Title) Then
-                Text(box.X + leftTitleSize, plot.Y + plot.Height / 2, leftAxis.Title, leftTitleSize, IsBold(leftAxis.TitleFont) OrElse leftAxis.TitleFont Is Nothing, "middle", -90)
+                Text(box.X + leftTitleSize, plot.Y + plot.Height / 2, leftAxis.Title, leftTitleSize, leftAxis.TitleFont.Bold, "middle", -90)
             End If
 
             ' series, in order
             Dim sideBySide = series.Where(Function(s) s.ChartType = SeriesChartType.Column OrElse s.ChartType = SeriesChartType.Bar).ToList()
-            Dim slots = sideBySide.Count + If(series.Any(Function(s) s.ChartType = SeriesChartType.StackedColumn OrElse s.ChartType = SeriesChartType.StackedBar), 1, 0)
+            Dim slots = sideBySide.Count + If(series.Any(Function(s) IsStacked(s)), 1, 0)
             Dim band = 0.8 / Math.Max(1, categories.Count)
-            Dim baseline = vFrac(Math.Min(Math.Max(0, vLow), vHigh))
             For Each s In series
                 Dim mine = segments.Where(Function(g) g.Series Is s).ToList()
                 Dim seriesColor = _colors(s)
                 _svg.AppendFormat("<g class=""series"" data-series=""{0}"">", Esc(s.Name))
                 Select Case s.ChartType
-                    Case SeriesChartType.Column, SeriesChartType.Bar, SeriesChartType.StackedColumn, SeriesChartType.StackedBar
+                    Case SeriesChartType.Column, SeriesChartType.Bar, SeriesChartType.StackedColumn
                         Dim slotIndex = If(IsStacked(s), slots - 1, sideBySide.IndexOf(s))
                         For Each g In mine
                             Dim c0 = xFrac(g.X) - band / 2 + slotIndex * band / slots
@@ -664,72 +512,45 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
                                               N(Math.Min(a.X, b.X)), N(Math.Min(a.Y, b.Y)), N(Math.Abs(b.X - a.X)), N(Math.Abs(b.Y - a.Y)),
                                               Css(PointColor(s, g.Index)), Tooltip(s, g.Point, g.Index, 0))
                         Next
-                    Case SeriesChartType.Area, SeriesChartType.StackedArea
-                        If mine.Count > 0 Then
-                            Dim top = mine.Select(Function(g) at(xFrac(g.X), vFrac(g.Y1)))
-                            Dim bottom = mine.AsEnumerable().Reverse().Select(Function(g) at(xFrac(g.X), If(s.ChartType = SeriesChartType.Area, baseline, vFrac(g.Y0))))
-                            _svg.AppendFormat("<polygon points=""{0}"" fill=""{1}"" fill-opacity=""0.8"" stroke=""{1}"" stroke-width=""{2}"">{3}</polygon>",
-                                              Points(top.Concat(bottom)), Css(seriesColor), s.BorderWidth, Tooltip(s, Nothing, 0, 0))
-                        End If
-                    Case SeriesChartType.Line, SeriesChartType.Spline
+                    Case SeriesChartType.Line
                         _svg.AppendFormat("<polyline points=""{0}"" fill=""none"" stroke=""{1}"" stroke-width=""{2}"">{3}</polyline>",
                                           Points(mine.Select(Function(g) at(xFrac(g.X), vFrac(g.Y1)))), Css(seriesColor), s.BorderWidth, Tooltip(s, Nothing, 0, 0))
-                    Case SeriesChartType.Point
-                        For Each g In mine
-                            Dim c = at(xFrac(g.X), vFrac(g.Y1))
-                            _svg.AppendFormat("<circle cx=""{0}"" cy=""{1}"" r=""{2}"" fill=""{3}"">{4}</circle>", N(c.X), N(c.Y), 3 + s.BorderWidth, Css(PointColor(s, g.Index)), Tooltip(s, g.Point, g.Index, 0))
-                        Next
                 End Select
-                ' point labels
-                For Each g In mine
-                    Dim label = If(Not String.IsNullOrEmpty(g.Point.Label), Keywords(g.Point.Label, s, g.Point, 0), If(s.IsValueShownAsLabel, FormatNumber(g.Point.YValues(0), ""), ""))
-                    If label = "" Then Continue For
-                    Dim c = at(xFrac(g.X), vFrac(g.Y1))
-                    If horizontal Then
-                        Text(c.X + 3, c.Y + 4, label, 10, False, "start")
-                    Else
-                        Text(c.X, c.Y - 4, label, 10, False, "middle")
-                    End If
-                Next
                 _svg.Append("</g>")
             Next
             _svg.Append("</g>")
         End Sub
 
-        ''' <summary>Tick values (as Key) and their labels from the axis settings or a rounded interval.</summary>
+        ''' <summary>Tick values (as Key) and their labels: a rounded interval, within the axis' Minimum and Maximum when set.</summary>
         Private Function Ticks(axis As Axis, low As Double, high As Double, isDate As Boolean) As List(Of KeyValuePair(Of Double, String))
             If Not Double.IsNaN(axis.Minimum) Then low = axis.Minimum
             If Not Double.IsNaN(axis.Maximum) Then high = axis.Maximum
             If high <= low Then high = low + 1
-            Dim interval = axis.Interval
-            If Double.IsNaN(interval) OrElse interval <= 0 Then
-                Dim raw = (high - low) / 5
-                Dim magnitude = Math.Pow(10, Math.Floor(Math.Log10(raw)))
-                Dim f = raw / magnitude
-                interval = If(f <= 1, 1, If(f <= 2, 2, If(f <= 5, 5, 10))) * magnitude
-            End If
+            Dim raw = (high - low) / 5
+            Dim magnitude = Math.Pow(10, Math.Floor(Math.Log10(raw)))
+            Dim f = raw / magnitude
+            Dim interval = If(f <= 1, 1, If(f <= 2, 2, If(f <= 5, 5, 10))) * magnitude
             If Double.IsNaN(axis.Minimum) Then low = Math.Floor(low / interval + 0.000000001) * interval
             If Double.IsNaN(axis.Maximum) Then high = Math.Ceiling(high / interval - 0.000000001) * interval
             Dim result As New List(Of KeyValuePair(Of Double, String))
             Dim v = low
             While v <= high + interval * 0.000001 AndAlso result.Count < 100
                 Dim value = Math.Round(v, 10)
-                Dim label = If(isDate, Date.FromOADate(value).ToString(If(axis.LabelStyle.Format = "", "d", axis.LabelStyle.Format)), FormatNumber(value, axis.LabelStyle.Format))
+                Dim label = If(isDate, Date.FromOADate(value).ToString(axis.LabelStyle.Format), FormatNumber(value, axis.LabelStyle.Format))
                 result.Add(New KeyValuePair(Of Double, String)(value, label))
                 v += interval
             End While
-            If result.Count = 1 Then result.Add(New KeyValuePair(Of Double, String)(low + interval, FormatNumber(low + interval, axis.LabelStyle.Format)))
             Return result
         End Function
 
         ' ---- helpers ----
 
         Private Shared Function IsPie(s As Series) As Boolean
-            Return s.ChartType = SeriesChartType.Pie OrElse s.ChartType = SeriesChartType.Doughnut
+            Return s.ChartType = SeriesChartType.Pie
         End Function
 
         Private Shared Function IsStacked(s As Series) As Boolean
-            Return s.ChartType = SeriesChartType.StackedColumn OrElse s.ChartType = SeriesChartType.StackedBar OrElse s.ChartType = SeriesChartType.StackedArea
+            Return s.ChartType = SeriesChartType.StackedColumn
         End Function
 
         Private Function PointColor(s As Series, index As Integer) As Color
@@ -741,7 +562,7 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
         ''' <summary>The text a point shows on the category axis: its AxisLabel, or its X value.</summary>
         Private Shared Function PointLabel(s As Series, p As DataPoint, axis As Axis) As String
             If Not String.IsNullOrEmpty(p.AxisLabel) Then Return p.AxisLabel
-            If s.XIsDate Then Return Date.FromOADate(p.XValue).ToString(If(axis.LabelStyle.Format = "", "d", axis.LabelStyle.Format))
+            If s.XIsDate Then Return Date.FromOADate(p.XValue).ToString(axis.LabelStyle.Format)
             Return FormatNumber(p.XValue, axis.LabelStyle.Format)
         End Function
 
@@ -755,7 +576,7 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
 
         Private Shared ReadOnly KeywordPattern As New Regex("#(VALX|VALY|SERIESNAME|AXISLABEL|PERCENT)(\{([^}]*)\})?")
 
-        ''' <summary>Replaces the real control's text keywords, e.g. "#VALY{N0}".</summary>
+        ''' <summary>Replaces the real control's text keywords, e.g. "#VALY{N0}"; #PERCENT is of a pie's total.</summary>
         Private Shared Function Keywords(text As String, s As Series, p As DataPoint, total As Double) As String
             Return KeywordPattern.Replace(text,
                 Function(m)
@@ -765,10 +586,7 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
                         Case "VALX" : Return If(p Is Nothing, "", PointLabel(s, p, New Axis With {.LabelStyle = New LabelStyle With {.Format = format}}))
                         Case "VALY" : Return If(p Is Nothing, "", FormatNumber(p.YValues(0), format))
                         Case "AXISLABEL" : Return If(p Is Nothing, "", p.AxisLabel)
-                        Case Else
-                            If p Is Nothing Then Return ""
-                            Dim sum = If(total > 0, total, s.Points.Where(Function(x) Not x.IsEmpty).Sum(Function(x) x.YValues(0)))
-                            Return If(sum = 0, "", (p.YValues(0) / sum).ToString(If(format = "", "P2", format)))
+                        Case Else : Return (p.YValues(0) / total).ToString(format)
                     End Select
                 End Function)
         End Function
@@ -778,25 +596,20 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
         End Function
 
         Private Shared Function PixelSize(u As Unit) As Integer
-            Return If(u.IsEmpty OrElse u.Value <= 0, 300, CInt(u.Value))
+            Return If(u.Value <= 0, 300, CInt(u.Value))
         End Function
 
-        Private Shared Function FontPx(f As Font, defaultPoints As Single) As Single
-            Return If(f Is Nothing, defaultPoints, f.SizeInPoints) * 4 / 3
-        End Function
-
-        Private Shared Function IsBold(f As Font) As Boolean
-            Return f IsNot Nothing AndAlso f.Bold
+        Private Shared Function FontPx(f As Font) As Single
+            Return f.SizeInPoints * 4 / 3
         End Function
 
         Private Shared Function TextWidth(text As String, size As Single) As Single
             Return If(text, "").Length * size * 0.6F
         End Function
 
-        Private Sub Text(x As Double, y As Double, value As String, size As Single, bold As Boolean, anchor As String, Optional rotate As Double = 0, Optional fill As Color = Nothing)
+        Private Sub Text(x As Double, y As Double, value As String, size As Single, bold As Boolean, anchor As String, Optional rotate As Double = 0)
             _svg.AppendFormat("<text x=""{0}"" y=""{1}"" font-size=""{2}"" text-anchor=""{3}""", N(x), N(y), N(size), anchor)
             If bold Then _svg.Append(" font-weight=""bold""")
-            If Not fill.IsEmpty AndAlso fill.ToArgb() <> Color.Black.ToArgb() Then _svg.AppendFormat(" fill=""{0}""", Css(fill))
             If rotate <> 0 Then _svg.AppendFormat(" transform=""rotate({0} {1} {2})""", N(rotate), N(x), N(y))
             _svg.Append(">").Append(Esc(value)).Append("</text>")
         End Sub
