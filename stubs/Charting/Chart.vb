@@ -568,9 +568,6 @@ Namespace Global.System.Web.UI.DataVisualization.Charting
 
         Private Function Tooltip(s As Series, p As DataPoint, index As Integer, total As Double) As String
             Dim text = If(p IsNot Nothing AndAlso Not String.IsNullOrEmpty(p.ToolTip), p.ToolTip, s.ToolTip)
-            If String.IsNullOrEmpty(text) Then
-                text = If(p Is Nothing, s.Name, String.Format("{0}: {1} = {2}", s.Name, PointLabel(s, p, New Axis), FormatNumber(p.YValues(0), "")))
-            End If
             Return "<title>" & Esc(Keywords(text, s, p, total)) & "</title>"
         End Function
 
