@@ -8,11 +8,11 @@ Imports System.Web.Script.Serialization
 ''' <summary>
 ''' Stand-in for the ArcGIS map service (/mapservice, MapServer REST, JSON only): the layers, their
 ''' fields and feature attributes come from stubs/data/mapservice/layers.json. Answers only the layer
-''' query GET /mapservice/&lt;layerId&gt;/query: text matches the layer's display field as ArcGIS does
-''' (displayField LIKE '%text%', with % and _ as wildcards), outFields (comma-separated, or *) picks
-''' the attributes and fields returned, no geometry is returned. The answer has the ArcGIS shape
-''' {"displayFieldName","fields":[{name,type,alias}],"features":[{"attributes":{…}}]}; an unknown
-''' out field gives ArcGIS's error object, an unknown layer 404.
+''' query 004's MapServiceData sends, GET /mapservice/&lt;layerId&gt;/query?text=…&amp;outFields=…&amp;f=json:
+''' text matches the layer's display field as ArcGIS does (displayField LIKE '%text%', with % and _
+''' as wildcards), outFields (comma-separated) picks the attributes and fields returned, no geometry
+''' is returned. The answer has the ArcGIS shape {"displayFieldName","fields":[{name,type,alias}],
+''' "features":[{"attributes":{…}}]}; an unknown layer gives 404.
 ''' </summary>
 Public Class MapService
     Implements IStandInService
@@ -39,10 +39,6 @@ Public Class MapService
             Return
         End If
         Dim q = context.Request.QueryString
-        If Not String.Equals(q("f"), "json", StringComparison.OrdinalIgnoreCase) Then
-            context.Response.StatusCode = 400
-            Return
-        End If
         Write(context, Query(layer, q("text"), q("outFields")))
     End Sub
 
@@ -50,20 +46,13 @@ Public Class MapService
     Private Function Query(layer As Dictionary(Of String, Object), text As String, outFields As String) As Dictionary(Of String, Object)
         Dim displayField = CStr(layer("displayField"))
         Dim fields = CType(layer("fields"), Object()).Cast(Of Dictionary(Of String, Object)).ToList()
-        Dim wanted = If(outFields, "").Split(","c).Select(Function(f) f.Trim()).Where(Function(f) f <> "").ToList()
-        If Not wanted.Contains("*") Then
-            Dim unknown = wanted.Where(Function(w) Not fields.Any(Function(f) CStr(f("name")).Equals(w, StringComparison.OrdinalIgnoreCase)))
-            If unknown.Any() Then
-                Return New Dictionary(Of String, Object) From {{"error", New Dictionary(Of String, Object) From {
-                    {"code", 400}, {"message", "Failed to execute query."}, {"details", {"Invalid field: " & unknown.First()}}}}}
-            End If
-            fields = fields.Where(Function(f) wanted.Any(Function(w) w.Equals(CStr(f("name")), StringComparison.OrdinalIgnoreCase))).ToList()
-        End If
+        Dim wanted = outFields.Split(","c).Select(Function(f) f.Trim()).ToList()
+        fields = fields.Where(Function(f) wanted.Any(Function(w) w.Equals(CStr(f("name")), StringComparison.OrdinalIgnoreCase))).ToList()
 
         Dim features As New List(Of Object)
         For Each feature As Dictionary(Of String, Object) In CType(layer("features"), Object())
             Dim attributes = CType(feature("attributes"), Dictionary(Of String, Object))
-            If text IsNot Nothing AndAlso Not Matches(attributes(displayField), text) Then Continue For
+            If Not Matches(attributes(displayField), text) Then Continue For
             features.Add(New Dictionary(Of String, Object) From {
                 {"attributes", fields.ToDictionary(Function(f) CStr(f("name")), Function(f) attributes(CStr(f("name"))))}})
         Next
@@ -72,7 +61,6 @@ Public Class MapService
 
     ''' <summary>ArcGIS's text parameter: value LIKE '%text%', where % is any run and _ any one character.</summary>
     Private Shared Function Matches(value As Object, text As String) As Boolean
-        If value Is Nothing Then Return False
         Dim pattern = Regex.Escape(text).Replace("%", ".*").Replace("_", ".")
         Return Regex.IsMatch(CStr(value), pattern, RegexOptions.IgnoreCase Or RegexOptions.Singleline)
     End Function

@@ -8,8 +8,8 @@
 ''' reading / MaxRangeValue ratio) and a 24-hour average for the pollutants marked Daily; from them
 ''' the daily and monthly averages and the exceedances (readings above MaxRangeValue).
 ''' Service operations GetMeasurements and GetMeasurementsCount: the readings of one station
-''' (stationId) and parameter (parameterKey), optionally from/to (on StartDateTime, inclusive),
-''' periodId, methodId and typeId.
+''' (stationId) and parameter (parameterKey), optionally from/to (on StartDateTime, inclusive)
+''' and periodId.
 ''' </summary>
 Public Class AQArchiveService
     Inherits V3Service
@@ -118,15 +118,9 @@ Public Class AQArchiveService
     Private Function Selected(r As V3Request) As IEnumerable(Of V3Entity)
         Dim rows As List(Of V3Entity) = Nothing
         If Not Series.TryGetValue(r.Param("stationId") & "_" & r.Param("parameterKey"), rows) Then Return New V3Entity() {}
-        Dim from = r.Param("from"), [to] = r.Param("to")
+        Dim from = r.Param("from"), [to] = r.Param("to"), period = r.Param("periodId")
         Return rows.Where(Function(m) (from Is Nothing OrElse CDate(m.GetField("StartDateTime")) >= CDate(from)) AndAlso
                                       ([to] Is Nothing OrElse CDate(m.GetField("StartDateTime")) <= CDate([to])) AndAlso
-                                      Matches(m, "CollectionPeriodId", r.Param("periodId")) AndAlso
-                                      Matches(m, "CollectionMethodId", r.Param("methodId")) AndAlso
-                                      Matches(m, "CollectionTypeId", r.Param("typeId")))
-    End Function
-
-    Private Shared Function Matches(m As V3Entity, field As String, wanted As Object) As Boolean
-        Return wanted Is Nothing OrElse CStr(m.GetField(field)) = CStr(wanted)
+                                      (period Is Nothing OrElse CStr(m.GetField("CollectionPeriodId")) = CStr(period)))
     End Function
 End Class

@@ -1,9 +1,9 @@
 ''' <summary>
 ''' Stand-in for the land reclamation service (/landreclamation, OData V2, LandReclamationModel.*):
 ''' model, projects and groups from stubs/data/landreclamation. The yearly summaries (six years
-''' before the current one; AgeOfReclamation 0 marks the latest report), the groupings and the
-''' cumulative security fund contributions are computed here from the projects' Footprint and
-''' Growth seeds and the groups' ProjectKeys.
+''' before the current one; AgeOfReclamation 0 marks the latest report) and the cumulative security
+''' fund contributions are computed here from the projects' Footprint and Growth seeds and the
+''' groups' ProjectKeys.
 ''' </summary>
 Public Class LandReclamationService
     Inherits V3Service
@@ -48,14 +48,11 @@ Public Class LandReclamationService
             Next
         Next
 
-        ' Groupings from each group's ProjectKeys; the fund grows by 2500 dollars a yr for each
-        ' hectare of the members' footprint.
+        ' The fund of each group grows by 2500 dollars a yr for each hectare of the footprint of its
+        ' members (the group's ProjectKeys).
         Dim projects = EntitySet("Projects")
         For Each g In EntitySet("ProjectGroups").Rows
             Dim members = projects.Rows.Where(Function(p) CType(g.GetField("ProjectKeys"), Object()).Contains(p.GetField("Key"))).ToList()
-            For Each m In members
-                EntitySet("ProjectGroupings").Add(New Dictionary(Of String, Object) From {{"ProjectGroupKey", g.GetField("ProjectGroupKey")}, {"ProjectKey", m.GetField("Key")}})
-            Next
             Dim value = 0D
             For yr = lastYear - 5 To lastYear
                 value += members.Sum(Function(m) CDec(m.GetField("Footprint"))) * 2500D

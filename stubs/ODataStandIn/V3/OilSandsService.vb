@@ -71,16 +71,7 @@ Public Class OilSandsService
                 {"TotalMiningBitumenM3", mining}, {"TotalMiningBitumenBBL", Math.Round(mining * M3ToBarrels, 0)},
                 {"TotalSyntheticCrudeOilM3", sco}, {"TotalSyntheticCrudeOilBBL", Math.Round(sco * M3ToBarrels, 0)}})
         Next
-
-        ' Projects with a phase of the industry type; the callers append $expand and the rest.
-        AddOperation("GetInSituProjects", "Projects", Function(r) ProjectsWithPhase(Function(ph) CStr(ph.GetField("IndustryType")).Contains("In Situ")))
-        AddOperation("GetUpgraders", "Projects", Function(r) ProjectsWithPhase(Function(ph) CStr(ph.GetField("IndustryType")) = "Upgrader" OrElse CBool(ph.GetField("IsIntegratedUpgrader"))))
     End Sub
-
-    Private Function ProjectsWithPhase(test As Func(Of V3Entity, Boolean)) As IEnumerable(Of V3Entity)
-        Dim projects = EntitySet("Projects")
-        Return projects.Rows.Where(Function(p) projects.Navigations("Phases").Resolve(p).Any(test))
-    End Function
 
     Private Shared ReadOnly Summed As String() = {"Production", "FreshWaterUse", "BrackishWaterUse", "TotalGHGEmissions", "GHGFromElectricity", "GHGFromProduction",
         "CreditsRequired", "TotalCompliance", "EmissionsNetCompliance", "EPCsGenerated", "CogenEfficiencyCredit", "TotalBitumen", "TotalSyntheticCrudeOil",

@@ -13,7 +13,8 @@ Imports Microsoft.Data.Edm.Library
 '''   container OilSands_Entities
 '''   version 3                           (highest DataServiceVersion the service answers with)
 '''   entity Project Projects ProjectId   (type, entity set or "-", key properties joined by ",")
-'''     Name String                       (property: Edm primitive type; "?" marks nullable; String is always nullable)
+'''     Name String                       (property: String, Int32, Int16, Decimal, Double, Boolean or DateTime;
+'''                                        "?" marks nullable; String is always nullable)
 '''     nav Phases Phase* ProjectId=ProjectId      ("*" = collection; each local=remote pair must match;
 '''     nav AERLinks ProjectDataLink* ProjectId=ProjectId LinkType='AER'   remote='text' tests the target;
 '''     nav Operators Operator* OperatorIds=OperatorId                     a list value on either side matches any of its items)
@@ -115,24 +116,17 @@ Public Class V3Property
         Dim inv = CultureInfo.InvariantCulture
         If v Is Nothing Then
             If Nullable Then Return Nothing
-            If Kind = EdmPrimitiveTypeKind.String Then Return ""
             v = If(Kind = EdmPrimitiveTypeKind.Boolean, CObj(False), If(Kind = EdmPrimitiveTypeKind.DateTime, CObj(New DateTime(1900, 1, 1)), 0))
         End If
         Select Case Kind
             Case EdmPrimitiveTypeKind.String : Return System.Convert.ToString(v, inv)
             Case EdmPrimitiveTypeKind.Int32 : Return System.Convert.ToInt32(v, inv)
             Case EdmPrimitiveTypeKind.Int16 : Return System.Convert.ToInt16(v, inv)
-            Case EdmPrimitiveTypeKind.Int64 : Return System.Convert.ToInt64(v, inv)
-            Case EdmPrimitiveTypeKind.Byte : Return System.Convert.ToByte(v, inv)
             Case EdmPrimitiveTypeKind.Decimal : Return System.Convert.ToDecimal(v, inv)
             Case EdmPrimitiveTypeKind.Double : Return System.Convert.ToDouble(v, inv)
-            Case EdmPrimitiveTypeKind.Single : Return System.Convert.ToSingle(v, inv)
             Case EdmPrimitiveTypeKind.Boolean : Return System.Convert.ToBoolean(v, inv)
-            Case EdmPrimitiveTypeKind.DateTime : Return If(TypeOf v Is DateTime, v, DateTime.Parse(CStr(v), inv))
-            Case EdmPrimitiveTypeKind.DateTimeOffset : Return If(TypeOf v Is DateTimeOffset, v, DateTimeOffset.Parse(CStr(v), inv))
-            Case EdmPrimitiveTypeKind.Guid : Return If(TypeOf v Is Guid, v, Guid.Parse(CStr(v)))
         End Select
-        Return v
+        Return If(TypeOf v Is DateTime, v, DateTime.Parse(CStr(v), inv))
     End Function
 End Class
 

@@ -22,12 +22,12 @@
 '     Program registers it by reflection. An operation that returns rows of an entity set gets
 '     $filter/$orderby/$skip/$top/$expand applied after it, like a set.
 '
-' Served: service document, $metadata, Set, Set(key), Set(k1=..,k2=..), Set(key)/Nav[...], /$count,
-' $filter (eq ne gt ge lt le, and or not, add sub mul div mod, any/all, navigation paths, functions,
-' typed literals), $orderby (several keys, asc/desc), $skip, $top, $expand (nested paths, comma
-' lists), $select, $inlinecount=allpages. Unknown set or key: 404; bad option or unknown
-' navigation in $expand: 400; null single navigation: 204. DataServiceVersion of the answer =
-' the lower of the model's version and the request's MaxDataServiceVersion.
+' Served, as the clients send it: service document and $metadata (the service roots are the OData
+' links the data pages show), Set, Set(key), Set(key)/Nav, Set/$count, service operations, $filter
+' (see V3Expression), $orderby (several keys, desc), $skip, $top, $expand (nested paths, comma
+' lists), $select. Unknown set or key: 404; bad option or unknown navigation in $expand: 400; null
+' single navigation: 204. DataServiceVersion of the answer = the lower of the model's version and
+' the request's MaxDataServiceVersion.
 Imports System.Collections.Specialized
 Imports System.Globalization
 Imports System.IO
@@ -150,7 +150,6 @@ Public Class V3Service
                 isSingle = Not nav.Many
                 found = rows.FirstOrDefault()
                 If isSingle AndAlso found Is Nothing Then
-                    If i < segments.Count - 1 Then Throw New V3HttpException(404, "Resource not found for the segment '" & name & "'.")
                     message.StatusCode = 204
                     message.SetHeader("DataServiceVersion", "1.0;")
                     Return
@@ -165,8 +164,8 @@ Public Class V3Service
 
         Dim expand = ExpandNode.Parse(query("$expand"), type)
         Dim selected As HashSet(Of String) = Nothing
-        If Not String.IsNullOrEmpty(query("$select")) AndAlso query("$select").Trim() <> "*" Then
-            selected = New HashSet(Of String)(V3Expression.SplitTopLevel(query("$select")).Select(Function(s) s.Split("/"c)(0)))
+        If Not String.IsNullOrEmpty(query("$select")) Then
+            selected = New HashSet(Of String)(V3Expression.SplitList(query("$select")).Select(Function(s) s.Split("/"c)(0)))
             For Each s In selected
                 If type.FindProperty(s) Is Nothing AndAlso Not type.Navigations.ContainsKey(s) Then Throw New V3HttpException(400, "No property '" & s & "' on type '" & type.Name & "'.")
             Next
@@ -181,20 +180,17 @@ Public Class V3Service
         End If
 
         rows = ApplyQuery(rows, query)
-        Dim total = rows.Count
         If countOnly Then
             message.SetHeader("Content-Type", "text/plain;charset=utf-8")
             message.SetHeader("DataServiceVersion", "2.0;")
-            Dim bytes = Text.Encoding.UTF8.GetBytes(Page(rows, query).Count.ToString(CultureInfo.InvariantCulture))
+            Dim bytes = Text.Encoding.UTF8.GetBytes(rows.Count.ToString(CultureInfo.InvariantCulture))
             message.Body.Write(bytes, 0, bytes.Length)
             Return
         End If
         rows = Page(rows, query)
         Using w As New ODataMessageWriter(message, Settings(root, version), Model.Edm)
             Dim fw = w.CreateODataFeedWriter(type.EdmSet, type.Edm)
-            Dim feed As New ODataFeed With {.Id = root & path}
-            If query("$inlinecount") = "allpages" Then feed.Count = total
-            fw.WriteStart(feed)
+            fw.WriteStart(New ODataFeed With {.Id = root & path})
             For Each e In rows
                 WriteEntry(fw, e, expand, selected, root)
             Next
@@ -210,9 +206,9 @@ Public Class V3Service
         End If
         If Not String.IsNullOrEmpty(q("$orderby")) Then
             Dim ordered As IOrderedEnumerable(Of V3Entity) = Nothing
-            For Each part In V3Expression.SplitTopLevel(q("$orderby"))
+            For Each part In V3Expression.SplitList(q("$orderby"))
                 Dim desc = part.EndsWith(" desc")
-                Dim key = V3Expression.Parse(If(desc, part.Substring(0, part.Length - 5), If(part.EndsWith(" asc"), part.Substring(0, part.Length - 4), part)))
+                Dim key = V3Expression.Parse(If(desc, part.Substring(0, part.Length - 5), part))
                 Dim cmp = Comparer(Of Object).Create(Function(a, b) V3Expression.CompareValues(a, b))
                 Dim sel = Function(e As V3Entity) key.Evaluate(e)
                 If ordered Is Nothing Then
@@ -262,21 +258,10 @@ Public Class V3Service
         w.WriteEnd()
     End Sub
 
+    ''' <summary>The row whose key (the clients look up sets with a single key only) equals the literal keyText.</summary>
     Private Shared Function FindByKey(type As V3EntityType, rows As List(Of V3Entity), keyText As String) As V3Entity
-        Dim wanted As New Dictionary(Of String, Object)
-        Dim parts = V3Expression.SplitTopLevel(keyText)
-        For Each part In parts
-            Dim eq = part.IndexOf("="c)
-            If eq > 0 AndAlso Not part.StartsWith("'") Then
-                wanted(part.Substring(0, eq).Trim()) = V3Expression.ParseLiteral(part.Substring(eq + 1))
-            ElseIf parts.Count = 1 AndAlso type.Keys.Count = 1 Then
-                wanted(type.Keys(0)) = V3Expression.ParseLiteral(part)
-            Else
-                Throw New V3HttpException(400, "Bad key " & keyText)
-            End If
-        Next
-        If Not type.Keys.All(Function(k) wanted.ContainsKey(k)) OrElse wanted.Count <> type.Keys.Count Then Throw New V3HttpException(400, "Bad key " & keyText)
-        Return rows.FirstOrDefault(Function(r) type.Keys.All(Function(k) V3Expression.CompareValues(r.GetField(k), wanted(k)) = 0))
+        Dim wanted = V3Expression.ParseLiteral(keyText)
+        Return rows.FirstOrDefault(Function(r) V3Expression.CompareValues(r.GetField(type.Keys(0)), wanted) = 0)
     End Function
 
     Private Shared Function SplitPath(path As String) As List(Of String)
@@ -293,16 +278,11 @@ Public Class V3Service
         Return parts
     End Function
 
-    ''' <summary>A value as an OData URL literal (keys in ids and links).</summary>
+    ''' <summary>A key value (String, DateTime, Int32 or Int16) as an OData URL literal, for ids and links.</summary>
     Public Shared Function FormatLiteral(v As Object) As String
         Dim inv = CultureInfo.InvariantCulture
-        If v Is Nothing Then Return "null"
         If TypeOf v Is String Then Return "'" & CStr(v).Replace("'", "''") & "'"
-        If TypeOf v Is Long Then Return CLng(v).ToString(inv) & "L"
-        If TypeOf v Is Decimal Then Return CDec(v).ToString(inv) & "M"
         If TypeOf v Is DateTime Then Return "datetime'" & CDate(v).ToString("yyyy-MM-ddTHH:mm:ss", inv) & "'"
-        If TypeOf v Is Guid Then Return "guid'" & v.ToString() & "'"
-        If TypeOf v Is Boolean Then Return If(CBool(v), "true", "false")
         Return Convert.ToString(v, inv)
     End Function
 
@@ -313,7 +293,7 @@ Public Class V3Service
         Public Shared Function Parse(text As String, type As V3EntityType) As ExpandNode
             Dim root As New ExpandNode()
             If String.IsNullOrEmpty(text) Then Return root
-            For Each p In V3Expression.SplitTopLevel(text)
+            For Each p In V3Expression.SplitList(text)
                 Dim node = root, t = type
                 For Each name In p.Split("/"c)
                     If Not t.Navigations.ContainsKey(name) Then Throw New V3HttpException(400, "Property '" & name & "' on type '" & t.Name & "' is not a valid navigation property.")

@@ -2,11 +2,12 @@
 ' from the CSDL its clients embed (stubs/data/<service>/metadata.xml, read with EdmxReader) and from
 ' one tab-separated file per entity set (<EntitySet>.tsv, first line = property names, empty cell =
 ' null). Navigations follow the CSDL's ReferentialConstraint, or joins.tsv where the CSDL has none.
-' Answers are written with ODataLib 6.9 (JSON, odata.metadata=minimal): entity sets, key lookups,
-' navigation segments, /$count, $filter, $orderby, $skip, $top, $count, $select, $expand (nested).
+' Answers are written with ODataLib 6.9 (JSON, odata.metadata=minimal): the service document and
+' $metadata (the service roots are the OData links the data pages show), entity sets and key
+' lookups with the options the clients send: $filter (eq, le, and, or, contains), $orderby (one
+' key), $top, $select and $expand (comma lists). Unknown key: 404; bad option: 400.
 Imports System.IO
 Imports System.Net
-Imports System.Text.RegularExpressions
 Imports System.Xml
 Imports Microsoft.OData.Core
 Imports Microsoft.OData.Core.UriParser
@@ -75,11 +76,7 @@ Namespace Global.ODataStandIn.V4
             Dim inv = Globalization.CultureInfo.InvariantCulture
             Select Case kind
                 Case EdmPrimitiveTypeKind.Int32 : Return Integer.Parse(text, inv)
-                Case EdmPrimitiveTypeKind.Int64 : Return Long.Parse(text, inv)
-                Case EdmPrimitiveTypeKind.Int16 : Return Short.Parse(text, inv)
                 Case EdmPrimitiveTypeKind.Decimal : Return Decimal.Parse(text, Globalization.NumberStyles.Float, inv)
-                Case EdmPrimitiveTypeKind.Double : Return Double.Parse(text, inv)
-                Case EdmPrimitiveTypeKind.Boolean : Return Boolean.Parse(text)
                 Case EdmPrimitiveTypeKind.DateTimeOffset : Return DateTimeOffset.Parse(text, inv, Globalization.DateTimeStyles.AssumeUniversal)
                 Case Else : Return text
             End Select
@@ -101,7 +98,7 @@ Namespace Global.ODataStandIn.V4
                         writer.WriteServiceDocument(ODataUtils.GenerateServiceDocument(_model))
                     End Using
                 Else
-                    Answer(New Uri(root, rel & RewriteQuery(url.Query)), root, response)
+                    Answer(New Uri(root, rel & url.Query), root, response)
                 End If
             Catch ex As Exception
                 Dim status = If(TypeOf ex Is KeyNotFoundException, 404, If(TypeOf ex Is ODataException OrElse TypeOf ex Is NotSupportedException, 400, 500))
@@ -112,18 +109,6 @@ Namespace Global.ODataStandIn.V4
             End Try
             response.CopyTo(context.Response)
         End Sub
-
-        ''' <summary>OData v4 has no substringof: substringof('x',P) is read as contains(P,'x'), as v3 meant it.</summary>
-        Private Shared Function RewriteQuery(query As String) As String
-            If query.IndexOf("substringof", StringComparison.OrdinalIgnoreCase) < 0 Then Return query
-            Dim parts = query.TrimStart("?"c).Split("&"c).Select(Function(part)
-                Dim value = Uri.UnescapeDataString(part)
-                If Not value.StartsWith("$filter=") Then Return part
-                value = Regex.Replace(value, "substringof\(\s*('(?:[^']|'')*')\s*,\s*([\w/]+)\s*\)", "contains($2,$1)", RegexOptions.IgnoreCase)
-                Return "$filter=" & Uri.EscapeDataString(value.Substring(8))
-            End Function)
-            Return "?" & String.Join("&", parts)
-        End Function
 
         Private Function Settings(root As Uri, odataUri As ODataUri) As ODataMessageWriterSettings
             Dim result As New ODataMessageWriterSettings With {.Version = ODataVersion.V4}
@@ -137,7 +122,7 @@ Namespace Global.ODataStandIn.V4
             Dim odataUri = New ODataUriParser(_model, root, requestUri).ParseUri()
             Dim source As IEdmNavigationSource = Nothing
             Dim rows As List(Of Dictionary(Of String, Object)) = Nothing
-            Dim isSingle = False, isCount = False
+            Dim isSingle = False
             For Each segment In odataUri.Path
                 If TypeOf segment Is EntitySetSegment Then
                     source = DirectCast(segment, EntitySetSegment).EntitySet
@@ -147,42 +132,21 @@ Namespace Global.ODataStandIn.V4
                     rows = rows.Where(Function(r) keys.All(Function(k) AreEqual(Value(r, k.Key), k.Value))).ToList()
                     If rows.Count = 0 Then Throw New KeyNotFoundException("No entity with that key in " & source.Name & ".")
                     isSingle = True
-                ElseIf TypeOf segment Is NavigationPropertySegment Then
-                    Dim nav = DirectCast(segment, NavigationPropertySegment).NavigationProperty
-                    Dim origin = source
-                    rows = rows.SelectMany(Function(r) Follow(origin, nav, r)).ToList()
-                    source = origin.FindNavigationTarget(nav)
-                    isSingle = Not nav.Type.IsCollection()
-                ElseIf TypeOf segment Is CountSegment Then
-                    isCount = True
                 Else
                     Throw New NotSupportedException("Path segment " & segment.GetType().Name & " is not supported.")
                 End If
             Next
 
             If Not isSingle Then
-                rows = Query(rows, source, If(odataUri.Filter Is Nothing, Nothing, odataUri.Filter.Expression), odataUri.OrderBy, Nothing, Nothing)
-                Dim total = rows.Count
-                If isCount Then
-                    response.SetHeader("Content-Type", "text/plain")
-                    response.SetHeader("OData-Version", "4.0")
-                    Dim bytes = Text.Encoding.UTF8.GetBytes(total.ToString())
-                    response.GetStream().Write(bytes, 0, bytes.Length)
-                    Return
-                End If
-                rows = Query(rows, source, Nothing, Nothing, odataUri.Skip, odataUri.Top)
+                rows = Query(rows, If(odataUri.Filter Is Nothing, Nothing, odataUri.Filter.Expression), odataUri.OrderBy, odataUri.Top)
                 Using messageWriter As New ODataMessageWriter(response, Settings(root, odataUri), _model)
                     Dim writer = messageWriter.CreateODataFeedWriter(DirectCast(source, IEdmEntitySetBase), source.EntityType())
-                    Dim feed As New ODataFeed()
-                    If odataUri.QueryCount = True Then feed.Count = total
-                    writer.WriteStart(feed)
+                    writer.WriteStart(New ODataFeed())
                     For Each row In rows
                         WriteEntry(writer, row, source, odataUri.SelectAndExpand)
                     Next
                     writer.WriteEnd()
                 End Using
-            ElseIf rows.Count = 0 Then
-                response.StatusCode = 204
             Else
                 Using messageWriter As New ODataMessageWriter(response, Settings(root, odataUri), _model)
                     Dim writer = messageWriter.CreateODataEntryWriter(source, source.EntityType())
@@ -191,24 +155,12 @@ Namespace Global.ODataStandIn.V4
             End If
         End Sub
 
-        Private Function Query(rows As IEnumerable(Of Dictionary(Of String, Object)), source As IEdmNavigationSource, filter As SingleValueNode,
-                               orderBy As OrderByClause, skip As Long?, top As Long?) As List(Of Dictionary(Of String, Object))
-            If filter IsNot Nothing Then rows = rows.Where(Function(r) IsTrue(Eval(filter, r, source)))
-            Dim order = orderBy
-            Dim sorted As IOrderedEnumerable(Of Dictionary(Of String, Object)) = Nothing
-            While order IsNot Nothing
-                Dim expression = order.Expression
-                Dim key As Func(Of Dictionary(Of String, Object), Object) = Function(r) Eval(expression, r, source)
-                Dim descending = order.Direction = OrderByDirection.Descending
-                If sorted Is Nothing Then
-                    sorted = If(descending, rows.OrderByDescending(key, ValueComparer.Instance), rows.OrderBy(key, ValueComparer.Instance))
-                Else
-                    sorted = If(descending, sorted.ThenByDescending(key, ValueComparer.Instance), sorted.ThenBy(key, ValueComparer.Instance))
-                End If
-                order = order.ThenBy
-            End While
-            If sorted IsNot Nothing Then rows = sorted
-            If skip.HasValue Then rows = rows.Skip(CInt(skip.Value))
+        Private Shared Function Query(rows As IEnumerable(Of Dictionary(Of String, Object)), filter As SingleValueNode, orderBy As OrderByClause, top As Long?) As List(Of Dictionary(Of String, Object))
+            If filter IsNot Nothing Then rows = rows.Where(Function(r) IsTrue(Eval(filter, r)))
+            If orderBy IsNot Nothing Then
+                Dim key As Func(Of Dictionary(Of String, Object), Object) = Function(r) Eval(orderBy.Expression, r)
+                rows = If(orderBy.Direction = OrderByDirection.Descending, rows.OrderByDescending(key, ValueComparer.Instance), rows.OrderBy(key, ValueComparer.Instance))
+            End If
             If top.HasValue Then rows = rows.Take(CInt(top.Value))
             Return rows.ToList()
         End Function
@@ -225,7 +177,6 @@ Namespace Global.ODataStandIn.V4
                     Dim related = Follow(source, nav, row)
                     writer.WriteStart(New ODataNavigationLink With {.Name = nav.Name, .IsCollection = nav.Type.IsCollection()})
                     If nav.Type.IsCollection() Then
-                        related = Query(related, target, If(item.FilterOption Is Nothing, Nothing, item.FilterOption.Expression), item.OrderByOption, item.SkipOption, item.TopOption)
                         writer.WriteStart(New ODataFeed())
                         For Each child In related
                             WriteEntry(writer, child, target, item.SelectAndExpand)
@@ -246,9 +197,8 @@ Namespace Global.ODataStandIn.V4
         ''' <summary>The selected structural properties; keys are always written so that clients can identify the entity.</summary>
         Private Shared Function SelectedProperties(entityType As IEdmEntityType, selectExpand As SelectExpandClause) As List(Of String)
             Dim all = entityType.StructuralProperties().Select(Function(p) p.Name).ToList()
-            If selectExpand Is Nothing OrElse selectExpand.AllSelected OrElse selectExpand.SelectedItems.OfType(Of WildcardSelectItem)().Any() Then Return all
+            If selectExpand Is Nothing OrElse selectExpand.AllSelected Then Return all
             Dim chosen = selectExpand.SelectedItems.OfType(Of PathSelectItem)().Select(Function(p) p.SelectedPath.LastSegment).OfType(Of PropertySegment)().Select(Function(s) s.Property.Name).ToList()
-            If chosen.Count = 0 Then Return all
             chosen.AddRange(entityType.Key().Select(Function(k) k.Name))
             Return all.Where(Function(name) chosen.Contains(name)).ToList()
         End Function
@@ -258,12 +208,8 @@ Namespace Global.ODataStandIn.V4
             Dim pairs As New List(Of String())
             If nav.ReferentialConstraint IsNot Nothing Then
                 pairs.AddRange(nav.ReferentialConstraint.PropertyPairs.Select(Function(p) {p.DependentProperty.Name, p.PrincipalProperty.Name}))
-            ElseIf nav.Partner IsNot Nothing AndAlso nav.Partner.ReferentialConstraint IsNot Nothing Then
-                pairs.AddRange(nav.Partner.ReferentialConstraint.PropertyPairs.Select(Function(p) {p.PrincipalProperty.Name, p.DependentProperty.Name}))
             Else
-                Dim joinKey = DirectCast(nav.DeclaringType, IEdmSchemaElement).Name & "." & nav.Name
-                If Not _joins.ContainsKey(joinKey) Then Throw New NotSupportedException("No join is known for " & joinKey & ".")
-                pairs.Add(_joins(joinKey))
+                pairs.Add(_joins(DirectCast(nav.DeclaringType, IEdmSchemaElement).Name & "." & nav.Name))
             End If
             Dim target = source.FindNavigationTarget(nav)
             Return _sets(target.Name).Where(Function(t) pairs.All(Function(p) Value(row, p(0)) IsNot Nothing AndAlso AreEqual(Value(row, p(0)), Value(t, p(1))))).ToList()
@@ -277,83 +223,32 @@ Namespace Global.ODataStandIn.V4
 
         ' ---- $filter / $orderby evaluation over the semantic tree of ODataUriParser ----
 
-        Private Function Eval(node As QueryNode, row As Dictionary(Of String, Object), source As IEdmNavigationSource) As Object
+        Private Shared Function Eval(node As QueryNode, row As Dictionary(Of String, Object)) As Object
             If TypeOf node Is ConstantNode Then Return DirectCast(node, ConstantNode).Value
-            If TypeOf node Is ConvertNode Then Return Eval(DirectCast(node, ConvertNode).Source, row, source)
-            If TypeOf node Is SingleValuePropertyAccessNode Then
-                Dim access = DirectCast(node, SingleValuePropertyAccessNode)
-                Dim owner = Entity(access.Source, row, source)
-                Return If(owner Is Nothing, Nothing, Value(owner.Item1, access.Property.Name))
-            End If
-            If TypeOf node Is UnaryOperatorNode Then
-                Dim unary = DirectCast(node, UnaryOperatorNode)
-                Dim operand = Eval(unary.Operand, row, source)
-                If operand Is Nothing Then Return Nothing
-                Return If(unary.OperatorKind = UnaryOperatorKind.Not, CObj(Not CBool(operand)), CObj(-CDec(operand)))
-            End If
+            If TypeOf node Is ConvertNode Then Return Eval(DirectCast(node, ConvertNode).Source, row)
+            If TypeOf node Is SingleValuePropertyAccessNode Then Return Value(row, DirectCast(node, SingleValuePropertyAccessNode).Property.Name)
             If TypeOf node Is BinaryOperatorNode Then
                 Dim binary = DirectCast(node, BinaryOperatorNode)
-                Dim left = Eval(binary.Left, row, source)
+                Dim left = Eval(binary.Left, row)
                 Select Case binary.OperatorKind
-                    Case BinaryOperatorKind.And : Return IsTrue(left) AndAlso IsTrue(Eval(binary.Right, row, source))
-                    Case BinaryOperatorKind.Or : Return IsTrue(left) OrElse IsTrue(Eval(binary.Right, row, source))
+                    Case BinaryOperatorKind.And : Return IsTrue(left) AndAlso IsTrue(Eval(binary.Right, row))
+                    Case BinaryOperatorKind.Or : Return IsTrue(left) OrElse IsTrue(Eval(binary.Right, row))
                 End Select
-                Dim right = Eval(binary.Right, row, source)
+                Dim right = Eval(binary.Right, row)
                 Select Case binary.OperatorKind
                     Case BinaryOperatorKind.Equal : Return AreEqual(left, right)
-                    Case BinaryOperatorKind.NotEqual : Return Not AreEqual(left, right)
+                    Case BinaryOperatorKind.LessThanOrEqual : Return If(left Is Nothing OrElse right Is Nothing, Nothing, CObj(ValueComparer.Instance.Compare(left, right) <= 0))
                 End Select
-                If left Is Nothing OrElse right Is Nothing Then Return Nothing
-                Select Case binary.OperatorKind
-                    Case BinaryOperatorKind.GreaterThan : Return ValueComparer.Instance.Compare(left, right) > 0
-                    Case BinaryOperatorKind.GreaterThanOrEqual : Return ValueComparer.Instance.Compare(left, right) >= 0
-                    Case BinaryOperatorKind.LessThan : Return ValueComparer.Instance.Compare(left, right) < 0
-                    Case BinaryOperatorKind.LessThanOrEqual : Return ValueComparer.Instance.Compare(left, right) <= 0
-                    Case BinaryOperatorKind.Add : Return CDec(left) + CDec(right)
-                    Case BinaryOperatorKind.Subtract : Return CDec(left) - CDec(right)
-                    Case BinaryOperatorKind.Multiply : Return CDec(left) * CDec(right)
-                    Case BinaryOperatorKind.Divide : Return CDec(left) / CDec(right)
-                    Case BinaryOperatorKind.Modulo : Return CDec(left) Mod CDec(right)
-                End Select
+                Throw New NotSupportedException("Operator " & binary.OperatorKind.ToString() & " is not supported.")
             End If
             If TypeOf node Is SingleValueFunctionCallNode Then
                 Dim fn = DirectCast(node, SingleValueFunctionCallNode)
-                Dim args = fn.Parameters.Select(Function(p) Eval(p, row, source)).ToArray()
+                If fn.Name <> "contains" Then Throw New NotSupportedException("Function " & fn.Name & " is not supported.")
+                Dim args = fn.Parameters.Select(Function(p) Eval(p, row)).ToArray()
                 If args.Any(Function(a) a Is Nothing) Then Return Nothing
-                Select Case fn.Name.ToLowerInvariant()
-                    Case "contains" : Return CStr(args(0)).Contains(CStr(args(1)))
-                    Case "startswith" : Return CStr(args(0)).StartsWith(CStr(args(1)), StringComparison.Ordinal)
-                    Case "endswith" : Return CStr(args(0)).EndsWith(CStr(args(1)), StringComparison.Ordinal)
-                    Case "indexof" : Return CStr(args(0)).IndexOf(CStr(args(1)), StringComparison.Ordinal)
-                    Case "tolower" : Return CStr(args(0)).ToLowerInvariant()
-                    Case "toupper" : Return CStr(args(0)).ToUpperInvariant()
-                    Case "trim" : Return CStr(args(0)).Trim()
-                    Case "length" : Return CStr(args(0)).Length
-                    Case "concat" : Return CStr(args(0)) & CStr(args(1))
-                    Case "substring" : Return If(args.Length > 2, CStr(args(0)).Substring(CInt(args(1)), CInt(args(2))), CStr(args(0)).Substring(CInt(args(1))))
-                    Case "year" : Return DirectCast(args(0), DateTimeOffset).Year
-                    Case "month" : Return DirectCast(args(0), DateTimeOffset).Month
-                    Case "day" : Return DirectCast(args(0), DateTimeOffset).Day
-                    Case "round" : Return Math.Round(CDec(args(0)))
-                    Case "floor" : Return Math.Floor(CDec(args(0)))
-                    Case "ceiling" : Return Math.Ceiling(CDec(args(0)))
-                End Select
-                Throw New NotSupportedException("Function " & fn.Name & " is not supported.")
+                Return CStr(args(0)).Contains(CStr(args(1)))
             End If
             Throw New NotSupportedException(node.GetType().Name & " is not supported in $filter or $orderby.")
-        End Function
-
-        ''' <summary>The row (and its entity set) a property access reads from: the current row, or one reached by single-valued navigation.</summary>
-        Private Function Entity(node As QueryNode, row As Dictionary(Of String, Object), source As IEdmNavigationSource) As Tuple(Of Dictionary(Of String, Object), IEdmNavigationSource)
-            If TypeOf node Is SingleNavigationNode Then
-                Dim navNode = DirectCast(node, SingleNavigationNode)
-                Dim owner = Entity(navNode.Source, row, source)
-                If owner Is Nothing Then Return Nothing
-                Dim related = Follow(owner.Item2, navNode.NavigationProperty, owner.Item1).FirstOrDefault()
-                If related Is Nothing Then Return Nothing
-                Return Tuple.Create(related, owner.Item2.FindNavigationTarget(navNode.NavigationProperty))
-            End If
-            Return Tuple.Create(row, source)
         End Function
 
         Private Shared Function IsTrue(value As Object) As Boolean
@@ -373,20 +268,12 @@ Namespace Global.ODataStandIn.V4
             Public Function Compare(x As Object, y As Object) As Integer Implements IComparer(Of Object).Compare
                 If x Is Nothing OrElse y Is Nothing Then Return If(x Is Nothing, If(y Is Nothing, 0, -1), 1)
                 If IsNumber(x) AndAlso IsNumber(y) Then Return Decimal.Compare(Convert.ToDecimal(x), Convert.ToDecimal(y))
-                If TypeOf x Is DateTimeOffset OrElse TypeOf y Is DateTimeOffset Then Return ToOffset(x).CompareTo(ToOffset(y))
-                If TypeOf x Is String AndAlso TypeOf y Is String Then Return String.CompareOrdinal(CStr(x), CStr(y))
-                Return Comparer(Of Object).Default.Compare(x, y)
+                Return String.CompareOrdinal(CStr(x), CStr(y))
             End Function
 
             Private Shared Function IsNumber(value As Object) As Boolean
                 Dim code = Type.GetTypeCode(value.GetType())
                 Return code >= TypeCode.SByte AndAlso code <= TypeCode.Decimal
-            End Function
-
-            Private Shared Function ToOffset(value As Object) As DateTimeOffset
-                If TypeOf value Is DateTimeOffset Then Return DirectCast(value, DateTimeOffset)
-                If TypeOf value Is DateTime Then Return New DateTimeOffset(DirectCast(value, DateTime))
-                Return DateTimeOffset.Parse(value.ToString(), Globalization.CultureInfo.InvariantCulture)
             End Function
         End Class
 
