@@ -2,7 +2,8 @@
 ''' Stand-in for the oil sands API (/oilsands, OData V3, OilSandsModel.Models.*): model and rows
 ''' from stubs/data/oilsands; the yearly summaries by project, by industry type and in total, and
 ''' the yearly total production, are computed here from YearlySeeds.json for the six years before
-''' the current one.
+''' the current one. The seeds' intensities (water and GHG per m3) hold for the first year and then
+''' drift by a few percent a year, differently for each project, year and measure.
 ''' </summary>
 Public Class OilSandsService
     Inherits V3Service
@@ -21,14 +22,23 @@ Public Class OilSandsService
         ' intensities (m3 water per m3 oil), GHG (tonnes per m3) and the SGER regime ("SGER", "SGRR" or none);
         ' only SGER projects split their emissions into production and electricity.
         ' Water use is in m3, as production is (002 shows it divided by 1e6 as million m3).
+        ' Each year after the first moves each intensity by a step between -4% and +2% (a slow
+        ' improvement on the whole), fixed by the project, the year and the measure (1 fresh,
+        ' 2 brackish, 3 GHG).
         For Each seed As Dictionary(Of String, Object) In seeds
             Dim project = projects.Rows.First(Function(p) CInt(p.GetField("ProjectId")) = CInt(seed("ProjectId")))
             Dim industry = CStr(project.Type.Navigations("Phases").Resolve(project).First().GetField("IndustryType"))
+            Dim drift = {0D, 1D, 1D, 1D}
             For yr = lastYear - 5 To lastYear
+                If yr > lastYear - 5 Then
+                    For measure = 1 To 3
+                        drift(measure) *= CDec(0.99 + 0.06 * (Scatter(CInt(seed("ProjectId")), yr, measure, 1) - 0.5))
+                    Next
+                End If
                 Dim volume = Math.Round(CDec(seed("Production")) * CDec(Math.Pow(1 + CDbl(seed("Growth")), yr - lastYear + 5)), 0)
-                Dim fresh = Math.Round(volume * CDec(seed("Fresh")), 0)
-                Dim brackish = If(CDec(seed("Brackish")) > 0, CType(Math.Round(volume * CDec(seed("Brackish")), 0), Decimal?), Nothing)
-                Dim ghg = Math.Round(volume * CDec(seed("Ghg")), 0)
+                Dim fresh = Math.Round(volume * CDec(seed("Fresh")) * drift(1), 0)
+                Dim brackish = If(CDec(seed("Brackish")) > 0, CType(Math.Round(volume * CDec(seed("Brackish")) * drift(2), 0), Decimal?), Nothing)
+                Dim ghg = Math.Round(volume * CDec(seed("Ghg")) * drift(3), 0)
                 Dim row As New Dictionary(Of String, Object) From {
                     {"YearlySummaryId", byProject.Rows.Count + 1}, {"Year", yr}, {"ProjectId", project.GetField("ProjectId")},
                     {"ProjectIdentifier", project.GetField("ProjectIdentifier")}, {"IndustryType", industry}, {"Production", volume},
