@@ -1,4 +1,5 @@
 Imports System.Collections.Specialized
+Imports System.Configuration
 Imports System.Globalization
 Imports System.IO
 Imports System.Web
@@ -104,17 +105,24 @@ Public Class LightboxTests
         Assert.Equal("http://127.0.0.1:8002/", result.ViewData("rootURL"))
     End Sub
 
+    ''' <summary>
+    ''' Water use is in m³ in the oil sands API (002 shows its totals in million m³), as the
+    ''' intensity (m³ of water per m³ of production) is.
+    ''' </summary>
     <Fact>
-    Public Sub WaterUseShowsLastYearsAveragesAndTotals()
-        Dim use = New ixdelia.osip.lightboxserver.areas.moduledata.controllers.ProjectsController().GetTotalWaterUse()
+    Public Sub WaterUseShowsLastYearsTotalsInMillionsOfCubicMetresAndTheAverages()
         Dim result = DirectCast(New WaterLBController().GetWaterUse("lb.css"), ViewResult)
 
-        Assert.Equal(LastYear, result.ViewData("totalMineWaterYear"))
-        Assert.Equal(LastYear, result.ViewData("totalInSituWaterYear"))
-        Assert.Equal(LastYear, result.ViewData("totalUpgraderWaterYear"))
-        Assert.Equal(Math.Round(use.TotalInSituWaterUse / 1000000, 2), result.ViewData("totalInSituWater"))
-        Assert.Equal(LastYear, result.ViewData("AverageMineFreshWaterPerBarrelCrudeYear"))
-        Assert.True(CDbl(result.ViewData("AverageMineFreshWaterPerBarrelCrude")) > 0)
+        ' The stand-in's yearly summaries of each industry type, last year.
+        Dim byType = New CaltaTo.Environment.OSIP.DataLibrary.Data.OilSandsApi.OilSands_Entities(New Uri(ConfigurationManager.AppSettings("oilSandsApiDataService"))).
+            YearlySummariesByIndustryType.Where(Function(s) s.Year = LastYear).ToList().ToDictionary(Function(s) s.IndustryType)
+        Dim mine = byType("Oil Sands Mine"), inSitu = byType("In Situ"), upgrader = byType("Upgrader")
+        Assert.Equal({LastYear, LastYear, LastYear, LastYear}, {"totalMineWaterYear", "totalInSituWaterYear", "totalUpgraderWaterYear", "AverageMineFreshWaterPerBarrelCrudeYear"}.Select(Function(k) CInt(result.ViewData(k))))
+        Assert.Equal(Math.Round(mine.FreshWaterUse.Value / 1000000D, 2), CDec(result.ViewData("totalMineWater")))
+        Assert.Equal(Math.Round((inSitu.FreshWaterUse.Value + inSitu.BrackishWaterUse.Value) / 1000000D, 2), CDec(result.ViewData("totalInSituWater")))
+        Assert.Equal(Math.Round(upgrader.FreshWaterUse.Value / 1000000D, 2), CDec(result.ViewData("totalUpgraderWater")))
+        Assert.Equal(Math.Round(mine.FreshWaterUseIntensity.Value, 1), CDec(result.ViewData("AverageMineFreshWaterPerBarrelCrude")))
+        Assert.Equal(Math.Round(inSitu.BrackishWaterUseIntensity.Value, 1), CDec(result.ViewData("AverageInSituBrackishWaterPerBarrelBitumen")))
     End Sub
 
     ''' <summary>The opening heading of 002's Content/About.html, and the stylesheet link of the Lightbox master for cssPage=lb.css.</summary>

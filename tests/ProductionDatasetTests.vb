@@ -149,18 +149,4 @@ Public Class ProductionDatasetTests
         Assert.Equal(use, ridgeNorth.Single(Function(r) r.Year = LastYear).UseValue)
         Assert.All(ridgeNorth, Sub(r) Assert.True(r.AllocatedValue > r.UseValue / 2 AndAlso r.AllocatedValue < r.UseValue * 2))
     End Sub
-
-    ''' <summary>
-    ''' Water use is in m³ in the oil sands API (002 shows its totals in million m³), as the
-    ''' intensity (m³ of water per m³ of production) and the allocations (m³) are.
-    ''' </summary>
-    <Fact>
-    Public Sub LightboxWaterTotalsAreTheMinesFreshWaterInMillionsOfCubicMetres()
-        Dim result = DirectCast(New ixdelia.osip.lightboxserver.lightboxcontrollers.WaterLBController().GetWaterUse("a.css"), System.Web.Mvc.ViewResult)
-
-        Dim mines = OilSands().YearlySummariesByProject.Where(Function(s) s.Year = LastYear).ToList().
-            Where(Function(s) {1, 2, 4}.Contains(s.ProjectId)).Sum(Function(s) s.FreshWaterUse.Value)
-        Assert.Equal(Math.Round(mines / 1000000D, 2), CDec(result.ViewData("totalMineWater")))
-        Assert.True(CDec(result.ViewData("totalMineWater")) > 1)
-    End Sub
 End Class
