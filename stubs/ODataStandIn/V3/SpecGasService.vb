@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Stand-in for the specified gas reporting service (/specgas, OData V2, SpecGasModel.*): model,
-''' facilities (the oil sands projects' SGER/SGRR facilities and a few others), pollutants,
-''' industry classifications and facility sectors from stubs/data/specgas. The pollutant summaries
+''' facilities (the oil sands projects' SGER/SGRR facilities and a few others) and pollutants
+''' from stubs/data/specgas. The pollutant summaries
 ''' are computed here for the six years before the current one: each facility's Co2e seed (tonnes
 ''' CO2 equivalent in the first year) grown by its yearly Growth, split over the pollutants by its
 ''' Shares; TotalEmissions is the equivalent divided by the pollutant's global warming potential.
