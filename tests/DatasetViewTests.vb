@@ -50,6 +50,21 @@ Public Class DatasetViewTests
         Assert.True(trend.Measurements.All(Function(m) m.Station = "Fort McKay" AndAlso m.ReadingDateTime >= start AndAlso m.ReadingDateTime <= Today))
     End Sub
 
+    <Fact>
+    Public Sub RefreshChartOfTheDailyAveragesComparesTheStationsOfOnePollutant()
+        Dim start = Today.AddDays(-10)
+
+        Dim result = DatasetOnGet().RefreshChart(Input(1002, "StationID", "1071", "StationID", "1065", "PollutantID", "42602",
+                                                     "StartDate", start.ToString("yyyy-MM-dd"), "EndDate", Today.ToString("yyyy-MM-dd")))
+
+        Assert.Equal("Charts/PollutantDailyAvgGraph", result.ViewName)
+        Dim trend = DirectCast(DirectCast(result.ViewData.Model, ChartModel).Data, PollutantTrend)
+        Assert.True(trend.MultipleStations)
+        ' One average a day at each station, for the ten days before today.
+        Assert.Equal({"Athabasca Valley", "Fort McKay"}, trend.Measurements.GroupBy(Function(m) m.Station).Where(Function(g) g.Count() = 10).Select(Function(g) g.Key).OrderBy(Function(s) s))
+        Assert.True(trend.Measurements.All(Function(m) m.ReadingDateTime >= start AndAlso m.ReadingDateTime < Today))
+    End Sub
+
     <Theory>
     <InlineData("StationID=1071,PollutantID=A,PollutantID=B,PollutantID=C,PollutantID=D,PollutantID=E,PollutantID=F", "Cannot specify more than 5 pollutants")>
     <InlineData("StationID=1071,StationID=1065,PollutantID=42602,PollutantID=44201", "You must specify either 1 station and up to 5 pollutants, or 1 pollutant and up to 5 stations")>
