@@ -109,9 +109,7 @@ Public Class MetadataTests
     Private Shared Function NewHttpContext() As HttpContext
         AppDomain.CurrentDomain.SetData(".appPath", AppDomain.CurrentDomain.BaseDirectory)
         AppDomain.CurrentDomain.SetData(".appVPath", "/")
-        Dim flags = Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Static
-        Dim config = GetType(System.Web.Configuration.WebConfigurationManager).GetField("config", flags)
-        config.SetValue(Nothing, config.FieldType.GetMethod("GetInstance", flags).Invoke(Nothing, Nothing))
+        KeepTestConfiguration()
         Return New HttpContext(New HttpRequest("", "http://127.0.0.1/", ""), New HttpResponse(New IO.StringWriter()))
     End Function
 
