@@ -157,10 +157,14 @@ Friend Module DatasetTestSupport
         Return list
     End Function
 
+    ''' <summary>The oil sands stand-in of tests/app.config, read through 003's client.</summary>
+    Public Function OilSands() As CaltaTo.Environment.OSIP.DataLibrary.Data.OilSandsApi.OilSands_Entities
+        Return New CaltaTo.Environment.OSIP.DataLibrary.Data.OilSandsApi.OilSands_Entities(New Uri(System.Configuration.ConfigurationManager.AppSettings("oilSandsApiDataService")))
+    End Function
+
     ''' <summary>The oil sands stand-in's yearly summaries of one project, by year.</summary>
     Public Function ProjectRows(projectId As Integer) As List(Of ixdelia.osip.data.OilSandsApi.YearlySummaryByProject)
-        Return New CaltaTo.Environment.OSIP.DataLibrary.Data.OilSandsApi.OilSands_Entities(New Uri(System.Configuration.ConfigurationManager.AppSettings("oilSandsApiDataService"))).
-            YearlySummariesByProject.Where(Function(s) s.ProjectId = projectId).ToList().OrderBy(Function(s) s.Year).ToList()
+        Return OilSands().YearlySummariesByProject.Where(Function(s) s.ProjectId = projectId).ToList().OrderBy(Function(s) s.Year).ToList()
     End Function
 
     ''' <summary>ReportRenderer maps "~/" through HttpContext.Current: a request of 001's site folder.</summary>

@@ -5,7 +5,6 @@ Imports CaltaTo.Environment.OSIP.DataLibrary.Models.ProviderObjects
 Imports CaltaTo.Environment.OSIP.DataLibrary.Data.Objects
 Imports CaltaTo.Environment.OSIP.DataLibrary.Data.GHGEmissions
 Imports CaltaTo.Environment.OSIP.DataLibrary.Controllers
-Imports OS = CaltaTo.Environment.OSIP.DataLibrary.Data.OilSandsApi
 Imports SG = CaltaTo.Environment.OSIP.DataLibrary.Data.SpecGas
 Imports System.Web
 Imports System.Web.Mvc
@@ -83,7 +82,7 @@ Public Class GhgDatasetTests
     Public Sub TotalComplianceIsTheYearlySummariesInYearOrder()
         Dim totals = DirectCast(New TotalSGERComplianceProvider().GetData(Params()), List(Of ixdelia.osip.data.OilSandsApi.YearlySummary))
 
-        Dim summaries = New OS.OilSands_Entities(Setting("oilSandsApiDataService")).YearlySummaries.ToList().OrderBy(Function(s) s.Year).ToList()
+        Dim summaries = OilSands().YearlySummaries.ToList().OrderBy(Function(s) s.Year).ToList()
         Assert.Equal(summaries.Select(Function(s) s.Year), totals.Select(Function(t) t.Year))
         Assert.Equal(summaries.Select(Function(s) s.CreditsRequired), totals.Select(Function(t) t.CreditsRequired))
     End Sub

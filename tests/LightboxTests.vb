@@ -1,5 +1,4 @@
 Imports System.Collections.Specialized
-Imports System.Configuration
 Imports System.Globalization
 Imports System.IO
 Imports System.Web
@@ -114,8 +113,7 @@ Public Class LightboxTests
         Dim result = DirectCast(New WaterLBController().GetWaterUse("lb.css"), ViewResult)
 
         ' The stand-in's yearly summaries of each industry type, last year.
-        Dim byType = New CaltaTo.Environment.OSIP.DataLibrary.Data.OilSandsApi.OilSands_Entities(New Uri(ConfigurationManager.AppSettings("oilSandsApiDataService"))).
-            YearlySummariesByIndustryType.Where(Function(s) s.Year = LastYear).ToList().ToDictionary(Function(s) s.IndustryType)
+        Dim byType = OilSands().YearlySummariesByIndustryType.Where(Function(s) s.Year = LastYear).ToList().ToDictionary(Function(s) s.IndustryType)
         Dim mine = byType("Oil Sands Mine"), inSitu = byType("In Situ"), upgrader = byType("Upgrader")
         Assert.Equal({LastYear, LastYear, LastYear, LastYear}, {"totalMineWaterYear", "totalInSituWaterYear", "totalUpgraderWaterYear", "AverageMineFreshWaterPerBarrelCrudeYear"}.Select(Function(k) CInt(result.ViewData(k))))
         Assert.Equal(Math.Round(mine.FreshWaterUse.Value / 1000000D, 2), CDec(result.ViewData("totalMineWater")))

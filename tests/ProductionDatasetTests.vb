@@ -3,7 +3,6 @@ Imports CaltaTo.Environment.OSIP.DataLibrary.DataProviders
 Imports CaltaTo.Environment.OSIP.DataLibrary.Models
 Imports CaltaTo.Environment.OSIP.DataLibrary.Models.ProviderObjects
 Imports CaltaTo.Environment.OSIP.DataLibrary.Data.Objects
-Imports OS = CaltaTo.Environment.OSIP.DataLibrary.Data.OilSandsApi
 
 ''' <summary>
 ''' The production, water use, licence and project dataset views of 001: each provider's
@@ -17,10 +16,6 @@ Public Class ProductionDatasetTests
     End Sub
 
     Private Shared ReadOnly LastYear As Integer = Now.Year - 1
-
-    Private Shared Function OilSands() As OS.OilSands_Entities
-        Return New OS.OilSands_Entities(New Uri(System.Configuration.ConfigurationManager.AppSettings("oilSandsApiDataService")))
-    End Function
 
 
     <Fact>
