@@ -1,7 +1,4 @@
-Imports System.Collections.Specialized
-Imports System.Web
 Imports System.Web.Mvc
-Imports System.Web.Routing
 Imports CaltaTo.Environment.OSIP.DataLibrary
 Imports CaltaTo.Environment.OSIP.DataLibrary.Controllers
 Imports CaltaTo.Environment.OSIP.DataLibrary.Models

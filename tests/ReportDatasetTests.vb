@@ -1,8 +1,6 @@
 Imports System.IO
 Imports System.Text
-Imports System.Web
 Imports System.Web.Mvc
-Imports System.Web.Routing
 Imports CaltaTo.Environment.OSIP.DataLibrary
 Imports CaltaTo.Environment.OSIP.DataLibrary.Controllers
 Imports CaltaTo.Environment.OSIP.DataLibrary.Models
