@@ -47,6 +47,17 @@ Module Program
         End While
     End Sub
 
+    ''' <summary>Sends a buffered ODataLib response (v1-3 or v4): its status, headers and body.</summary>
+    Friend Sub Send(response As HttpListenerResponse, statusCode As Integer, headers As IEnumerable(Of KeyValuePair(Of String, String)), body As MemoryStream)
+        response.StatusCode = statusCode
+        For Each h In headers
+            If h.Key.Equals("Content-Type", StringComparison.OrdinalIgnoreCase) Then response.ContentType = h.Value Else response.Headers(h.Key) = h.Value
+        Next
+        Dim bytes = body.ToArray()
+        response.ContentLength64 = bytes.Length
+        response.OutputStream.Write(bytes, 0, bytes.Length)
+    End Sub
+
     Private Sub Serve(context As HttpListenerContext, services As List(Of IStandInService))
         Dim path = context.Request.Url.AbsolutePath
         Try

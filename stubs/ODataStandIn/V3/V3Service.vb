@@ -335,13 +335,7 @@ Public Class V3Service
         End Function
 
         Public Sub CopyTo(response As HttpListenerResponse)
-            response.StatusCode = StatusCode
-            For Each h In _headers
-                If h.Key.Equals("Content-Type", StringComparison.OrdinalIgnoreCase) Then response.ContentType = h.Value Else response.Headers(h.Key) = h.Value
-            Next
-            Dim bytes = Body.ToArray()
-            response.ContentLength64 = bytes.Length
-            response.OutputStream.Write(bytes, 0, bytes.Length)
+            Program.Send(response, StatusCode, _headers, Body)
         End Sub
     End Class
 

@@ -305,18 +305,7 @@ Namespace Global.ODataStandIn.V4
             End Function
 
             Public Sub CopyTo(target As HttpListenerResponse)
-                target.StatusCode = StatusCode
-                For Each header In _headers
-                    If header.Key.Equals("Content-Type", StringComparison.OrdinalIgnoreCase) Then
-                        target.ContentType = header.Value
-                    Else
-                        target.Headers(header.Key) = header.Value
-                    End If
-                Next
-                Dim bytes = _body.ToArray()
-                target.ContentLength64 = bytes.Length
-                target.OutputStream.Write(bytes, 0, bytes.Length)
-                target.OutputStream.Close()
+                Program.Send(target, StatusCode, _headers, _body)
             End Sub
         End Class
     End Class
