@@ -27,7 +27,7 @@ Namespace Controllers
 
             ' retrieve only the datasets specific to the site and that have been determined searchable
             Dim siteName As String = ConfigurationManager.AppSettings(AppSettingsKeySiteName)
-            Dim q = (From c In context.DATASETS_SITES_X_REFs Where c.SITE.NAME.Contains(siteName) Select c.DATASET).Where(Function(d) d.IS_SEARCHABLE_FLAG)
+            Dim q = (From c In context.DATASETS_SITES_X_REFs Where c.SITE.NAME = siteName Select c.DATASET).Where(Function(d) d.IS_SEARCHABLE_FLAG)
 
             If (parameters IsNot Nothing) Then
                 ' A key may repeat. Values under one key are ORed together, and the different keys
