@@ -184,6 +184,7 @@ Public Class MetadataTests
 
         Assert.Equal("image/png", result.ContentType)
         Assert.Equal({&H89, &H50, &H4E, &H47}, result.FileContents.Take(4).Select(Function(b) CInt(b)).ToArray())
+        Assert.IsType(Of HttpNotFoundResult)(DatasetPage("").DisplayImage(99999))
     End Sub
 
     <Theory>

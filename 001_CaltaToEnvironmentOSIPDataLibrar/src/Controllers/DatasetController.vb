@@ -30,6 +30,7 @@ Public Class DatasetController
     Function DisplayImage(ByVal id As Integer) As ActionResult
         Dim ctx As New MetadataDataContext
         Dim plis = (From d In ctx.PARTNER_LOGOS_ICONs Where d.PARTNER_LOGOS_ICONS_ID = id).FirstOrDefault()
+        If plis Is Nothing Then Return HttpNotFound()
 
         ' The image is served with the MIME type stored on the same row.
         Return Me.File(plis.IMAGE_DATA.ToArray(), plis.MIME_TYPE)
