@@ -80,6 +80,11 @@ Public Class WaterQualitySpeciesTests
         Assert.Equal(2016, model.HerdLatestPopulationYear)
         Assert.Equal(172, model.HerdLatestPopulation)
         Assert.Equal({"Declining", "Stable", "Increasing"}, model.HerdPopulationStatusColourCodes.Select(Function(s) s.StatusName).ToArray())
+
+        ' A herd without its species finds no species to show.
+        Dim controller As New CaltaTo.Environment.OSIP.DataLibrary.Controllers.SpeciesAtriskController()
+        controller.ControllerContext = New ControllerContext(New FakeHttpContext(New NameValueCollection From {{"herdName", "Red Earth"}}), New RouteData(), controller)
+        Assert.IsType(Of HttpNotFoundResult)(controller.SpeciesDetails())
     End Sub
 
     <Fact>

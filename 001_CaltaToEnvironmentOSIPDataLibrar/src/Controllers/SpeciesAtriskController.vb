@@ -53,6 +53,9 @@ Public Class SpeciesAtriskController
 
         ' Loading the populations for species population and for each of its herd
         selectedSpecies = speciesData.Species.Expand("SpeciesPopulation,SpeciesEducationLinks").Where(Function(s) s.Name = herdName).FirstOrDefault()
+        If IsNothing(selectedSpecies) Then
+            Return HttpNotFound()
+        End If
 
         speciesAtriskSummary.SpeciesName = selectedSpecies.Name
         speciesAtriskSummary.SpeciesIconSvgPath = speciesData.SpeciesIcons.Where(Function(s) (s.Id = selectedSpecies.Id)).FirstOrDefault().IconSVGPath
