@@ -25,6 +25,10 @@ Namespace DataProviders
             If stationNo.Contains("/") Then stationNo = stationNo.Split("/"c).First.Trim
 
             Dim station = dataQuery.GetWaterQualityStation(stationNo)
+            If station Is Nothing Then
+                result.Values = data
+                Return result
+            End If
             Dim variable = String.Empty
             If variableParameter IsNot Nothing Then variable = variableParameter.Value
 
