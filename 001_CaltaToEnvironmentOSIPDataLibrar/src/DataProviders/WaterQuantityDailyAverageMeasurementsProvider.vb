@@ -61,7 +61,7 @@ Namespace DataProviders
 
     ReadOnly Property Type As Object Implements DataProviders.IDataProvider.Type
       Get
-        Return GetType(List(Of Data.WaterQuantity.NRTDailyAverage))
+        Return GetType(Models.ProviderObjects.StationWaterQuantity(Of NRTDailyAverage))
       End Get
     End Property
 
