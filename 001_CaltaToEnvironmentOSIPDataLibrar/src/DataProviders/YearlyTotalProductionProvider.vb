@@ -29,7 +29,7 @@ Namespace DataProviders
 
         Public ReadOnly Property Type As Object Implements IDataProvider.Type
             Get
-                Return GetType(ProductionHistory)
+                Return GetType(YearlyProductionTotals)
             End Get
         End Property
 
