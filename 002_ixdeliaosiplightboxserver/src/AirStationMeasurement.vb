@@ -273,8 +273,8 @@ Public Class AirStationMeasurement
 
             End If
 
-            ' The "###" format prints the number without leading zeros.
-            returnString = String.Format("Last updated {0} {1} ago.", displayTime.ToString("###"), displayIn)
+            ' The "0" format prints the number without leading zeros.
+            returnString = String.Format("Last updated {0} {1} ago.", displayTime.ToString("0"), displayIn)
 
         End If
 
