@@ -19,12 +19,14 @@ Public Module EmailHelper
         mail.IsBodyHtml = True
         mail.Body = messageBody
         Dim smtp As New SmtpClient(smtpServerName)
-        ' Any exception from Send is caught and dropped, so callers get no sign of whether
+        ' Any exception from Send is passed on to the caller, so callers can tell whether
         ' delivery succeeded.
         Try
 
             smtp.Send(mail)
-        Catch exc As Exception
+        Finally
+            smtp.Dispose()
+            mail.Dispose()
         End Try
     End Sub
 End Module
