@@ -51,7 +51,7 @@ Public Class GHGEmissionsInfo
 
     Public Property ProjectIdentifier() As Integer
         Get
-            Return _projectIdentifier
+            Return _projectIdentifier.GetValueOrDefault()
         End Get
         Set(value As Integer)
             _projectIdentifier = value
