@@ -5,8 +5,8 @@ Public Class LandReclamationValue
     Private _cleared As Double?
     Private _securityWithheld As Nullable(Of Double)
     Private _name As String
-    Private _year As Integer
-    Private _securityWithheldYear As Integer
+    Private _year As Nullable(Of Integer)
+    Private _securityWithheldYear As Nullable(Of Integer)
     Private _securityFundGroupProjects As String
     Public Property Name() As String
         Get
