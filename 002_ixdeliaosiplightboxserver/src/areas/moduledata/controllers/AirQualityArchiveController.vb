@@ -8,8 +8,8 @@ Namespace areas.moduledata.controllers
         Inherits System.Web.Mvc.Controller
 
         ''' <summary>
-        ''' Any failure in the lookup returns an empty string rather than an error response, so
-        ''' callers cannot tell a failed lookup from a station with no name.
+        ''' Any failure in the lookup returns an empty string with an error status code, so
+        ''' callers can tell a failed lookup from a station with no name.
         ''' </summary>
         Public Function GetStationName(ByVal id As Integer) As JsonResult
             Dim airQualityArchiveDataClass As New AirQualityArchiveData
@@ -18,6 +18,7 @@ Namespace areas.moduledata.controllers
                 stName = airQualityArchiveDataClass.GetStationName(id)
             Catch ex As Exception
                 stName = String.Empty
+                Response.StatusCode = CInt(System.Net.HttpStatusCode.InternalServerError)
             End Try
             Return Json(stName, JsonRequestBehavior.AllowGet)
         End Function
@@ -28,8 +29,9 @@ Namespace areas.moduledata.controllers
             Try
                 stNames = airQualityArchiveDataClass.GetAllStationIdNames
             Catch ex As Exception
-                ' On failure the JSON body is null rather than an empty list.
+                ' On failure the JSON body is null and an error status code is set.
                 stNames = Nothing
+                Response.StatusCode = CInt(System.Net.HttpStatusCode.InternalServerError)
             End Try
             Return Json(stNames, JsonRequestBehavior.AllowGet)
         End Function
