@@ -132,6 +132,7 @@ Public Class ProjectModuleDataTests
         Assert.Equal(LastYear, info.DataYear)
         Assert.True(info.TonnesTotalGHG > 0)
         Assert.Equal(EmissionsFacilityType.RegulatedOperator, info.EmissionsReportingStatus)
+        Assert.Equal(EmissionsFacilityType.NotReporting, New ClimateChangeController().GetEmissionsReportingStatus("Pre_Production Facility"))
 
         Dim intensity = DirectCast(New ClimateChangeController().GetProjectEmissionsIntensityInfo(7).Data, GHGEmissionsInfo)
         Assert.Equal({"SGRR-0009"}, intensity.SGRRIDs)

@@ -366,7 +366,7 @@ Namespace areas.moduledata.controllers
                     result = EmissionsFacilityType.Reporter
                 ElseIf (sgerStatus.Contains("not operating")) Then
                     result = EmissionsFacilityType.NotOperating
-                ElseIf (sgerStatus = String.Empty) Then
+                ElseIf (sgerStatus.Contains("not_reporting") Or sgerStatus.Contains("not reporting") Or sgerStatus.Contains("pre_production") Or sgerStatus.Contains("pre-production") Or sgerStatus.Contains("pre production") Or sgerStatus.Contains("under_construction") Or sgerStatus.Contains("under construction")) Then
                     result = EmissionsFacilityType.NotReporting
                 End If
             Else
