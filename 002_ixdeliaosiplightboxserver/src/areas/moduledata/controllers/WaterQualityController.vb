@@ -34,7 +34,7 @@ Namespace areas.moduledata.controllers
                                 Where s.StationNo = stationId).FirstOrDefault
                 ' The record's StationNo is overwritten with the display name and location, so the
                 ' client gets that label in place of the number.
-                returnStation.StationNo = stationNameLocation
+                If returnStation IsNot Nothing Then returnStation.StationNo = stationNameLocation
 
             End If
             ' When stationId is null or empty, returnStation stays Nothing and no station data is
