@@ -40,11 +40,12 @@ Public Class AirQualityV2Data
     End Function
     Public Function GetReadingDate(stationName As String) As Date
         ' Only rows with a non-null Value count, so this is the newest date that has actual data.
-        ' With no such row, reading ReadingDate throws.
+        ' With no such row the result is Nothing: the station has no current readings.
         Dim rd = (From a In GetContext().StationMeasurements
                   Where (a.StationName = stationName And a.Value IsNot Nothing)
-                  Order By a.ReadingDate Descending).FirstOrDefault.ReadingDate.Value
-        Return rd
+                  Order By a.ReadingDate Descending).FirstOrDefault
+        If rd Is Nothing Then Return Nothing
+        Return rd.ReadingDate.Value
     End Function
 
     Public Function GetChemicalMeasurements(stationName As String, latestReadingDate As Date) As IEnumerable(Of StationMeasurement)

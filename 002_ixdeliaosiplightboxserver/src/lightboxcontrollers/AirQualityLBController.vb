@@ -19,8 +19,6 @@ Public Class AirQualityLBController
         Dim model As New ChemicalMeasurementModel(Date.Now)
         Dim measurements As New List(Of ChemicalMeasurement)
 
-        On Error Resume Next
-
         If type.ToLower() = "current" Then
 
             Dim readingDate As Date = airV2data.GetReadingDate(station)
