@@ -121,7 +121,7 @@ Partial Public Class DataQueries
                 ' Absolute expiry 30 minutes after storing, with no sliding renewal.
                 _ServerCache.Add(cacheKey, results, Nothing, Now.AddMinutes(30), Web.Caching.Cache.NoSlidingExpiration, Web.Caching.CacheItemPriority.Normal, Nothing)
             Else
-                _ServerCache.Item(cacheKey) = results
+                _ServerCache.Insert(cacheKey, results, Nothing, Now.AddMinutes(30), Web.Caching.Cache.NoSlidingExpiration)
             End If
 
         Else
