@@ -20,6 +20,7 @@ Partial Public Class DataQueries
             Dim context2 As ODataClientCodeWaterAllocation.WaterAllocationsDataset = New ODataClientCodeWaterAllocation.WaterAllocationsDataset(uri1)
 
             Dim wasLocked As Boolean = True
+            Dim attempts As Integer = 0
             While wasLocked
                 Try
                     ' Phases count if they are mines or produce synthetic crude oil. Project,
@@ -54,8 +55,8 @@ Partial Public Class DataQueries
                             If approvalIdNumbers.Count > 0 Then
                                 Dim initialDiversions = (From a In context2.AnnualDiversions.Where(approvalFilter, Nothing) Where a.Year <= DateAndTime.Now.Year Select a.MaxAnnualDiversion, a.Year).ToList
 
-                                Dim startYear As Integer = initialDiversions.Select(Function(a) a.Year).Min
-                                Dim useStartYear As Integer = waterUses.Where(Function(ys) ys.FreshWaterUse.HasValue).Select(Function(ys) ys.Year).Min
+                                Dim startYear As Integer = initialDiversions.Select(Function(a) a.Year).DefaultIfEmpty(Integer.MaxValue).Min
+                                Dim useStartYear As Integer = waterUses.Where(Function(ys) ys.FreshWaterUse.HasValue).Select(Function(ys) ys.Year).DefaultIfEmpty(Integer.MaxValue).Min
 
                                 ' Rows run from the later of the first allocation year and the
                                 ' first year with freshwater use, up to last year. The current,
@@ -80,6 +81,9 @@ Partial Public Class DataQueries
                 Catch ex As System.Net.WebException
                     ' Partial rows are dropped so the retry does not duplicate them.
                     returnList.Clear()
+                    attempts += 1
+                    If attempts >= 3 Then Throw
+                    System.Threading.Thread.Sleep(1000 * attempts)
                     wasLocked = True
                     Continue While
                 End Try
