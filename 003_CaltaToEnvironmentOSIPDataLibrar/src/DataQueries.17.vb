@@ -70,9 +70,9 @@ Partial Public Class DataQueries
 
     Public Function GetWaterUseByIndustryType(industryType As String, groupName As String) As List(Of OperatorWaterUse)
         Dim oilSandsContext = New OilSands_Entities(_OilSandsProjectsService)
-        ' The key holds only industryType, so a later call with a different groupName gets the
-        ' list labelled with the first caller's groupName until the entry expires.
-        Dim cachekey As String = "GetWaterUseByGroup" + industryType
+        ' The key holds both industryType and groupName, since the cached rows carry groupName
+        ' as their label.
+        Dim cachekey As String = "GetWaterUseByGroup" + industryType + "|" + groupName
         If _ServerCache(cachekey) IsNot Nothing Then
             Return CType(_ServerCache(cachekey), List(Of Objects.OperatorWaterUse))
         End If
