@@ -108,11 +108,14 @@ Partial Public Class DataQueries
             Dim request As System.Net.HttpWebRequest = System.Net.WebRequest.Create(serviceUri)
             request.Accept = "*/*"
             request.Method = "GET"
-            Dim response As System.IO.Stream = request.GetResponse().GetResponseStream()
-            Dim reader As System.Xml.XmlReader = System.Xml.XmlReader.Create(response)
-            Dim colData As System.Xml.Linq.XElement = System.Xml.Linq.XElement.Load(reader)
-            ' Frees the connection: unclosed, two of them block every later request to the host.
-            response.Close()
+            Dim colData As System.Xml.Linq.XElement
+            Using webResponse As System.Net.WebResponse = request.GetResponse()
+                Using response As System.IO.Stream = webResponse.GetResponseStream()
+                    Using reader As System.Xml.XmlReader = System.Xml.XmlReader.Create(response)
+                        colData = System.Xml.Linq.XElement.Load(reader)
+                    End Using
+                End Using
+            End Using
             Dim iReturn As Integer
             ' The count is read either from the first child element or, when there are no
             ' children, from the root text. A non-numeric value throws when it is converted to
