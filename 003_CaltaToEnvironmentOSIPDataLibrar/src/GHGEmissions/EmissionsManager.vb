@@ -113,11 +113,15 @@ Public Class EmissionsManager
         SampleXmlStream = asm.GetManifestResourceStream("CaltaTo.Environment.OSIP.DataLibrary.Data." & documentName)
 
 
-        Dim XMLReader As Xml.XmlReader
-        XMLReader = Xml.XmlReader.Create(SampleXmlStream)
+        Using SampleXmlStream
+            Dim XMLReader As Xml.XmlReader
+            XMLReader = Xml.XmlReader.Create(SampleXmlStream)
 
-        Dim doc As XDocument = XDocument.Load(XMLReader)
-        Return doc
+            Using XMLReader
+                Dim doc As XDocument = XDocument.Load(XMLReader)
+                Return doc
+            End Using
+        End Using
     End Function
 
     ''' <summary>
