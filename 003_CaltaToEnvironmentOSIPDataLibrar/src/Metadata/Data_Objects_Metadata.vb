@@ -264,7 +264,7 @@ Public Class [DatasetView]
                         = false) Then
                 Me.SendPropertyChanging
                 Me._Order = value
-                Me.SendPropertyChanged("[Order]")
+                Me.SendPropertyChanged("Order")
             End If
         End Set
     End Property
