@@ -56,6 +56,9 @@ Public Class DatasetMunicipalArea
         End Get
         Set(ByVal value As String)
             If Not [String].Equals(Me._MunicipalAreaCode, value) Then
+                If Me._MunicipalArea.HasLoadedOrAssignedValue Then
+                    Throw New ForeignKeyReferenceAlreadyHasValueException()
+                End If
                 Me.SendPropertyChanging()
                 Me._MunicipalAreaCode = value
                 Me.SendPropertyChanged("MunicipalAreaCode")
@@ -70,6 +73,9 @@ Public Class DatasetMunicipalArea
         End Get
         Set(ByVal value As Integer)
             If Me._DatasetID <> value Then
+                If Me._DATASET.HasLoadedOrAssignedValue Then
+                    Throw New ForeignKeyReferenceAlreadyHasValueException()
+                End If
                 Me.SendPropertyChanging()
                 Me._DatasetID = value
                 Me.SendPropertyChanged("DatasetID")
