@@ -19,13 +19,13 @@ Public Class ConsolidatedProject
         ' This cast cannot fail, because the run-time types were matched above.
         Dim p As ConsolidatedProject = CType(obj, ConsolidatedProject)
 
-        Return (_Name.Equals(p.Name)) AndAlso (_Operator.Equals(p.Operator)) AndAlso (_Id.Equals(p.Id))
+        Return (String.Equals(_Name, p.Name)) AndAlso (String.Equals(_Operator, p.Operator)) AndAlso (_Id.Equals(p.Id))
     End Function
 
     Public Overrides Function GetHashCode() As Int32
         ' Uses the same three fields as Equals, so equal projects always hash alike. Keep the two
         ' methods in step when either changes.
-        Return (_Name.GetHashCode()) Xor (_Operator.GetHashCode()) Xor (_Id.GetHashCode())
+        Return (If(_Name Is Nothing, 0, _Name.GetHashCode())) Xor (If(_Operator Is Nothing, 0, _Operator.GetHashCode())) Xor (_Id.GetHashCode())
     End Function
 
 End Class
