@@ -10,7 +10,7 @@ Namespace Objects
                 Dim result As Nullable(Of Decimal)
                 ' Only Disturbed is checked, so a null Reclaimed gives null through lifted
                 ' arithmetic. For example, Reclaimed 25 and Disturbed 200 give 12.5.
-                If Me.Disturbed.HasValue Then result = Me.Reclaimed / Me.Disturbed * 100
+                If Me.Disturbed.HasValue AndAlso Me.Disturbed.Value <> 0 Then result = Me.Reclaimed / Me.Disturbed * 100
                 Return result
             End Get
         End Property
