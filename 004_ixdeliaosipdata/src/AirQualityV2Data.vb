@@ -24,18 +24,19 @@ Public Class AirQualityV2Data
     End Function
 
     Public Function GetCommunityName(id As Integer) As String
-        ' If no community has this id, FirstOrDefault yields Nothing and reading Name throws
-        ' NullReferenceException.
+        ' If no community has this id, FirstOrDefault yields Nothing and the result is Nothing.
         Dim cn = (From a In GetContext().Communities
-                  Where a.Id = id).FirstOrDefault.Name
-        Return cn
+                  Where a.Id = id).FirstOrDefault
+        If cn Is Nothing Then Return Nothing
+        Return cn.Name
     End Function
 
     Public Function GetStationName(stationId As Integer) As String
 
         Dim cn = (From a In GetContext().Stations
-                  Where a.Id = stationId).FirstOrDefault.Name
-        Return cn
+                  Where a.Id = stationId).FirstOrDefault
+        If cn Is Nothing Then Return Nothing
+        Return cn.Name
 
     End Function
     Public Function GetReadingDate(stationName As String) As Date
