@@ -21,7 +21,7 @@ Public Class EnforcementsData
         ' Single quotes are doubled as OData string literals require, so O'Brien is sent as
         ' O''Brien. A record matches on either municipality field, and this code list must stay
         ' the same as the one in GetAllEnforcements.
-        Dim query = "$filter=substringof('" & companyName.Replace("'", "''") & "', AccountableParty) eq true and " &
+        Dim query = "$filter=substringof('" & Uri.EscapeDataString(companyName.Replace("'", "''")) & "', AccountableParty) eq true and " &
                     "(MunicipalityCode eq 'EDMNT' or MunicipalityCode eq 'COLKL' or MunicipalityCode eq 'MDOPR' or MunicipalityCode eq 'MD135' or " &
                     "MunicipalityCode eq 'MUNWB' or MunicipalityCode eq 'MD131' or MunicipalityCode eq 'COSTR' or MunicipalityCode eq 'MD090' or MunicipalityCode eq 'MD087' or " &
                     "SurroundingMunicipalityCode eq 'EDMNT' or SurroundingMunicipalityCode eq 'COLKL' or SurroundingMunicipalityCode eq 'MDOPR' or SurroundingMunicipalityCode eq 'MD135' or " &
