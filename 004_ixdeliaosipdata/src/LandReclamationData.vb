@@ -43,6 +43,9 @@ Public Class LandReclamationData
 #Region " Land Security Fund Contributions "
     Public Function GetLatestProjectSecurityFundContribution(projectName As String) As CumulativeSecurityFundContribution
         Dim projectGroup As ProjectGroup = GetContext.ProjectGroups.Where(Function(p) p.ProjectGroupName = projectName).FirstOrDefault
+        If projectGroup Is Nothing Then
+            Return Nothing
+        End If
         ' The highest Year wins; Nothing when the group has no contributions.
         Return GetContext.CumulativeSecurityFundContributions.Where(Function(p) p.ProjectGroupKey = projectGroup.ProjectGroupKey).OrderByDescending(Function(x) x.Year).FirstOrDefault
     End Function
