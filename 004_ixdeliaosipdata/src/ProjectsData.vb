@@ -210,7 +210,7 @@ Public Class ProjectsData
         'get all data 
         Dim result = (From s In GetContext.YearlySummariesByProject.Expand("Project").Expand("Project/Operators") _
                Where s.Project.ProjectId = id And s.Year < currentYear And s.Production > 0
-               Order By s.Year Descending).First
+               Order By s.Year Descending).FirstOrDefault
         Return result
     End Function
 
