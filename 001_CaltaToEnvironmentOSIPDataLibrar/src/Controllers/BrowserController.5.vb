@@ -46,10 +46,8 @@ Namespace Controllers
 
             Dim specificCategories = metadataDB.DATASETS_SITES_X_REFs.Where(Function(x) x.SITE.NAME = siteName And x.DATASET.IS_SEARCHABLE_FLAG).SelectMany(Function(x) x.DATASET.DATASET_CATEGORies).Distinct()
 
-            ' Site match here is by substring, unlike the exact match above: a site name of
-            ' "North" also takes codes assigned to "North East".
             Dim specificCategoriesCodes = (From c In metadataDB.CATEGORY_CODE_SITES_X_REFs
-                                           Where c.SITE.NAME.Contains(siteName)
+                                           Where c.SITE.NAME = siteName
                                            Select c.CATEGORY_CODE)
 
             Dim inheritedCategories = (From d In specificCategories
@@ -89,9 +87,8 @@ Namespace Controllers
 
             Dim specificLocation = metadataDB.DATASETS_SITES_X_REFs.Where(Function(x) x.SITE.NAME = siteName And x.DATASET.IS_SEARCHABLE_FLAG).SelectMany(Function(x) x.DATASET.DatasetRegions).Distinct()
 
-            ' Substring match on the site name, as for category codes.
             Dim specificLocationCodes = (From r In metadataDB.REGION_CODE_SITES_X_REFs
-                                         Where r.SITE.NAME.Contains(siteName)
+                                         Where r.SITE.NAME = siteName
                                          Select r.REGION_CODE)
 
             Dim inheritedLocations = (From d In specificLocation

@@ -34,13 +34,12 @@ Namespace Controllers
             Dim soql As IQueryable(Of Dataset)
 
             Dim reportingSourceIds = From c In metadataContext.REPORTING_SOURCE_SITES_X_REFs
-                                     Where c.SITE.NAME.Contains(SiteName)
+                                     Where c.SITE.NAME = SiteName
                                      Select c.REPORTING_SOURCE_ID
 
             ' Both parts stay deferred and become a single SQL query when enumerated, so the
-            ' context must not be disposed before the caller reads the results. A reporting source
-            ' matches when its site name contains SiteName, but a dataset's site name must equal
-            ' it exactly.
+            ' context must not be disposed before the caller reads the results. Both a reporting
+            ' source and a dataset match only on a site name equal to SiteName.
             soql = metadataContext.DATASETs.Where(Function(d) reportingSourceIds.Contains(d.REPORTING_SOURCE_ID) And d.IS_SEARCHABLE_FLAG _
                               And d.DATASETS_SITES_X_REFs.Any(Function(x) x.SITE.NAME = SiteName))
 
