@@ -88,7 +88,7 @@ Partial Public Class DataQueries
 
             Else
 
-                _ServerCache("GetProjectList") = ProjectList
+                _ServerCache.Insert("GetProjectList", ProjectList, Nothing, Now.AddHours(3), Cache.NoSlidingExpiration)
             End If
         End If
 

@@ -96,7 +96,7 @@ Partial Public Class DataQueries
             If _ServerCache("GetYearlyWaterAllocationAndUse") Is Nothing Then
                 _ServerCache.Add("GetYearlyWaterAllocationAndUse", returnList, Nothing, DateAndTime.Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration, System.Web.Caching.CacheItemPriority.Normal, Nothing)
             Else
-                _ServerCache("GetYearlyWaterAllocationAndUse") = returnList
+                _ServerCache.Insert("GetYearlyWaterAllocationAndUse", returnList, Nothing, DateAndTime.Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration)
             End If
         End If
 

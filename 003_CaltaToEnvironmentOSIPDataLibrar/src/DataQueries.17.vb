@@ -122,7 +122,7 @@ Partial Public Class DataQueries
         If _ServerCache(cachekey) Is Nothing Then
             _ServerCache.Add(cachekey, historiesByProject, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration, System.Web.Caching.CacheItemPriority.Normal, Nothing)
         Else
-            _ServerCache(cachekey) = historiesByProject
+            _ServerCache.Insert(cachekey, historiesByProject, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration)
         End If
         Return historiesByProject
 

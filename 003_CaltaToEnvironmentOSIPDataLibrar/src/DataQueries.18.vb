@@ -80,7 +80,7 @@ Partial Public Class DataQueries
         If (_ServerCache(cacheKey) Is Nothing) Then
             _ServerCache.Add(cacheKey, count, Nothing, Now.AddMinutes(30), System.Web.Caching.Cache.NoSlidingExpiration, System.Web.Caching.CacheItemPriority.Normal, Nothing)
         Else
-            _ServerCache(cacheKey) = count
+            _ServerCache.Insert(cacheKey, count, Nothing, Now.AddMinutes(30), System.Web.Caching.Cache.NoSlidingExpiration)
         End If
 
         Return count
@@ -174,7 +174,7 @@ Partial Public Class DataQueries
         If (_ServerCache(cacheKey) Is Nothing) Then
             _ServerCache.Add(cacheKey, entityResult, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration, System.Web.Caching.CacheItemPriority.Normal, Nothing)
         Else
-            _ServerCache(cacheKey) = entityResult
+            _ServerCache.Insert(cacheKey, entityResult, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration)
         End If
 
         Return entityResult
@@ -260,7 +260,7 @@ Partial Public Class DataQueries
         If (_ServerCache(cacheKey) Is Nothing) Then
             _ServerCache.Add(cacheKey, entityResult, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration, System.Web.Caching.CacheItemPriority.Normal, Nothing)
         Else
-            _ServerCache(cacheKey) = entityResult
+            _ServerCache.Insert(cacheKey, entityResult, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration)
         End If
 
         Return entityResult
@@ -290,7 +290,7 @@ Partial Public Class DataQueries
         If (_ServerCache("GetWaterQualityRatings") Is Nothing) Then
             _ServerCache.Add("GetWaterQualityRatings", entityResult, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration, System.Web.Caching.CacheItemPriority.Normal, Nothing)
         Else
-            _ServerCache("GetWaterQualityRatings") = entityResult
+            _ServerCache.Insert("GetWaterQualityRatings", entityResult, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration)
         End If
 
         Return entityResult

@@ -44,7 +44,7 @@ Partial Public Class DataQueries
             Else
                 ' Another request may have cached this key since the check above, so its entry is
                 ' replaced.
-                _ServerCache.Item(key) = result
+                _ServerCache.Insert(key, result, Nothing, Now.AddMinutes(30), Cache.NoSlidingExpiration)
             End If
         End If
         ' This is the same list instance held in the cache, so callers must not modify it.
@@ -76,7 +76,7 @@ Partial Public Class DataQueries
             If _ServerCache.Item(key) Is Nothing Then
                 _ServerCache.Add(key, result, Nothing, Now.AddMinutes(30), Cache.NoSlidingExpiration, CacheItemPriority.Normal, Nothing)
             Else
-                _ServerCache.Item(key) = result
+                _ServerCache.Insert(key, result, Nothing, Now.AddMinutes(30), Cache.NoSlidingExpiration)
             End If
         End If
 

@@ -41,7 +41,7 @@ Partial Public Class DataQueries
                 ' Expires 30 minutes after being added, however often it is read.
                 _ServerCache.Add(dbKey, values, Nothing, Now.AddMinutes(30), System.Web.Caching.Cache.NoSlidingExpiration, System.Web.Caching.CacheItemPriority.Normal, Nothing)
             Else
-                _ServerCache(dbKey) = values
+                _ServerCache.Insert(dbKey, values, Nothing, Now.AddMinutes(30), System.Web.Caching.Cache.NoSlidingExpiration)
             End If
         End If
         Return values
@@ -69,7 +69,7 @@ Partial Public Class DataQueries
             If _ServerCache(dbKey) Is Nothing Then
                 _ServerCache.Add(dbKey, values, Nothing, Now.AddMinutes(30), System.Web.Caching.Cache.NoSlidingExpiration, System.Web.Caching.CacheItemPriority.Normal, Nothing)
             Else
-                _ServerCache(dbKey) = values
+                _ServerCache.Insert(dbKey, values, Nothing, Now.AddMinutes(30), System.Web.Caching.Cache.NoSlidingExpiration)
             End If
         End If
         Return values

@@ -41,7 +41,7 @@ Partial Public Class DataQueries
                 ' Absolute expiry 30 minutes from now; reads do not extend it.
                 _ServerCache.Add(cacheKey, results, Nothing, DateAndTime.Now.AddMinutes(30), Cache.NoSlidingExpiration, CacheItemPriority.Normal, Nothing)
             Else
-                _ServerCache(cacheKey) = results
+                _ServerCache.Insert(cacheKey, results, Nothing, DateAndTime.Now.AddMinutes(30), Cache.NoSlidingExpiration)
             End If
         Else
             ' Every caller receives the cached list instance itself, so it must not be modified.
@@ -76,7 +76,7 @@ Partial Public Class DataQueries
             If _ServerCache(cacheKey) Is Nothing Then
                 _ServerCache.Add(cacheKey, results, Nothing, DateAndTime.Now.AddMinutes(30), Cache.NoSlidingExpiration, CacheItemPriority.Normal, Nothing)
             Else
-                _ServerCache(cacheKey) = results
+                _ServerCache.Insert(cacheKey, results, Nothing, DateAndTime.Now.AddMinutes(30), Cache.NoSlidingExpiration)
             End If
         Else
             results = DirectCast(_ServerCache(cacheKey), List(Of AQPollutantMeasurement))

@@ -133,7 +133,7 @@ Partial Public Class DataQueries
                 Me._ServerCache.Add(cacheKey, iReturn, Nothing, Now.AddMinutes(30), TimeSpan.Zero, _
                                    System.Web.Caching.CacheItemPriority.Normal, Nothing)
             Else
-                Me._ServerCache.Item(cacheKey) = iReturn
+                Me._ServerCache.Insert(cacheKey, iReturn, Nothing, Now.AddMinutes(30), TimeSpan.Zero)
             End If
 
             Return iReturn
@@ -242,7 +242,7 @@ Partial Public Class DataQueries
                 Me._ServerCache.Add(cacheKey, dataList, Nothing, Now.AddMinutes(30), TimeSpan.Zero, _
                                    System.Web.Caching.CacheItemPriority.Normal, Nothing)
             Else
-                Me._ServerCache.Item(cacheKey) = dataList
+                Me._ServerCache.Insert(cacheKey, dataList, Nothing, Now.AddMinutes(30), TimeSpan.Zero)
             End If
 
             Return dataList
