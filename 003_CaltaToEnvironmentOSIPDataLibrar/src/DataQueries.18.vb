@@ -62,11 +62,14 @@ Partial Public Class DataQueries
         request.Method = "GET"
 
         ' Grab the 'measurements' from the xml document prevent the XDocument.Load error on light XML.
-        Dim responseString As Stream = request.GetResponse().GetResponseStream()
-        Dim reader As XmlReader = XmlReader.Create(responseString)
-        Dim root As XElement = XElement.Load(reader)
-        ' Frees the connection: unclosed, two of them block every later request to the host.
-        responseString.Close()
+        Dim root As XElement
+        Using webResponse As WebResponse = request.GetResponse()
+            Using responseString As Stream = webResponse.GetResponseStream()
+                Using reader As XmlReader = XmlReader.Create(responseString)
+                    root = XElement.Load(reader)
+                End Using
+            End Using
+        End Using
 
         Dim count As Integer
         ' The count may come back as the text of the first child or as the root's own text, so
