@@ -76,8 +76,10 @@ Public Class WaterQuantityData
     End Function
 
     Public Function GetStationName(id As Integer) As String
-        Return (From a In GetContext.Stations
-                Where a.Id = id).FirstOrDefault.Name
+        Dim station = (From a In GetContext.Stations
+                       Where a.Id = id).FirstOrDefault
+        If station Is Nothing Then Return Nothing
+        Return station.Name
     End Function
 
 #End Region
