@@ -62,7 +62,6 @@ Public Class SpeciesAtriskController
         speciesAtRiskLatestPopulation = selectedSpecies.SpeciesPopulation.OrderBy(Function(a) a.PopulationYear).ToList()
         speciesInformationLinkList = selectedSpecies.SpeciesEducationLinks.ToList()
 
-        'increment 2
         'to show the info in Information tab of the left panel
 
         speciesAtriskSummary.SpeciesData = selectedSpecies
