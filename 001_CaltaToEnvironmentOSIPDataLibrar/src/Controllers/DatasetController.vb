@@ -278,8 +278,7 @@ Public Class DatasetController
         ' YearlyProductionTotals or DirectCast throws. Other views use the view name, for example
         ' "Name.pdf".
         If viewModel.DatasetView.View.ControlName = "TotalProduction" Then
-            Dim ytp As New YearlyProductionTotals
-            ytp = DirectCast(viewModel.Data, YearlyProductionTotals)
+            Dim ytp As YearlyProductionTotals = DirectCast(viewModel.Data, YearlyProductionTotals)
             prj = ytp.ProjectName
 
         End If
@@ -319,8 +318,7 @@ Public Class DatasetController
         prj = viewModel.DatasetView.View.Name
         ' Same naming rule as PDF: the project name for TotalProduction, otherwise the view name.
         If viewModel.DatasetView.View.ControlName = "TotalProduction" Then
-            Dim ytp As New YearlyProductionTotals
-            ytp = DirectCast(viewModel.Data, YearlyProductionTotals)
+            Dim ytp As YearlyProductionTotals = DirectCast(viewModel.Data, YearlyProductionTotals)
             prj = ytp.ProjectName
 
         End If
