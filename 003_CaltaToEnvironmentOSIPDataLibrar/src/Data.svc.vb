@@ -115,14 +115,8 @@ Partial Public Class DataQueries
             Next
 
 
-            ' The key is checked again because another request may have stored results for it
-            ' while this loop ran, and Cache.Add does not replace an existing entry.
-            If _ServerCache.Item(cacheKey) Is Nothing Then
-                ' Absolute expiry 30 minutes after storing, with no sliding renewal.
-                _ServerCache.Add(cacheKey, results, Nothing, Now.AddMinutes(30), Web.Caching.Cache.NoSlidingExpiration, Web.Caching.CacheItemPriority.Normal, Nothing)
-            Else
-                _ServerCache.Insert(cacheKey, results, Nothing, Now.AddMinutes(30), Web.Caching.Cache.NoSlidingExpiration)
-            End If
+            ' Absolute expiry 30 minutes after storing, with no sliding renewal.
+            _ServerCache.Insert(cacheKey, results, Nothing, Now.AddMinutes(30), Web.Caching.Cache.NoSlidingExpiration)
 
         Else
             results = _ServerCache.Item(cacheKey)

@@ -38,14 +38,8 @@ Partial Public Class DataQueries
                     }).ToList
 
             'add the item to the cache
-            If _ServerCache.Item(key) Is Nothing Then
-                ' The entry expires thirty minutes after it is added, however often it is read.
-                _ServerCache.Add(key, result, Nothing, Now.AddMinutes(30), Cache.NoSlidingExpiration, CacheItemPriority.Normal, Nothing)
-            Else
-                ' Another request may have cached this key since the check above, so its entry is
-                ' replaced.
-                _ServerCache.Insert(key, result, Nothing, Now.AddMinutes(30), Cache.NoSlidingExpiration)
-            End If
+            ' The entry expires thirty minutes after it is added, however often it is read.
+            _ServerCache.Insert(key, result, Nothing, Now.AddMinutes(30), Cache.NoSlidingExpiration)
         End If
         ' This is the same list instance held in the cache, so callers must not modify it.
         Return result
@@ -73,11 +67,7 @@ Partial Public Class DataQueries
                     }).ToList
 
             'add the item to the cache
-            If _ServerCache.Item(key) Is Nothing Then
-                _ServerCache.Add(key, result, Nothing, Now.AddMinutes(30), Cache.NoSlidingExpiration, CacheItemPriority.Normal, Nothing)
-            Else
-                _ServerCache.Insert(key, result, Nothing, Now.AddMinutes(30), Cache.NoSlidingExpiration)
-            End If
+            _ServerCache.Insert(key, result, Nothing, Now.AddMinutes(30), Cache.NoSlidingExpiration)
         End If
 
         Return result

@@ -34,15 +34,8 @@ Partial Public Class DataQueries
 
             results = selectQuery.ToList()
 
-            ' Checked again because another request may have filled this key while the query ran.
-            ' Cache.Add does not replace an existing entry, so that case is written through the
-            ' indexer.
-            If _ServerCache(cacheKey) Is Nothing Then
-                ' Absolute expiry 30 minutes from now; reads do not extend it.
-                _ServerCache.Add(cacheKey, results, Nothing, DateAndTime.Now.AddMinutes(30), Cache.NoSlidingExpiration, CacheItemPriority.Normal, Nothing)
-            Else
-                _ServerCache.Insert(cacheKey, results, Nothing, DateAndTime.Now.AddMinutes(30), Cache.NoSlidingExpiration)
-            End If
+            ' Absolute expiry 30 minutes from now; reads do not extend it.
+            _ServerCache.Insert(cacheKey, results, Nothing, DateAndTime.Now.AddMinutes(30), Cache.NoSlidingExpiration)
         Else
             ' Every caller receives the cached list instance itself, so it must not be modified.
             results = DirectCast(_ServerCache(cacheKey), List(Of AQPollutantMeasurement))
@@ -73,11 +66,7 @@ Partial Public Class DataQueries
 
             results = selectQuery.ToList()
 
-            If _ServerCache(cacheKey) Is Nothing Then
-                _ServerCache.Add(cacheKey, results, Nothing, DateAndTime.Now.AddMinutes(30), Cache.NoSlidingExpiration, CacheItemPriority.Normal, Nothing)
-            Else
-                _ServerCache.Insert(cacheKey, results, Nothing, DateAndTime.Now.AddMinutes(30), Cache.NoSlidingExpiration)
-            End If
+            _ServerCache.Insert(cacheKey, results, Nothing, DateAndTime.Now.AddMinutes(30), Cache.NoSlidingExpiration)
         Else
             results = DirectCast(_ServerCache(cacheKey), List(Of AQPollutantMeasurement))
         End If

@@ -35,14 +35,8 @@ Partial Public Class DataQueries
             ' Readings are sorted in memory after the fetch, oldest first.
             values = (From d In results Order By d.ReadingDateTime).ToList
 
-            ' Checked again because another request may have cached this key during the fetch,
-            ' and Add does not replace an existing entry.
-            If _ServerCache(dbKey) Is Nothing Then
-                ' Expires 30 minutes after being added, however often it is read.
-                _ServerCache.Add(dbKey, values, Nothing, Now.AddMinutes(30), System.Web.Caching.Cache.NoSlidingExpiration, System.Web.Caching.CacheItemPriority.Normal, Nothing)
-            Else
-                _ServerCache.Insert(dbKey, values, Nothing, Now.AddMinutes(30), System.Web.Caching.Cache.NoSlidingExpiration)
-            End If
+            ' Expires 30 minutes after being added, however often it is read.
+            _ServerCache.Insert(dbKey, values, Nothing, Now.AddMinutes(30), System.Web.Caching.Cache.NoSlidingExpiration)
         End If
         Return values
     End Function
@@ -66,11 +60,7 @@ Partial Public Class DataQueries
                 Select(Function(m) New AQPollutantMeasurement With {.Parameter = m.ParameterName, .Value = m.Value, .ReadingDateTime = m.StartDateTime, .Station = m.StationName, .ParameterUnit = m.Parameter.UnitShort, .CollectionType = m.CollectionTypeName}).ToList()
             values = (From d In results Order By d.ReadingDateTime).ToList
 
-            If _ServerCache(dbKey) Is Nothing Then
-                _ServerCache.Add(dbKey, values, Nothing, Now.AddMinutes(30), System.Web.Caching.Cache.NoSlidingExpiration, System.Web.Caching.CacheItemPriority.Normal, Nothing)
-            Else
-                _ServerCache.Insert(dbKey, values, Nothing, Now.AddMinutes(30), System.Web.Caching.Cache.NoSlidingExpiration)
-            End If
+            _ServerCache.Insert(dbKey, values, Nothing, Now.AddMinutes(30), System.Web.Caching.Cache.NoSlidingExpiration)
         End If
         Return values
     End Function

@@ -117,13 +117,8 @@ Partial Public Class DataQueries
                                       .Operator = groupName
                                   }).ToList()
         End If
-        ' The entry expires three hours after it is added. The Else branch covers another request
-        ' adding the same key after the check above.
-        If _ServerCache(cachekey) Is Nothing Then
-            _ServerCache.Add(cachekey, historiesByProject, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration, System.Web.Caching.CacheItemPriority.Normal, Nothing)
-        Else
-            _ServerCache.Insert(cachekey, historiesByProject, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration)
-        End If
+        ' The entry expires three hours after it is added.
+        _ServerCache.Insert(cachekey, historiesByProject, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration)
         Return historiesByProject
 
     End Function

@@ -91,13 +91,7 @@ Partial Public Class DataQueries
                 Exit While
             End While
 
-            ' Cache.Add does not replace an existing entry, so one stored meanwhile is overwritten
-            ' instead.
-            If _ServerCache("GetYearlyWaterAllocationAndUse") Is Nothing Then
-                _ServerCache.Add("GetYearlyWaterAllocationAndUse", returnList, Nothing, DateAndTime.Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration, System.Web.Caching.CacheItemPriority.Normal, Nothing)
-            Else
-                _ServerCache.Insert("GetYearlyWaterAllocationAndUse", returnList, Nothing, DateAndTime.Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration)
-            End If
+            _ServerCache.Insert("GetYearlyWaterAllocationAndUse", returnList, Nothing, DateAndTime.Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration)
         End If
 
         Return returnList

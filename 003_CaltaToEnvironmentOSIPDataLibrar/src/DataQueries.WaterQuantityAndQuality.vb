@@ -80,11 +80,7 @@ Partial Public Class DataQueries
             count = CInt(root.Value)
         End If
 
-        If (_ServerCache(cacheKey) Is Nothing) Then
-            _ServerCache.Add(cacheKey, count, Nothing, Now.AddMinutes(30), System.Web.Caching.Cache.NoSlidingExpiration, System.Web.Caching.CacheItemPriority.Normal, Nothing)
-        Else
-            _ServerCache.Insert(cacheKey, count, Nothing, Now.AddMinutes(30), System.Web.Caching.Cache.NoSlidingExpiration)
-        End If
+        _ServerCache.Insert(cacheKey, count, Nothing, Now.AddMinutes(30), System.Web.Caching.Cache.NoSlidingExpiration)
 
         Return count
 
@@ -174,11 +170,7 @@ Partial Public Class DataQueries
 
         End If
 
-        If (_ServerCache(cacheKey) Is Nothing) Then
-            _ServerCache.Add(cacheKey, entityResult, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration, System.Web.Caching.CacheItemPriority.Normal, Nothing)
-        Else
-            _ServerCache.Insert(cacheKey, entityResult, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration)
-        End If
+        _ServerCache.Insert(cacheKey, entityResult, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration)
 
         Return entityResult
 
@@ -260,11 +252,7 @@ Partial Public Class DataQueries
                                        Where w.StationNo = stationNo
                                        ).ToList()
 
-        If (_ServerCache(cacheKey) Is Nothing) Then
-            _ServerCache.Add(cacheKey, entityResult, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration, System.Web.Caching.CacheItemPriority.Normal, Nothing)
-        Else
-            _ServerCache.Insert(cacheKey, entityResult, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration)
-        End If
+        _ServerCache.Insert(cacheKey, entityResult, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration)
 
         Return entityResult
 
@@ -290,11 +278,7 @@ Partial Public Class DataQueries
                                     Order By r.MinValue
                                         ).ToList()
 
-        If (_ServerCache("GetWaterQualityRatings") Is Nothing) Then
-            _ServerCache.Add("GetWaterQualityRatings", entityResult, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration, System.Web.Caching.CacheItemPriority.Normal, Nothing)
-        Else
-            _ServerCache.Insert("GetWaterQualityRatings", entityResult, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration)
-        End If
+        _ServerCache.Insert("GetWaterQualityRatings", entityResult, Nothing, Now.AddHours(3), System.Web.Caching.Cache.NoSlidingExpiration)
 
         Return entityResult
 

@@ -80,16 +80,9 @@ Partial Public Class DataQueries
                 ProjectList.Add(info)
             Next
 
-            If _ServerCache("GetProjectList") Is Nothing Then
-
-                ' The entry expires three hours after insertion, and with no sliding
-                ' expiration, reads never extend it.
-                _ServerCache.Add("GetProjectList", ProjectList, Nothing, Now.AddHours(3), Cache.NoSlidingExpiration, CacheItemPriority.Default, Nothing)
-
-            Else
-
-                _ServerCache.Insert("GetProjectList", ProjectList, Nothing, Now.AddHours(3), Cache.NoSlidingExpiration)
-            End If
+            ' The entry expires three hours after insertion, and with no sliding
+            ' expiration, reads never extend it.
+            _ServerCache.Insert("GetProjectList", ProjectList, Nothing, Now.AddHours(3), Cache.NoSlidingExpiration)
         End If
 
 

@@ -127,14 +127,9 @@ Partial Public Class DataQueries
             End If
 
             'Add to sever cache
-            If IsNothing(Me._ServerCache.Item(cacheKey)) Then
-                ' The entry has an absolute expiry of 30 minutes; TimeSpan.Zero means it has
-                ' no sliding expiry.
-                Me._ServerCache.Add(cacheKey, iReturn, Nothing, Now.AddMinutes(30), TimeSpan.Zero, _
-                                   System.Web.Caching.CacheItemPriority.Normal, Nothing)
-            Else
-                Me._ServerCache.Insert(cacheKey, iReturn, Nothing, Now.AddMinutes(30), TimeSpan.Zero)
-            End If
+            ' The entry has an absolute expiry of 30 minutes; TimeSpan.Zero means it has
+            ' no sliding expiry.
+            Me._ServerCache.Insert(cacheKey, iReturn, Nothing, Now.AddMinutes(30), TimeSpan.Zero)
 
             Return iReturn
         End If
@@ -238,12 +233,7 @@ Partial Public Class DataQueries
             End If
 
             'Add to sever cache
-            If IsNothing(Me._ServerCache.Item(cacheKey)) Then
-                Me._ServerCache.Add(cacheKey, dataList, Nothing, Now.AddMinutes(30), TimeSpan.Zero, _
-                                   System.Web.Caching.CacheItemPriority.Normal, Nothing)
-            Else
-                Me._ServerCache.Insert(cacheKey, dataList, Nothing, Now.AddMinutes(30), TimeSpan.Zero)
-            End If
+            Me._ServerCache.Insert(cacheKey, dataList, Nothing, Now.AddMinutes(30), TimeSpan.Zero)
 
             Return dataList
 
