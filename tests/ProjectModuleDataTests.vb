@@ -38,6 +38,7 @@ Public Class ProjectModuleDataTests
         Assert.DoesNotContain(info.WaterActLicenseLinks, Function(l) l.FullNumber = "00030999")
         Assert.Equal("Ridge North Mine", info.LandReclamationValue.Name)
         Assert.Equal(LastYear, info.LandReclamationValue.Year)
+        Assert.Equal({"Ridge North Mine Phase 1 operating since 2003.", "Ridge North Mine Expansion operating since 2011."}, info.PhaseStatuses)
     End Sub
 
     <Fact>

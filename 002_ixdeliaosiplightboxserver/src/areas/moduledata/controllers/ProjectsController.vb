@@ -814,8 +814,7 @@ Public Class ProjectsController
             projectList = sourceProject.Name
         End If
 
-        ' phaseStatus is overwritten on each phase, so only the last phase's text reaches
-        ' PhaseStatuses.
+        ' Each phase's status text is added to PhaseStatuses once.
         For Each projectPhase In sourceProject.Phases
             'Gets the phase status string
             If projectPhase.Status = "Active" Then
@@ -826,6 +825,9 @@ Public Class ProjectsController
                 End If
             Else
                 phaseStatus = projectPhase.Name + " " + projectPhase.Status.ToLower + "."
+            End If
+            If Not info.PhaseStatuses.Contains(phaseStatus) Then
+                info.PhaseStatuses.Add(phaseStatus)
             End If
 
             ' A project counts as in situ if any phase's type matches, ignoring case.
@@ -906,11 +908,6 @@ Public Class ProjectsController
                 info.LandReclamationValue = reclamationValue
             End If
         Next
-
-        ' For a project with no phases this adds an empty string.
-        If Not info.PhaseStatuses.Contains(phaseStatus) Then
-            info.PhaseStatuses.Add(phaseStatus)
-        End If
 
         Return info
     End Function
