@@ -92,6 +92,7 @@ Public Class ProductionDatasetTests
         Assert.True(scotford.FrothTreatment)
         Assert.Equal(ProjectRows(17).Select(Function(r) CType(r.Production, Decimal?)), scotford.ProductionData.OrderBy(Function(p) p.Year).Select(Function(p) p.ProductionValue))
         Assert.Null(none.ProjectId)
+        Assert.Empty(New Data.DataQueries().GetProjectProductionById(3))
         Assert.Equal("1", first.ProjectId)
         Assert.Equal(6, first.ProductionData.Count)
     End Sub

@@ -15,9 +15,8 @@ Partial Public Class DataQueries
 
     Public Function GetProjectProductionById(ByVal projectId As Integer) As List(Of Objects.YearlyProduction)
 
-        ' First throws when the project has no summaries; CheckProjectMaxYear returns -1 in that
-        ' case instead.
-        Dim maxProdYear As Integer = GetProjectMaxYear(projectId)
+        ' -1 when the project has no summaries; the list is then empty.
+        Dim maxProdYear As Integer = CheckProjectMaxYear(projectId)
 
         Dim osEntities = New OilSandsApi.OilSands_Entities(_OilSandsProjectsService)
 
