@@ -29,6 +29,9 @@ Public Class ProductionDatasetTests
         Assert.Equal(11, production.Items.Count)
         Assert.Equal("Scotford Heights Upgrader", production.SelectedValue.Name)
         Assert.Equal("Boreal Crest Energy Corp.", production.SelectedValue.Operator)
+        Dim all = DirectCast(New SingleProjectFilterProvider().GetData(Params("ProjectId", "3")), ValueList(Of ConsolidatedProject))
+        Assert.Equal(19, all.Items.Count)
+        Assert.Equal("Crest Lake Mine", all.SelectedValue.Name)
     End Sub
 
     <Fact>

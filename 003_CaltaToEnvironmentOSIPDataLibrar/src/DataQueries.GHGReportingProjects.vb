@@ -27,7 +27,7 @@ Partial Public Class DataQueries
     ' ToList sends the request. The projection below then runs in memory on the fetched
     ' entities.
     Dim regionList As List(Of Project) = regionQ.ToList
-    ' First throws when a project has no operators. The same holds in every consolidated query
+    ' A project without operators gets an empty operator name, as in every consolidated query
     ' here.
     Dim consolidatedProjectsRegion As List(Of ConsolidatedProject) = _
       (From p In regionList
@@ -35,7 +35,7 @@ Partial Public Class DataQueries
          .Id = p.ProjectId,
          .ProjectIdentifier = p.ProjectIdentifier,
          .Name = p.Name,
-         .Operator = p.Operators.First.Name}).ToList
+         .Operator = If(p.Operators.Count > 0, p.Operators.First.Name, "")}).ToList
 
     Return consolidatedProjectsRegion.Distinct.ToList
 
@@ -82,7 +82,7 @@ Partial Public Class DataQueries
                                   .Id = _project.ProjectId,
                                   .ProjectIdentifier = _project.ProjectIdentifier,
                                   .Name = _project.Name,
-                                  .Operator = _project.Operators.First.Name})
+                                  .Operator = If(_project.Operators.Count > 0, _project.Operators.First.Name, "")})
         End If
       Next
     Next
@@ -108,7 +108,7 @@ Partial Public Class DataQueries
                                   .Id = _project.ProjectId,
                                   .ProjectIdentifier = _project.ProjectIdentifier,
                                   .Name = _project.Name,
-                                  .Operator = _project.Operators.First.Name})
+                                  .Operator = If(_project.Operators.Count > 0, _project.Operators.First.Name, "")})
         End If
       Next
     Next
@@ -163,7 +163,7 @@ Partial Public Class DataQueries
                                   .Id = _project.ProjectId,
                                   .ProjectIdentifier = _project.ProjectIdentifier,
                                   .Name = _project.Name,
-                                  .Operator = _project.Operators.First.Name})
+                                  .Operator = If(_project.Operators.Count > 0, _project.Operators.First.Name, "")})
         End If
       Next
     Next

@@ -85,14 +85,14 @@ Partial Public Class DataQueries
             ' A licence shared by several phases of one project is listed once. The context
             ' returns one instance per entity, so Distinct can match them.
             For Each license In project.Phases.SelectMany(Function(s) s.WaterActLicenses).Distinct
-                ' Includes and IndustryType come from the first phase only. Operators.First
-                ' throws when a licensed project has no operator. Phases.First cannot fail
+                ' Includes and IndustryType come from the first phase only. A licensed project
+                ' without operators gets an empty operator name. Phases.First cannot fail
                 ' here, since a licence implies a phase.
                 results.Add(New ProjectWaterLicenseLink With {
                             .ProjectName = project.Name,
                             .Includes = project.Phases.First.Name,
                             .IndustryType = project.Phases.First.IndustryType,
-                            .Operator = project.Operators.First.Name,
+                            .Operator = If(project.Operators.Count > 0, project.Operators.First.Name, ""),
                             .Status = project.Status,
                             .LicenseNumber = license.ReferenceValue,
                             .Link = license.ReferenceUrl,
@@ -119,7 +119,7 @@ Partial Public Class DataQueries
                             .ProjectName = project.Name,
                             .Includes = project.Phases.First.Name,
                             .IndustryType = project.Phases.First.IndustryType,
-                            .Operator = project.Operators.First.Name,
+                            .Operator = If(project.Operators.Count > 0, project.Operators.First.Name, ""),
                             .Status = project.Status,
                             .LicenseNumber = license.ReferenceValue,
                             .Link = license.ReferenceUrl,

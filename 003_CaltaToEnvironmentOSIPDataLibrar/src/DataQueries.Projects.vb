@@ -137,12 +137,12 @@ Partial Public Class DataQueries
 
         Dim spEntities = New OilSandsApi.OilSands_Entities(_OilSandsProjectsService)
 
-        Dim allProjects = (From p In spEntities.Projects
+        Dim allProjects = (From p In spEntities.Projects.Expand("Operators").AsEnumerable()
                             Select New Objects.ConsolidatedProject With {
                             .Id = p.ProjectId,
                             .ProjectIdentifier = p.ProjectIdentifier,
                             .Name = p.Name,
-                            .Operator = p.Operators.First().Name}).ToList()
+                            .Operator = If(p.Operators.Count > 0, p.Operators.First().Name, "")}).ToList()
 
         ' Sorted by operator name, then project name.
         Return allProjects.OrderBy(Function(p) p.Operator).ThenBy(Function(p) p.Name).Distinct.ToList()
